@@ -1,0 +1,11 @@
+Namespace ZallaLor.ValraVo.EventArguments
+
+''' <summary>
+''' Carries no data; raising the event is the whole message.
+''' </summary>
+Public Class DocumentChangedEventArgs
+    Inherits EventArgs
+
+
+End Class
+End Namespace

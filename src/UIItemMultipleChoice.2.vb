@@ -1,0 +1,5 @@
+Namespace ZallaLor.ValraVo
+Partial Public Class UIItemMultipleChoice
+    Inherits UTextItem
+End Class
+End Namespace

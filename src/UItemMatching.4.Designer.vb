@@ -1,0 +1,6 @@
+Namespace ZallaLor.ValraVo
+    Partial Class UItemMatching
+        Inherits UTextItem
+
+    End Class
+End Namespace
