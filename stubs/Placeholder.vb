@@ -1,0 +1,1 @@
+' Stand-in library for outside code that no registry here serves (see README.md).
