@@ -9,14 +9,14 @@ Public Class FormTitleGroupDialog
 
     Public WithEvents MyPropertyGrid As New TitleGroupPropertyGridCollection
 
-    Private _myTitleGroup As New StudyTools.TitleGroup
+    Private _myTitleGroup As New TitleGroup
     Private _myTitleGroupProperties As New DocumentTitleGroupProperties
 
-    Public Property MyTitleGroup() As StudyTools.TitleGroup
+    Public Property MyTitleGroup() As TitleGroup
         Get
             Return _myTitleGroup
         End Get
-        Set(ByVal value As StudyTools.TitleGroup)
+        Set(ByVal value As TitleGroup)
             _myTitleGroup = value
         End Set
     End Property

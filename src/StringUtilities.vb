@@ -432,7 +432,7 @@ Friend Module StringUtilities
 
 		For Each label As MyLabel In labels
 			' "<p>" also matches. The page number is converted to a string.
-			label.Text = Regex.Replace(label.Text, strTag, pageNumber, RegexOptions.IgnoreCase)
+			label.Text = Regex.Replace(label.Text, strTag, CStr(pageNumber), RegexOptions.IgnoreCase)
 		Next
 	End Sub
 

@@ -1181,6 +1181,58 @@ Public Class UTestDoc
     End Function
 
     ''' <summary>
+    ''' Turns a legacy font value into the "Name|Size|Style" form of FontUtilities.GetFontFromString.
+    ''' Accepts "[Font: Name=Arial, Size=10, ...]" and "Arial, 10pt, style=Bold, Italic"; a value
+    ''' already in the short form is returned as it is. A missing size gives 10.
+    ''' </summary>
+    Private Shared Function GetShortFontValue(ByVal value As String) As String
+        If value.Contains("|") Then Return value
+        Dim text As String = value.Replace("[Font:", String.Empty).Trim(" "c, "]"c)
+        Dim name As RegularExpressions.Match = RegularExpressions.Regex.Match(text, "Name=([^,]+)")
+        Dim size As RegularExpressions.Match = RegularExpressions.Regex.Match(text, "(?:Size=|,\s*)(\d+(?:\.\d+)?)")
+        Dim result As String = If(name.Success, name.Groups(1).Value, text.Split(","c)(0)).Trim() & "|" & If(size.Success, size.Groups(1).Value, "10")
+        Dim styleIndex As Integer = text.IndexOf("style=", StringComparison.OrdinalIgnoreCase)
+        If styleIndex >= 0 Then
+            For Each style As String In New String() {"Bold", "Italic", "Underline"}
+                If text.IndexOf(style, styleIndex, StringComparison.OrdinalIgnoreCase) >= 0 Then result &= "|" & style
+            Next
+        End If
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Strips the "Color [...]" wrapper of a legacy color value: "Color [Red]" gives "Red" and
+    ''' "Color [A=255, R=0, G=128, B=0]" gives "A=255, R=0, G=128, B=0".
+    ''' </summary>
+    Private Shared Function GetShortColorValue(ByVal value As String) As String
+        Return value.Replace("Color [", String.Empty).Trim().TrimEnd("]"c)
+    End Function
+
+    ''' <summary>
+    ''' Reads a short legacy color value: a name such as "Red", "A=255, R=0, G=128, B=0", or the
+    ''' numbers alone ("0, 128, 0" or "255, 0, 128, 0"). An empty or unknown value gives black.
+    ''' </summary>
+    Private Shared Function GetColorFromValue(ByVal value As String) As Color
+        Dim numbers As New List(Of Integer)
+        Dim number As Integer
+        For Each part As String In value.Split(","c)
+            If Integer.TryParse(part.Substring(part.IndexOf("="c) + 1), Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture, number) Then numbers.Add(Math.Max(0, Math.Min(255, number)))
+        Next
+        If numbers.Count = 3 Then Return Color.FromArgb(numbers(0), numbers(1), numbers(2))
+        If numbers.Count = 4 Then Return Color.FromArgb(numbers(0), numbers(1), numbers(2), numbers(3))
+        Dim namedColor As Color = Color.FromName(value.Trim())
+        If namedColor.IsKnownColor Then Return namedColor
+        Return Color.Black
+    End Function
+
+    ''' <summary>
+    ''' Legacy switches are saved as "Yes" or "No"; "True" is accepted as well.
+    ''' </summary>
+    Private Shared Function GetBooleanFromYesNo(ByVal value As String) As Boolean
+        Return value.Trim().Equals("Yes", StringComparison.OrdinalIgnoreCase) OrElse value.Trim().Equals("True", StringComparison.OrdinalIgnoreCase)
+    End Function
+
+    ''' <summary>
     ''' The document supports only one or two columns; any other value, including "3", gives one
     ''' column.
     ''' </summary>
