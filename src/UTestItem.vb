@@ -80,7 +80,7 @@ Namespace ZallaLor.ValraVo
             ' The base GetTextBoxArray returns Nothing, so an item type that does not override it
             ' checks nothing.
             If objTextBoxControls Is Nothing Then Return Windows.Forms.DialogResult.Cancel
-            Dim objResultsTotal As New Keyoti.RapidSpell.SpellCheckResult
+            Dim objResultsTotal As New SpellCheckResult
             For i As Integer = 0 To objTextBoxControls.Length - 1
                 ' Boxes that are blank after trimming, or that PreSpellCheck rejects, are skipped
                 ' and keep their text untouched.
@@ -104,7 +104,7 @@ Namespace ZallaLor.ValraVo
                     If objResultsTotal.Canceled Then Return Windows.Forms.DialogResult.Cancel
                 End If
             Next
-            Return Windows.Forms.DialogResult.Cancel
+            Return Windows.Forms.DialogResult.OK
         End Function
 
         Public Overridable Function GetTextBoxArray() As ZallaLor.AYTRichTextBoxPrintControl.RichTextBoxControl()

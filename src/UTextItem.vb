@@ -551,7 +551,7 @@ Namespace ZallaLor.ValraVo
             If CurrentRichTextBox.Focused Then
                 Dim formSymbols As FSymbols = New FSymbols()
                 Dim dialogResult As DialogResult = formSymbols.ShowDialog(Me)
-                If dialogResult = Windows.Forms.DialogResult.OK Then
+                If dialogResult = System.Windows.Forms.DialogResult.OK Then
                     If Not (formSymbols.Symbols.Trim() = String.Empty) Then
                         ' The symbols reach the box through the clipboard, so whatever the
                         ' clipboard held before is replaced. Whitespace-only input and a cancelled
