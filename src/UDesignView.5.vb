@@ -8,12 +8,6 @@ Partial Public Class UDesignView
 
 #Region "Module level variables"
 
-    Friend TestItems As TestItemCollection
-    Public CurrentUTestItem As UTestItem
-    Public CurrentDataItemIndex As Int32
-    Public DocumentMustRedraw As Boolean
-    Public AnswerSheetMustRedraw As Boolean
-
 #End Region
 
 #Region "Test Item Randomization Helper Methods"
@@ -734,8 +728,6 @@ Partial Public Class UDesignView
 
         RefreshList()
     End Sub
-
-    Public TotalMarks As String
 
     Public Sub SetTotalMarks()
         Dim item As TestItem

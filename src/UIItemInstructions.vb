@@ -21,7 +21,7 @@ Public Class UIItemInstructions : Inherits UTextItem
         Me.ItemName = "Instructions"
 
         ' Registers the text box with the spell checker. Close must remove it again.
-        RapidSpell.AddTextComponent(TextInstructions)
+        RapidSpell1.AddTextComponent(TextInstructions)
 
     End Sub
 
@@ -103,7 +103,7 @@ Public Class UIItemInstructions : Inherits UTextItem
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Sub Close()
-        RapidSpell.RemoveTextComponent(TextInstructions)
+        RapidSpell1.RemoveTextComponent(TextInstructions)
     End Sub
 
     Private Sub CheckBoxKeepTogether_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxKeepTogether.CheckedChanged

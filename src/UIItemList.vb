@@ -10,7 +10,7 @@ Public Class UIItemList
         ' Every box registered here is removed again in Close, so both must use the same array.
         Dim textBoxes As AYTRichTextBoxPrintControl.RichTextBoxControl() = GetTextBoxArray()
         For i As Integer = 0 To textBoxes.Length - 1
-            RapidSpell.AddTextComponent(textBoxes(i))
+            RapidSpell1.AddTextComponent(textBoxes(i))
         Next
 
     End Sub
@@ -352,7 +352,7 @@ Public Class UIItemList
         Dim textBoxes As AYTRichTextBoxPrintControl.RichTextBoxControl() = GetTextBoxArray()
         For i As Integer = 0 To textBoxes.Length - 1
             ' This unregisters the same sixteen boxes that were added in New.
-            RapidSpell.RemoveTextComponent(textBoxes(i))
+            RapidSpell1.RemoveTextComponent(textBoxes(i))
         Next
 
     End Sub

@@ -35,7 +35,7 @@ Partial Public Class UIItemMultipleChoice
         ' construction. A text box left out of that array gets no spell checking, and an empty
         ' array registers nothing.
         For i As Integer = 0 To textBoxes.Length - 1
-            RapidSpell.AddTextComponent(textBoxes(i))
+            RapidSpell1.AddTextComponent(textBoxes(i))
         Next
 
     End Sub

@@ -34,7 +34,7 @@ Partial Public Class UIItemOrder
             ' Only the boxes in this array are spell-checked as the teacher types. A text box
             ' added to the panel later is not checked unless it is also returned by
             ' GetTextBoxArray. An empty array leaves every box unchecked.
-            RapidSpell.AddTextComponent(textBoxes(i))
+            RapidSpell1.AddTextComponent(textBoxes(i))
         Next
     End Sub
 

@@ -5,7 +5,7 @@ Namespace ZallaLor.ValraVo
 ''' Editing panel for one formatted text block. It owns a single rich text box, which spelling, the
 ''' thesaurus and the item's text box array all use.
 ''' </summary>
-Public Class UIItemTextBlock
+Public Class UItemTextBlock
 
 
     Public Sub New()
@@ -18,7 +18,7 @@ Public Class UIItemTextBlock
         ItemName = "Text Block"
 
         ' Enable spell checking on this screen
-        Me.RapidSpell.AddTextComponent(TextBlock)
+        Me.RapidSpell1.AddTextComponent(TextBlock)
 
     End Sub
 
@@ -72,8 +72,8 @@ Public Class UIItemTextBlock
         ' Set the CurrentRichTextBox property on UFB
         Me.CurrentRichTextBox = Me.TextBlock
 
-        ' Set the thesaurus on the text box
-        Me.Thesaurus1.TextBoxBase = Me.TextBlock
+        ' Set the thesaurus on the text box and enable the format commands
+        FocusGained()
 
     End Sub
 
@@ -138,7 +138,7 @@ Public Class UIItemTextBlock
     Public Overrides Sub Close()
 
         ' Remove this text box from the spell checker
-        Me.RapidSpell.RemoveTextComponent(Me.TextBlock)
+        Me.RapidSpell1.RemoveTextComponent(Me.TextBlock)
 
     End Sub
 

@@ -2,13 +2,60 @@ Imports System.ComponentModel
 Imports System.Windows.Forms
 
 Namespace ZallaLor.ValraVo
-Partial Public Class UIItemMultipleChoice
+Partial Public Class UItemMultipleChoice
     Inherits UTextItem
 
 #Region "Event handlers"
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Panel1.Font = FontUtilities.GetSafeFont("Segoe UI", 9, FontStyle.Regular)
+        Panel2.Font = FontUtilities.GetSafeFont("Segoe UI", 9, FontStyle.Regular)
 
+        ' Limit user to 4 choices
+        If Limited Then
+            Dim choiceTextBoxes() As AYTRichTextBoxPrintControl.RichTextBoxControl = GetTextBoxChoicesArray()
+            Dim pictureButtons() As DevComponents.DotNetBar.ButtonX = GetButtonPictureArray()
+            Dim answerButtons() As DevComponents.DotNetBar.ButtonX = GetButtonAnswerArray()
+            Dim activeButtons() As DevComponents.DotNetBar.ButtonX = GetButtonActiveArray()
+            Dim lockButtons() As DevComponents.DotNetBar.ButtonX = GetButtonLockedArray()
+            Dim pictureBoxes() As PictureBox = GetChoicesPictureBoxArray()
+            ' Slots 0 to 3 stay editable; content already in the later slots is kept.
+            For i As Integer = 4 To choiceTextBoxes.Length - 1
+                choiceTextBoxes(i).Enabled = False
+                pictureButtons(i).Enabled = False
+                answerButtons(i).Enabled = False
+                activeButtons(i).Enabled = False
+                lockButtons(i).Enabled = False
+                pictureBoxes(i).Enabled = False
+                ' A disabled PictureBox keeps its colour, so the background shows it as unavailable.
+                pictureBoxes(i).BackColor = SystemColors.Control
+            Next
+        End If
 
+        Dim textBoxes() As AYTRichTextBoxPrintControl.RichTextBoxControl = GetTextBoxArray()
+        For i As Integer = 0 To textBoxes.Length - 1
+            ' Register each TextBox with RapidSpell. A box whose registration fails with one of
+            ' these exceptions is left without spell checking and loading carries on.
+            Try
+                RapidSpell1.AddTextComponent(textBoxes(i))
+            Catch ex As IO.DirectoryNotFoundException
+            Catch ex As IO.IsolatedStorage.IsolatedStorageException
+            Catch ex As UnauthorizedAccessException
+            End Try
+        Next
+
+        Panel1.Visible = True
+
+        ' Show a notification if user is limited to less choices.
+        If Limited AndAlso Not FormWorkspace.AppSettings.NotificationHideMultipleChoiceLimited Then
+            PauseForEvents(100)
+            Try
+                ' Centred on this control in screen coordinates; what it returns is saved so it is
+                ' not shown again.
+                FormWorkspace.AppSettings.NotificationHideMultipleChoiceLimited = ShowNotification("Multiple choice items are limited to 4 choices in the Limited edition (15 choices are available in the Professional edition).", PointToScreen(New Point(0, 0)).X + Me.Width \ 2, PointToScreen(New Point(0, 0)).Y + Me.Height \ 2)
+            Catch ex As ObjectDisposedException
+                ' User has closed the workspace form before it completed loading.
+            End Try
+        End If
     End Sub
 #End Region
 
@@ -18,9 +65,15 @@ Partial Public Class UIItemMultipleChoice
     ''' through the change events. Choices.Count must not exceed 15, the number of choice slots.
     ''' </summary>
     Public Overrides Sub SetValues(ByVal objDataItem As TestItem)
+        ' Prevent flashing screen; PanelVisible or Load shows the panel again.
+        Panel1.Visible = False
+
         ' The cast to ItemMultipleChoice fails at run time if the clone is any other TestItem
         ' type.
         Dim objItem As ItemMultipleChoice = objDataItem.Clone()
+
+        ' Show more choices?
+        ShowMoreItems(objItem.ShowMore)
 
         'fonts and colours
         ApplyTextBoxFontsAndColors(objItem.TextFont, objItem.TextColor)
@@ -42,24 +95,26 @@ Partial Public Class UIItemMultipleChoice
 
         'set choices
         Dim objTextBoxes() As AYTRichTextBoxPrintControl.RichTextBoxControl = GetTextBoxChoicesArray()
-        Dim objCheckBoxKeys() As System.Windows.Forms.CheckBox = GetCheckBoxKeyArray()
+        Dim objAnswerButtons() As DevComponents.DotNetBar.ButtonX = GetButtonAnswerArray()
         Dim objPictures() As System.Windows.Forms.PictureBox = GetChoicesPictureBoxArray()
-        Dim objComboBoxes() As System.Windows.Forms.ComboBox = GetComboBoxActiveArray()
+        Dim objActiveButtons() As DevComponents.DotNetBar.ButtonX = GetButtonActiveArray()
+        Dim objLockButtons() As DevComponents.DotNetBar.ButtonX = GetButtonLockedArray()
 
         'activation
-        For J As Integer = 0 To objComboBoxes.Length - 1
-            ' Every activation combo is set to its first entry so slots past the loaded choices
-            ' show the default. Only the combos are reset; text, key and picture of those slots
+        For J As Integer = 0 To objActiveButtons.Length - 1
+            ' Every activation button is set to active so slots past the loaded choices show the
+            ' default. Only these buttons are reset; text, key, lock and picture of those slots
             ' keep what they already hold.
-            objComboBoxes(J).SelectedIndex = 0
+            objActiveButtons(J).Checked = False
         Next
 
         For I As Integer = 0 To objItem.Choices.Count - 1
             objTextBoxes(I).Rtf = objItem.Choices(I).TextRtf
-            objCheckBoxKeys(I).Checked = objItem.Choices(I).SelectedKey
-            ' Active is used directly as a list index, so it must lie within the combo's item
-            ' range.
-            objComboBoxes(I).SelectedIndex = objItem.Choices(I).Active
+            objAnswerButtons(I).Checked = objItem.Choices(I).SelectedKey
+            ' A pressed activation button means inactive: Update stores CInt(Checked), and only
+            ' choices with Active = 0 are printed.
+            objActiveButtons(I).Checked = (objItem.Choices(I).Active <> 0)
+            objLockButtons(I).Checked = objItem.Choices(I).Locked
 
             If objItem.Choices(I).Image Is Nothing = False Then
                 ' ChoiceImages must hold an entry for every index from 0 to 14. The stored image
@@ -146,47 +201,90 @@ Partial Public Class UIItemMultipleChoice
         Return objTextBoxes
     End Function
 
-    Public Function GetCheckBoxKeyArray() As CheckBox()
-        Dim objCheckBoxKeys(14) As System.Windows.Forms.CheckBox
-        objCheckBoxKeys(0) = CheckBoxKey1
-        objCheckBoxKeys(1) = CheckBoxKey2
-        objCheckBoxKeys(2) = CheckBoxKey3
-        objCheckBoxKeys(3) = CheckBoxKey4
-        objCheckBoxKeys(4) = CheckBoxKey5
-        objCheckBoxKeys(5) = CheckBoxKey6
-        objCheckBoxKeys(6) = CheckBoxKey7
-        objCheckBoxKeys(7) = CheckBoxKey8
-        objCheckBoxKeys(8) = CheckBoxKey9
-        objCheckBoxKeys(9) = CheckBoxKey10
-        objCheckBoxKeys(10) = CheckBoxKey11
-        objCheckBoxKeys(11) = CheckBoxKey12
-        objCheckBoxKeys(12) = CheckBoxKey13
-        objCheckBoxKeys(13) = CheckBoxKey14
-        objCheckBoxKeys(14) = CheckBoxKey15
-        Return objCheckBoxKeys
+    Public Function GetButtonAnswerArray() As DevComponents.DotNetBar.ButtonX()
+        Dim objAnswerButtons(14) As DevComponents.DotNetBar.ButtonX
+        objAnswerButtons(0) = ButtonXAnswer1
+        objAnswerButtons(1) = ButtonXAnswer2
+        objAnswerButtons(2) = ButtonXAnswer3
+        objAnswerButtons(3) = ButtonXAnswer4
+        objAnswerButtons(4) = ButtonXAnswer5
+        objAnswerButtons(5) = ButtonXAnswer6
+        objAnswerButtons(6) = ButtonXAnswer7
+        objAnswerButtons(7) = ButtonXAnswer8
+        objAnswerButtons(8) = ButtonXAnswer9
+        objAnswerButtons(9) = ButtonXAnswer10
+        objAnswerButtons(10) = ButtonXAnswer11
+        objAnswerButtons(11) = ButtonXAnswer12
+        objAnswerButtons(12) = ButtonXAnswer13
+        objAnswerButtons(13) = ButtonXAnswer14
+        objAnswerButtons(14) = ButtonXAnswer15
+        Return objAnswerButtons
     End Function
 
     ''' <summary>
-    ''' ComboBoxEx derives from ComboBox, so the DotNetBar combos can be returned as plain ComboBox.
+    ''' A pressed button marks its choice as inactive (see SetValues).
     ''' </summary>
-    Public Function GetComboBoxActiveArray() As ComboBox()
-        Dim objcomboBoxes(14) As System.Windows.Forms.ComboBox
-        objcomboBoxes(0) = ComboBoxEx1
-        objcomboBoxes(1) = ComboBoxEx2
-        objcomboBoxes(2) = ComboBoxEx3
-        objcomboBoxes(3) = ComboBoxEx4
-        objcomboBoxes(4) = ComboBoxEx5
-        objcomboBoxes(5) = ComboBoxEx6
-        objcomboBoxes(6) = ComboBoxEx7
-        objcomboBoxes(7) = ComboBoxEx8
-        objcomboBoxes(8) = ComboBoxEx9
-        objcomboBoxes(9) = ComboBoxEx10
-        objcomboBoxes(10) = ComboBoxEx11
-        objcomboBoxes(11) = ComboBoxEx12
-        objcomboBoxes(12) = ComboBoxEx13
-        objcomboBoxes(13) = ComboBoxEx14
-        objcomboBoxes(14) = ComboBoxEx15
-        Return objcomboBoxes
+    Public Function GetButtonActiveArray() As DevComponents.DotNetBar.ButtonX()
+        Dim objActiveButtons(14) As DevComponents.DotNetBar.ButtonX
+        objActiveButtons(0) = ButtonXActive1
+        objActiveButtons(1) = ButtonXActive2
+        objActiveButtons(2) = ButtonXActive3
+        objActiveButtons(3) = ButtonXActive4
+        objActiveButtons(4) = ButtonXActive5
+        objActiveButtons(5) = ButtonXActive6
+        objActiveButtons(6) = ButtonXActive7
+        objActiveButtons(7) = ButtonXActive8
+        objActiveButtons(8) = ButtonXActive9
+        objActiveButtons(9) = ButtonXActive10
+        objActiveButtons(10) = ButtonXActive11
+        objActiveButtons(11) = ButtonXActive12
+        objActiveButtons(12) = ButtonXActive13
+        objActiveButtons(13) = ButtonXActive14
+        objActiveButtons(14) = ButtonXActive15
+        Return objActiveButtons
+    End Function
+
+    ''' <summary>
+    ''' A pressed button keeps its choice in place when the choices are shuffled.
+    ''' </summary>
+    Public Function GetButtonLockedArray() As DevComponents.DotNetBar.ButtonX()
+        Dim objLockButtons(14) As DevComponents.DotNetBar.ButtonX
+        objLockButtons(0) = ButtonXLock1
+        objLockButtons(1) = ButtonXLock2
+        objLockButtons(2) = ButtonXLock3
+        objLockButtons(3) = ButtonXLock4
+        objLockButtons(4) = ButtonXLock5
+        objLockButtons(5) = ButtonXLock6
+        objLockButtons(6) = ButtonXLock7
+        objLockButtons(7) = ButtonXLock8
+        objLockButtons(8) = ButtonXLock9
+        objLockButtons(9) = ButtonXLock10
+        objLockButtons(10) = ButtonXLock11
+        objLockButtons(11) = ButtonXLock12
+        objLockButtons(12) = ButtonXLock13
+        objLockButtons(13) = ButtonXLock14
+        objLockButtons(14) = ButtonXLock15
+        Return objLockButtons
+    End Function
+
+    Public Function GetButtonPictureArray() As DevComponents.DotNetBar.ButtonX()
+        Dim objPictureButtons(14) As DevComponents.DotNetBar.ButtonX
+        objPictureButtons(0) = ButtonPictureItem1
+        objPictureButtons(1) = ButtonPictureItem2
+        objPictureButtons(2) = ButtonPictureItem3
+        objPictureButtons(3) = ButtonPictureItem4
+        objPictureButtons(4) = ButtonPictureItem5
+        objPictureButtons(5) = ButtonPictureItem6
+        objPictureButtons(6) = ButtonPictureItem7
+        objPictureButtons(7) = ButtonPictureItem8
+        objPictureButtons(8) = ButtonPictureItem9
+        objPictureButtons(9) = ButtonPictureItem10
+        objPictureButtons(10) = ButtonPictureItem11
+        objPictureButtons(11) = ButtonPictureItem12
+        objPictureButtons(12) = ButtonPictureItem13
+        objPictureButtons(13) = ButtonPictureItem14
+        objPictureButtons(14) = ButtonPictureItem15
+        Return objPictureButtons
     End Function
 
     Public Function GetChoicesPictureBoxArray() As PictureBox()
@@ -210,39 +308,65 @@ Partial Public Class UIItemMultipleChoice
     End Function
 
     ''' <summary>
-    ''' Any key flag change marks the item as changed.
+    ''' Any key flag change marks the item as changed. The buttons check themselves on click.
     ''' </summary>
-    Private Sub CheckBoxKeys_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
-                                            CheckBoxKey2.CheckedChanged, _
-                                            CheckBoxKey3.CheckedChanged, _
-                                            CheckBoxKey4.CheckedChanged, _
-                                            CheckBoxKey5.CheckedChanged, _
-                                            CheckBoxKey6.CheckedChanged, _
-                                            CheckBoxKey7.CheckedChanged, _
-                                            CheckBoxKey8.CheckedChanged, _
-                                            CheckBoxKey9.CheckedChanged, _
-                                            CheckBoxKey10.CheckedChanged, _
-                                            CheckBoxKey11.CheckedChanged, _
-                                            CheckBoxKey12.CheckedChanged, _
-                                            CheckBoxKey13.CheckedChanged, _
-                                            CheckBoxKey14.CheckedChanged, _
-                                            CheckBoxKey15.CheckedChanged
+    Private Sub ButtonXAnswers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+                                        ButtonXAnswer1.Click, _
+                                        ButtonXAnswer2.Click, _
+                                        ButtonXAnswer3.Click, _
+                                        ButtonXAnswer4.Click, _
+                                        ButtonXAnswer5.Click, _
+                                        ButtonXAnswer6.Click, _
+                                        ButtonXAnswer7.Click, _
+                                        ButtonXAnswer8.Click, _
+                                        ButtonXAnswer9.Click, _
+                                        ButtonXAnswer10.Click, _
+                                        ButtonXAnswer11.Click, _
+                                        ButtonXAnswer12.Click, _
+                                        ButtonXAnswer13.Click, _
+                                        ButtonXAnswer14.Click, _
+                                        ButtonXAnswer15.Click
         EventItemChanged()
     End Sub
 
-    Private Sub ComboBoxEx1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
-                                                        ComboBoxEx1.SelectedIndexChanged, _
-                                                        ComboBoxEx2.SelectedIndexChanged, _
-                                                        ComboBoxEx3.SelectedIndexChanged, _
-                                                        ComboBoxEx4.SelectedIndexChanged, _
-                                                        ComboBoxEx5.SelectedIndexChanged
+    Private Sub ButtonXActiveLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+                                                        ButtonXActive1.Click, _
+                                                        ButtonXActive2.Click, _
+                                                        ButtonXActive3.Click, _
+                                                        ButtonXActive4.Click, _
+                                                        ButtonXActive5.Click, _
+                                                        ButtonXActive6.Click, _
+                                                        ButtonXActive7.Click, _
+                                                        ButtonXActive8.Click, _
+                                                        ButtonXActive9.Click, _
+                                                        ButtonXActive10.Click, _
+                                                        ButtonXActive11.Click, _
+                                                        ButtonXActive12.Click, _
+                                                        ButtonXActive13.Click, _
+                                                        ButtonXActive14.Click, _
+                                                        ButtonXActive15.Click, _
+                                                        ButtonXLock1.Click, _
+                                                        ButtonXLock2.Click, _
+                                                        ButtonXLock3.Click, _
+                                                        ButtonXLock4.Click, _
+                                                        ButtonXLock5.Click, _
+                                                        ButtonXLock6.Click, _
+                                                        ButtonXLock7.Click, _
+                                                        ButtonXLock8.Click, _
+                                                        ButtonXLock9.Click, _
+                                                        ButtonXLock10.Click, _
+                                                        ButtonXLock11.Click, _
+                                                        ButtonXLock12.Click, _
+                                                        ButtonXLock13.Click, _
+                                                        ButtonXLock14.Click, _
+                                                        ButtonXLock15.Click
         EventItemChanged()
     End Sub
 
 
     ''' <summary>
-    ''' The spell-check thesaurus is moved to whichever question or choice box has focus. Its
-    ''' suggestions then apply to the box being typed in.
+    ''' FocusGained moves the thesaurus to whichever question or choice box has focus, so its
+    ''' suggestions apply to the box being typed in, and enables the format commands.
     ''' </summary>
     Private Sub Text_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
         TextQuestion.GotFocus, _
@@ -266,7 +390,7 @@ Partial Public Class UIItemMultipleChoice
         CurrentRichTextBox = sender
 
         'spelcheck continuity
-        Thesaurus1.TextBoxBase = CurrentRichTextBox
+        FocusGained()
 
     End Sub
 
@@ -392,9 +516,10 @@ Partial Public Class UIItemMultipleChoice
 
     ''' <summary>
     ''' On invalid marks, the user is told and focus returns to the box with its first three
-    ''' characters selected.
+    ''' characters selected. Not wired: TextBoxValue_LostFocus and TextBoxValue_KeyPress handle
+    ''' TextMarks, as in the sibling editors, so the two pairs do not both run.
     ''' </summary>
-    Private Sub TextValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextMarks.LostFocus
+    Private Sub TextValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         If TextMarks.Text.Trim = String.Empty Then
             TextMarks.Text = "0"
         End If
@@ -411,7 +536,7 @@ Partial Public Class UIItemMultipleChoice
         End If
     End Sub
 
-    Private Sub TextValue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextMarks.KeyPress
+    Private Sub TextValue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Dim decimalAllowed As Boolean = True
         If decimalAllowed = Char.IsNumber(e.KeyChar) Then
             e.Handled = False
@@ -437,65 +562,56 @@ Partial Public Class UIItemMultipleChoice
     End Sub
 
     ''' <summary>
-    ''' Shuffles the choices. A choice is kept if it has non-blank text or an image. Its text, RTF,
-    ''' key, activation, thumbnail and image move together as one RandomMultipleChoiceItem. A
-    ''' ListBox serves only as the item container for Utilities.RandomizeObjects.
+    ''' Shuffles the choices that have non-blank text or an image and are not locked. Each one's
+    ''' text, RTF, key, activation, thumbnail and image move together as one
+    ''' RandomMultipleChoiceItem, and the shuffled set goes back into the slots it came from, so
+    ''' locked and blank choices keep their place, as in ItemMultipleChoice.Randomize. A ListBox
+    ''' serves only as the item container for Utilities.RandomizeObjects.
     ''' </summary>
     Private Sub Randomize()
         Dim objRandomItems As New ListBox
+        Dim positions As New List(Of Integer)
 
         Dim objChoicesTextBoxes() As AYTRichTextBoxPrintControl.RichTextBoxControl = GetTextBoxChoicesArray()
-        Dim objChoicesCheckBoxKey() As CheckBox = GetCheckBoxKeyArray()
-        Dim objComboBoxesActive() As ComboBox = GetComboBoxActiveArray()
+        Dim objAnswerButtons() As DevComponents.DotNetBar.ButtonX = GetButtonAnswerArray()
+        Dim objActiveButtons() As DevComponents.DotNetBar.ButtonX = GetButtonActiveArray()
+        Dim objLockButtons() As DevComponents.DotNetBar.ButtonX = GetButtonLockedArray()
         Dim objPictureBoxes() As PictureBox = GetChoicesPictureBoxArray()
 
 
         'create objects for items that have a value
         Dim objRandomItem As RandomMultipleChoiceItem
         For I As Integer = 0 To objChoicesTextBoxes.Length - 1
-            ' A choice with only whitespace text and no image is dropped. Its slot ends up empty
-            ' after the shuffle.
-            If objChoicesTextBoxes(I).Text.Trim <> String.Empty OrElse _
-                ChoiceImages.Item(I).Image Is Nothing = False Then
+            If (objChoicesTextBoxes(I).Text.Trim <> String.Empty OrElse _
+                ChoiceImages.Item(I).Image Is Nothing = False) AndAlso Not objLockButtons(I).Checked Then
                 objRandomItem = New RandomMultipleChoiceItem
                 objRandomItem.Text = objChoicesTextBoxes(I).Text
                 objRandomItem.RichText = objChoicesTextBoxes(I).Rtf
-                objRandomItem.Key = objChoicesCheckBoxKey(I).Checked
-                objRandomItem.Active = objComboBoxesActive(I).SelectedIndex
+                objRandomItem.Answer = objAnswerButtons(I).Checked
+                objRandomItem.Active = objActiveButtons(I).Checked
                 ' The existing thumbnail is carried over rather than rebuilt from the image.
                 objRandomItem.Thumbnail = objPictureBoxes(I).Image
                 objRandomItem.Image = Me.ChoiceImages.Item(I).Image
                 objRandomItems.Items.Add(objRandomItem)
+                positions.Add(I)
             End If
 
-        Next
-
-        'clear all items
-        For I As Integer = 0 To objChoicesTextBoxes.Length - 1
-            ' All 15 slots are cleared first. Refilling then uses only the first N slots, so kept
-            ' choices close up at the top and blanks fall to the end. For example, choices in
-            ' slots 1, 3 and 7 land in slots 1 to 3 in random order.
-            objChoicesTextBoxes(I).Text = String.Empty
-            objChoicesTextBoxes(I).Rtf = String.Empty
-            objChoicesCheckBoxKey(I).Checked = False
-            objComboBoxesActive(I).SelectedIndex = 0
-            objPictureBoxes(I).Image = Nothing
-            Me.ChoiceImages.Item(I).Image = Nothing
         Next
 
         'randomize the items
         objRandomItems = Utilities.RandomizeObjects(objRandomItems)
 
-        'recreate the objects in the new order
+        'put the objects back in the new order, into the slots they came from
         For I As Integer = 0 To objRandomItems.Items.Count - 1
             objRandomItem = CType(objRandomItems.Items.Item(I), RandomMultipleChoiceItem)
-            objChoicesTextBoxes(I).Text = objRandomItem.Text
+            Dim slot As Integer = positions(I)
+            objChoicesTextBoxes(slot).Text = objRandomItem.Text
             ' Rtf is assigned after Text and replaces it, so formatting survives the move.
-            objChoicesTextBoxes(I).Rtf = objRandomItem.RichText
-            objChoicesCheckBoxKey(I).Checked = objRandomItem.Key
-            objComboBoxesActive(I).SelectedIndex = objRandomItem.Active
-            Me.ChoiceImages.Item(I).Image = objRandomItem.Image
-            objPictureBoxes(I).Image = objRandomItem.Thumbnail
+            objChoicesTextBoxes(slot).Rtf = objRandomItem.RichText
+            objAnswerButtons(slot).Checked = objRandomItem.Answer
+            objActiveButtons(slot).Checked = objRandomItem.Active
+            Me.ChoiceImages.Item(slot).Image = objRandomItem.Image
+            objPictureBoxes(slot).Image = objRandomItem.Thumbnail
         Next
 
         objRandomItems = Nothing
@@ -599,6 +715,42 @@ Partial Public Class UIItemMultipleChoice
         End If
     End Sub
 
+    Public Overrides Sub PanelVisible()
+        MyBase.PanelVisible()
+        Panel1.Visible = True
+    End Sub
+
+    Private Sub LabelTipHiddenText_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LabelTipHiddenText.Click
+        MySuperTooltip1.ShowTooltip(LabelTipHiddenText)
+    End Sub
+
+#Region "Show More"
+
+    Private Sub ButtonShowMore_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonShowMore.Click
+        ' The button caption is the only record of the current state, so it must match the strings
+        ' set in ShowMoreItems.
+        If ButtonShowMore.Text = "Show More" Then
+            ShowMoreItems(True)
+        Else
+            ShowMoreItems(False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Panel2 holds choices 9 to 15; hiding it only hides those choices and keeps their content.
+    ''' </summary>
+    Private Sub ShowMoreItems(ByVal more As Boolean)
+        Panel2.Visible = more
+        ShowMore = more
+        If more Then
+            ButtonShowMore.Text = "Show Less"
+        Else
+            ButtonShowMore.Text = "Show More"
+        End If
+    End Sub
+
+#End Region
+
     ''' <summary>
     ''' Each of the 16 text boxes is removed from RapidSpell so the spell checker no longer holds
     ''' references to them.
@@ -607,7 +759,7 @@ Partial Public Class UIItemMultipleChoice
         'close all of the AYTTextbox item dictionary references (can garbage collect the ayttextboxes now)
         Dim objTextBoxes() = GetTextBoxArray()
         For I As Integer = 0 To objTextBoxes.Length - 1
-            RapidSpell.RemoveTextComponent(objTextBoxes(I))
+            RapidSpell1.RemoveTextComponent(objTextBoxes(I))
         Next
     End Sub
 End Class

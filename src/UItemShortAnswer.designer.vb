@@ -1,6 +1,6 @@
 Namespace ZallaLor.ValraVo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class UIItemShortAnswer
+Partial Class UItemShortAnswer
     Inherits ZallaLor.ValraVo.UTextItem
 
     'UserControl overrides dispose to clean up the component list.
@@ -9,6 +9,9 @@ Partial Class UIItemShortAnswer
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
+            End If
+            If disposing AndAlso _answerImage IsNot Nothing Then
+                _answerImage.Dispose()
             End If
         Finally
             MyBase.Dispose(disposing)
@@ -39,13 +42,17 @@ Partial Class UIItemShortAnswer
     Friend WithEvents MySuperTooltip1 As ZallaLor.ValraVo.MySuperTooltip
     Friend WithEvents ButtonXAutoTags As DevComponents.DotNetBar.ButtonX
     Friend WithEvents TextQuestion As ZallaLor.AYTRichTextBoxPrintControl.RichTextBoxControl
+    Friend WithEvents PictureBoxAnswer As System.Windows.Forms.PictureBox
+    Friend WithEvents ButtonPictureAnswer As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxAlignmentAnswer As System.Windows.Forms.ComboBox
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(UIItemShortAnswer))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(UItemShortAnswer))
         Me.PictureBoxQuestion = New System.Windows.Forms.PictureBox
         Me.TextMarks = New ZallaLor.AYTRichTextBoxPrintControl.RichTextBoxControl
         Me.TextQuestion = New ZallaLor.AYTRichTextBoxPrintControl.RichTextBoxControl
@@ -67,7 +74,12 @@ Partial Class UIItemShortAnswer
         Me.Label1 = New System.Windows.Forms.Label
         Me.CheckBoxKeepTogether = New System.Windows.Forms.CheckBox
         Me.MySuperTooltip1 = New ZallaLor.ValraVo.MySuperTooltip
+        Me.PictureBoxAnswer = New System.Windows.Forms.PictureBox
+        Me.ButtonPictureAnswer = New DevComponents.DotNetBar.ButtonX
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.ComboBoxAlignmentAnswer = New System.Windows.Forms.ComboBox
         CType(Me.PictureBoxQuestion, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBoxAnswer, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         CType(Me.NumericUpDownExtraLines, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -138,7 +150,7 @@ Partial Class UIItemShortAnswer
         Me.TextAnswer.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
         Me.TextAnswer.ShowCutCopyPasteContextMenu = False
         Me.TextAnswer.ShowCutCopyPasteContextMenuStrip = False
-        Me.TextAnswer.Size = New System.Drawing.Size(436, 122)
+        Me.TextAnswer.Size = New System.Drawing.Size(342, 122)
         Me.TextAnswer.TabIndex = 14
         Me.TextAnswer.Text = ""
         Me.TextAnswer.UnderlineYOffset = 0
@@ -206,6 +218,10 @@ Partial Class UIItemShortAnswer
         Me.Panel1.Controls.Add(Me.Label4)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.TextAnswer)
+        Me.Panel1.Controls.Add(Me.PictureBoxAnswer)
+        Me.Panel1.Controls.Add(Me.ButtonPictureAnswer)
+        Me.Panel1.Controls.Add(Me.Label7)
+        Me.Panel1.Controls.Add(Me.ComboBoxAlignmentAnswer)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
@@ -346,6 +362,53 @@ Partial Class UIItemShortAnswer
         Me.CheckBoxKeepTogether.Text = "Keep together"
         Me.CheckBoxKeepTogether.UseVisualStyleBackColor = True
         '
+        'PictureBoxAnswer
+        '
+        Me.PictureBoxAnswer.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PictureBoxAnswer.BackColor = System.Drawing.Color.White
+        Me.PictureBoxAnswer.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.PictureBoxAnswer.Location = New System.Drawing.Point(358, 215)
+        Me.PictureBoxAnswer.Name = "PictureBoxAnswer"
+        Me.PictureBoxAnswer.Size = New System.Drawing.Size(60, 60)
+        Me.PictureBoxAnswer.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBoxAnswer.TabIndex = 69
+        Me.PictureBoxAnswer.TabStop = False
+        '
+        'ButtonPictureAnswer
+        '
+        Me.ButtonPictureAnswer.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ButtonPictureAnswer.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ButtonPictureAnswer.ColorTable = DevComponents.DotNetBar.eButtonColor.Magenta
+        Me.ButtonPictureAnswer.Image = My.Resources.Resources.Image16
+        Me.ButtonPictureAnswer.ImagePosition = DevComponents.DotNetBar.eImagePosition.Right
+        Me.ButtonPictureAnswer.Location = New System.Drawing.Point(424, 251)
+        Me.ButtonPictureAnswer.Name = "ButtonPictureAnswer"
+        Me.ButtonPictureAnswer.Shape = New DevComponents.DotNetBar.RoundRectangleShapeDescriptor(2)
+        Me.ButtonPictureAnswer.Size = New System.Drawing.Size(24, 24)
+        Me.ButtonPictureAnswer.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.ButtonPictureAnswer.TabIndex = 70
+        '
+        'Label7
+        '
+        Me.Label7.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(355, 282)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(68, 13)
+        Me.Label7.TabIndex = 71
+        Me.Label7.Text = "Picture align:"
+        '
+        'ComboBoxAlignmentAnswer
+        '
+        Me.ComboBoxAlignmentAnswer.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ComboBoxAlignmentAnswer.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxAlignmentAnswer.FormattingEnabled = True
+        Me.ComboBoxAlignmentAnswer.Items.AddRange(New Object() {"Top Left", "Top Center", "Top Right", "Left of Text", "Right of Text", "Bottom Left", "Bottom Center", "Bottom Right"})
+        Me.ComboBoxAlignmentAnswer.Location = New System.Drawing.Point(358, 298)
+        Me.ComboBoxAlignmentAnswer.Name = "ComboBoxAlignmentAnswer"
+        Me.ComboBoxAlignmentAnswer.Size = New System.Drawing.Size(88, 21)
+        Me.ComboBoxAlignmentAnswer.TabIndex = 72
+        '
         'MySuperTooltip1
         '
         Me.MySuperTooltip1.CheckTooltipPosition = False
@@ -353,15 +416,16 @@ Partial Class UIItemShortAnswer
         Me.MySuperTooltip1.LicenseKey = "F962CEC7-CD8F-4911-A9E9-CAB39962FC1F"
         Me.MySuperTooltip1.PositionBelowControl = False
         '
-        'UIItemShortAnswer
+        'UItemShortAnswer
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.Controls.Add(Me.Panel1)
-        Me.Name = "UIItemShortAnswer"
+        Me.Name = "UItemShortAnswer"
         Me.Size = New System.Drawing.Size(460, 365)
         CType(Me.PictureBoxQuestion, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBoxAnswer, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         CType(Me.NumericUpDownExtraLines, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1,8 +1,22 @@
 Imports Keyoti.RapidSpell
 
 Namespace ZallaLor.ValraVo
-Public Class UIItemShortAnswer
+Public Class UItemShortAnswer
     Inherits UTextItem
+
+    ''' <summary>
+    ''' Full-size answer picture; PictureBoxAnswer shows only a thumbnail of it. Update copies a
+    ''' clone of it to the item.
+    ''' </summary>
+    Private _answerImage As Image
+    Public Property AnswerImage() As Image
+        Get
+            Return _answerImage
+        End Get
+        Set(ByVal value As Image)
+            _answerImage = value
+        End Set
+    End Property
 
 #Region "Subs"
     Public Sub New()
@@ -14,8 +28,8 @@ Public Class UIItemShortAnswer
         ItemName = "Short Answer"
 
         'rapidspell***************************************************************************
-        RapidSpell.AddTextComponent(TextQuestion)
-        RapidSpell.AddTextComponent(TextAnswer)
+        RapidSpell1.AddTextComponent(TextQuestion)
+        RapidSpell1.AddTextComponent(TextAnswer)
 
     End Sub
 
@@ -50,6 +64,12 @@ Public Class UIItemShortAnswer
             Me.PictureBoxQuestion.Image = ImageUtilities.GetProportionalThumbnailImage(Me.QuestionImage, Me.PictureBoxQuestion.Width, Me.PictureBoxQuestion.Height)
         End If
 
+        'answer picture
+        If objData.AnswerPictureImage IsNot Nothing Then
+            Me.AnswerImage = CType(objData.AnswerPictureImage.Clone, Image)
+            Me.PictureBoxAnswer.Image = ImageUtilities.GetProportionalThumbnailImage(Me.AnswerImage, Me.PictureBoxAnswer.Width, Me.PictureBoxAnswer.Height)
+        End If
+
         'set item number on questions textbox
         Me.QuestionNumber = objData.QuestionNumber
 
@@ -64,6 +84,7 @@ Public Class UIItemShortAnswer
         ' Only a string that matches one of the eight list items can be selected, since the combo
         ' is a DropDownList.
         Me.ComboBoxAlignment.Text = objData.PictureAlignment
+        Me.ComboBoxAlignmentAnswer.Text = objData.AnswerPictureAlignment
         ' Value must lie between 0 and 10 or NumericUpDown throws.
         Me.NumericUpDownExtraLines.Value = objData.ExtraLines
     End Sub
@@ -83,8 +104,9 @@ Public Class UIItemShortAnswer
         'put thesaurus on this
         Me.CurrentRichTextBox = CType(sender, AYTRichTextBoxPrintControl.RichTextBoxControl)
         Me.CurrentRichTextBox.Focus()
-        ' The thesaurus follows whichever of the two boxes last got focus.
-        Thesaurus1.TextBoxBase = Me.CurrentRichTextBox
+        ' The thesaurus follows whichever of the two boxes last got focus, and the format commands
+        ' are enabled.
+        FocusGained()
     End Sub
 
     Public Overrides Sub SetFocus()
@@ -149,7 +171,7 @@ Public Class UIItemShortAnswer
         End Select
     End Sub
 
-    Private Sub ComboBoxAlignment_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxAlignment.SelectedIndexChanged
+    Private Sub ComboBoxAlignment_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxAlignment.SelectedIndexChanged, ComboBoxAlignmentAnswer.SelectedIndexChanged
         Me.EventItemChanged()
     End Sub
 
@@ -173,6 +195,27 @@ Public Class UIItemShortAnswer
         End If
 
         Me.EventItemChanged()
+    End Sub
+
+    Private Sub ButtonPictureAnswer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPictureAnswer.Click
+        ChangeAnswerPicture()
+    End Sub
+
+    Private Sub PictureBoxAnswer_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxAnswer.DoubleClick
+        ChangeAnswerPicture()
+    End Sub
+
+    Private Sub ChangeAnswerPicture()
+        ' Same as the question picture; Nothing means the picture was removed.
+        Me.AnswerImage = UTestItem.EditPicture(Me.AnswerImage)
+
+        If Me.AnswerImage IsNot Nothing Then
+            Me.PictureBoxAnswer.Image = ImageUtilities.GetProportionalThumbnailImage(Me.AnswerImage, Me.PictureBoxAnswer.Width, Me.PictureBoxAnswer.Height)
+        Else
+            Me.PictureBoxAnswer.Image = Nothing
+        End If
+
+        Me.EventAnswerPictureChanged()
     End Sub
 
     Private Sub CheckBoxKeepTogether_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxKeepTogether.CheckedChanged
@@ -229,8 +272,8 @@ Public Class UIItemShortAnswer
     ''' </summary>
     Public Overrides Sub Close()
         'rapidspell
-        RapidSpell.RemoveTextComponent(TextQuestion)
-        RapidSpell.RemoveTextComponent(TextAnswer)
+        RapidSpell1.RemoveTextComponent(TextQuestion)
+        RapidSpell1.RemoveTextComponent(TextAnswer)
     End Sub
 
 #End Region

@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Imports ZallaLor.AYTRichTextBoxPrintControl
 
 Namespace ZallaLor.ValraVo
-Partial Public Class UIItemOrder
+Partial Public Class UItemOrder
     Inherits UTextItem
 
     '----------------------------------------------------------------------------
@@ -15,13 +15,35 @@ Partial Public Class UIItemOrder
     Private Sub Me_Load(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MyBase.Load
 
+        Panel1.Font = FontUtilities.GetSafeFont("Segoe UI", 9, FontStyle.Regular)
+        Panel2.Font = FontUtilities.GetSafeFont("Segoe UI", 9, FontStyle.Regular)
+
+        Dim TextBoxes As RichTextBoxControl() = GetTextBoxArray()
+        For i As Integer = 0 To TextBoxes.Length - 1
+            ' Register each TextBox with RapidSpell. A box whose registration fails with one of
+            ' these exceptions is left without spell checking and loading carries on.
+            Try
+                RapidSpell1.AddTextComponent(TextBoxes(i))
+            Catch ex As IO.DirectoryNotFoundException
+            Catch ex As IO.IsolatedStorage.IsolatedStorageException
+            Catch ex As UnauthorizedAccessException
+            End Try
+        Next
+
+        Panel1.Visible = True
+
     End Sub
 
     '----------------------------------------------------------------------
 
     Public Overrides Sub SetValues(ByVal objDataItem As TestItem)
+        ' Prevent flashing screen; PanelVisible or Load shows the panel again.
+        Panel1.Visible = False
 
         Dim objTypedItem As ItemOrder = DirectCast(objDataItem, ItemOrder)
+
+        ' Show more items?
+        ShowMoreItems(objTypedItem.ShowMore)
 
         'Set values from objTypedItem
         ApplyTextBoxFontsAndColors(objTypedItem.TextFont, objTypedItem.TextColor)
@@ -34,7 +56,7 @@ Partial Public Class UIItemOrder
         Dim TextBoxesOrder As RichTextBoxControl() = GetTextBoxOrderArray()
         Dim PictureBoxes As PictureBox() = GetPictureBoxItemsArray()
 
-        ' The loop runs to ListItems.Count, so the count must not exceed fifteen. OrderItems and
+        ' The loop runs to ListItems.Count, so the count must not exceed twenty. OrderItems and
         ' ItemImages must have at least as many entries, or the indexing throws.
         For i As Integer = 0 To objTypedItem.ListItems.Count - 1
             TextBoxes(i).Rtf = objTypedItem.ListItems(i).TextRtf
@@ -84,7 +106,7 @@ Partial Public Class UIItemOrder
 
     'Returns array of all the text boxes (used for spell checks, etc.)
     Public Overrides Function GetTextBoxArray() As RichTextBoxControl()
-        ' The question box comes first, then items 1 to 15. The order, marks, category and level
+        ' The question box comes first, then items 1 to 20. The order, marks, category and level
         ' boxes are left out, so they are not spell-checked and are not removed from RapidSpell in
         ' Close.
         Dim TextBoxes As New List(Of RichTextBoxControl)
@@ -104,6 +126,11 @@ Partial Public Class UIItemOrder
         TextBoxes.Add(TextItem13)
         TextBoxes.Add(TextItem14)
         TextBoxes.Add(TextItem15)
+        TextBoxes.Add(TextItem16)
+        TextBoxes.Add(TextItem17)
+        TextBoxes.Add(TextItem18)
+        TextBoxes.Add(TextItem19)
+        TextBoxes.Add(TextItem20)
         Return TextBoxes.ToArray()
     End Function
 
@@ -128,6 +155,11 @@ Partial Public Class UIItemOrder
         TextBoxes.Add(TextItem13)
         TextBoxes.Add(TextItem14)
         TextBoxes.Add(TextItem15)
+        TextBoxes.Add(TextItem16)
+        TextBoxes.Add(TextItem17)
+        TextBoxes.Add(TextItem18)
+        TextBoxes.Add(TextItem19)
+        TextBoxes.Add(TextItem20)
         Return TextBoxes.ToArray
     End Function
 
@@ -148,6 +180,11 @@ Partial Public Class UIItemOrder
         textBoxes.Add(TextOrder13)
         textBoxes.Add(TextOrder14)
         textBoxes.Add(TextOrder15)
+        textBoxes.Add(TextOrder16)
+        textBoxes.Add(TextOrder17)
+        textBoxes.Add(TextOrder18)
+        textBoxes.Add(TextOrder19)
+        textBoxes.Add(TextOrder20)
         Return textBoxes.ToArray
     End Function
 
@@ -168,18 +205,24 @@ Partial Public Class UIItemOrder
         pictureBoxes.Add(PictureBoxItem13)
         pictureBoxes.Add(PictureBoxItem14)
         pictureBoxes.Add(PictureBoxItem15)
+        pictureBoxes.Add(PictureBoxItem16)
+        pictureBoxes.Add(PictureBoxItem17)
+        pictureBoxes.Add(PictureBoxItem18)
+        pictureBoxes.Add(PictureBoxItem19)
+        pictureBoxes.Add(PictureBoxItem20)
         Return pictureBoxes.ToArray
     End Function
 
     Private Sub Text_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
             Handles TextQuestion.GotFocus, TextItem1.GotFocus, TextItem2.GotFocus, TextItem3.GotFocus, TextItem4.GotFocus, TextItem5.GotFocus, _
             TextItem6.GotFocus, TextItem7.GotFocus, TextItem8.GotFocus, TextItem9.GotFocus, TextItem10.GotFocus, TextItem11.GotFocus, TextItem12.GotFocus, _
-            TextItem13.GotFocus, TextItem14.GotFocus, TextItem15.GotFocus
+            TextItem13.GotFocus, TextItem14.GotFocus, TextItem15.GotFocus, TextItem16.GotFocus, TextItem17.GotFocus, TextItem18.GotFocus, _
+            TextItem19.GotFocus, TextItem20.GotFocus
 
         ' Only the question and item boxes are wired here. Focusing any other box leaves the
         ' thesaurus on the last question or item box.
         CurrentRichTextBox = DirectCast(sender, RichTextBoxControl)
-        Thesaurus1.TextBoxBase = CType(CurrentRichTextBox, TextBoxBase)
+        FocusGained()
 
     End Sub
 
@@ -282,7 +325,7 @@ Partial Public Class UIItemOrder
         'clear all
 
         For i As Integer = 0 To TextBoxes.Length - 1
-            ' Text, thumbnails and full images are cleared for all fifteen rows before refilling.
+            ' Text, thumbnails and full images are cleared for all twenty rows before refilling.
             ' The order boxes are not cleared here.
             TextBoxes(i).Rtf = String.Empty
             PictureBoxes(i).Image = Nothing
@@ -352,11 +395,12 @@ Partial Public Class UIItemOrder
     Private Sub ButtonPictureChoice_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles ButtonPictureItem2.Click, ButtonPictureItem3.Click, ButtonPictureItem4.Click, ButtonPictureItem5.Click, ButtonPictureItem6.Click, _
         ButtonPictureItem7.Click, ButtonPictureItem8.Click, ButtonPictureItem9.Click, ButtonPictureItem10.Click, ButtonPictureItem1.Click, ButtonPictureItem11.Click, _
-        ButtonPictureItem12.Click, ButtonPictureItem13.Click, ButtonPictureItem14.Click, ButtonPictureItem15.Click
+        ButtonPictureItem12.Click, ButtonPictureItem13.Click, ButtonPictureItem14.Click, ButtonPictureItem15.Click, ButtonPictureItem16.Click, _
+        ButtonPictureItem17.Click, ButtonPictureItem18.Click, ButtonPictureItem19.Click, ButtonPictureItem20.Click
 
         Dim ButtonX As ButtonX = DirectCast(sender, ButtonX)
         ' Tag is used directly as a zero-based index into ItemImages and the picture box array.
-        ' Each button's Tag must therefore be 0 to 14 and match its row.
+        ' Each button's Tag must therefore be 0 to 19 and match its row.
         ChangeItemPicture(CInt(ButtonX.Tag))
 
     End Sub
@@ -364,7 +408,8 @@ Partial Public Class UIItemOrder
     Private Sub PictureBoxItem_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
             PictureBoxItem2.DoubleClick, PictureBoxItem3.DoubleClick, PictureBoxItem4.DoubleClick, PictureBoxItem5.DoubleClick, PictureBoxItem6.DoubleClick, _
             PictureBoxItem7.DoubleClick, PictureBoxItem8.DoubleClick, PictureBoxItem9.DoubleClick, PictureBoxItem10.DoubleClick, PictureBoxItem1.DoubleClick, PictureBoxItem11.DoubleClick, PictureBoxItem12.DoubleClick, _
-            PictureBoxItem13.DoubleClick, PictureBoxItem14.DoubleClick, PictureBoxItem15.DoubleClick
+            PictureBoxItem13.DoubleClick, PictureBoxItem14.DoubleClick, PictureBoxItem15.DoubleClick, PictureBoxItem16.DoubleClick, PictureBoxItem17.DoubleClick, _
+            PictureBoxItem18.DoubleClick, PictureBoxItem19.DoubleClick, PictureBoxItem20.DoubleClick
 
         Dim PictureBox As PictureBox = DirectCast(sender, PictureBox)
         ' As with the buttons, the picture box Tag must be the zero-based row index.
@@ -436,11 +481,45 @@ Partial Public Class UIItemOrder
         'Remove text components (if any) from spell checker
         'This prevents spell check errors after item has been deleted
         For i As Integer = 0 To TextBoxes.Length - 1
-            RapidSpell.RemoveTextComponent(TextBoxes(i))
+            RapidSpell1.RemoveTextComponent(TextBoxes(i))
         Next
 
     End Sub
 
+    Public Overrides Sub PanelVisible()
+        MyBase.PanelVisible()
+        Panel1.Visible = True
+    End Sub
+
+    Private Sub LabelTipHiddenText_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LabelTipHiddenText.Click
+        MySuperTooltip1.ShowTooltip(LabelTipHiddenText)
+    End Sub
+
+    '----------------------------------------------------------------------
+    'Show more
+
+    Private Sub ButtonShowMore_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonShowMore.Click
+        ' The button caption is the only record of the current state, so it must match the strings
+        ' set in ShowMoreItems.
+        If ButtonShowMore.Text = "Show More" Then
+            ShowMoreItems(True)
+        Else
+            ShowMoreItems(False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Panel2 holds rows 13 to 20; hiding it only hides those rows and keeps their content.
+    ''' </summary>
+    Private Sub ShowMoreItems(ByVal more As Boolean)
+        Panel2.Visible = more
+        ShowMore = more
+        If more Then
+            ButtonShowMore.Text = "Show Less"
+        Else
+            ButtonShowMore.Text = "Show More"
+        End If
+    End Sub
 
 End Class
 End Namespace

@@ -1,5 +1,5 @@
 Namespace ZallaLor.ValraVo
-Partial Class UIItemTextBlock
+Partial Class UItemTextBlock
     Inherits ZallaLor.ValraVo.UTextItem
 
     'Component overrides dispose to clean up the component list.
@@ -79,12 +79,12 @@ Partial Class UIItemTextBlock
         Me.Label2.TabIndex = 0
         Me.Label2.Text = "Text:"
         '
-        'UIItemTextBlock
+        'UItemTextBlock
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.Panel1)
-        Me.Name = "UIItemTextBlock"
+        Me.Name = "UItemTextBlock"
         Me.Size = New System.Drawing.Size(460, 450)
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()

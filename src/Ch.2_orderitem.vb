@@ -1,8 +1,0 @@
-Imports ZallaLor.AYTRichTextBoxPrintControl
-Imports DevComponents.DotNetBar
-Namespace ZallaLor.ValraVo
-Partial Public Class UItemOrder
-    Inherits UTextItem
-
-End Class
-End Namespace

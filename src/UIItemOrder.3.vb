@@ -1,5 +1,0 @@
-Namespace ZallaLor.ValraVo
-Partial Public Class UIItemOrder
-    Inherits UTextItem
-End Class
-End Namespace

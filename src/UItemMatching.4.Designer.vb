@@ -1,6 +1,0 @@
-Namespace ZallaLor.ValraVo
-    Partial Class UItemMatching
-        Inherits UTextItem
-
-    End Class
-End Namespace
