@@ -26,7 +26,7 @@ Public Class AnswerSheetMatching
         Dim number As String = String.Empty
         Dim answer As String = String.Empty
         Dim elementNumber As Int32 'needed as empty boxes are not allowed
-        Dim secondaryIndex As Integer
+        Dim secondaryIndex As String
         Dim i As Integer
         For i = 0 To item.LeftMatchItems.Count - 1
             'make sure the item is not empty
