@@ -1,0 +1,100 @@
+Imports System.Reflection
+Imports System.Threading
+
+Namespace ZallaLor.ValraVo.Tests
+    ''' <summary>
+    ''' Runs test code on one UI thread that holds the program's main window, the default
+    ''' instance of My.Forms.FormWorkspace, as the program itself reaches it.
+    ''' </summary>
+    Public Module Workspace
+        Private _form As FormWorkspace
+
+        Public Sub Run(ByVal action As Action(Of FormWorkspace))
+            Start()
+            _form.Invoke(Sub() action(_form))
+        End Sub
+
+        ''' <summary>
+        ''' Runs an action that opens a modal window, then hands that window to answer.
+        ''' </summary>
+        Public Sub RunWithDialog(ByVal action As Action(Of FormWorkspace), ByVal answer As Action(Of Form))
+            Start()
+            Dim before As Form() = OpenForms()
+            Dim result As IAsyncResult = _form.BeginInvoke(Sub() action(_form))
+            Dim dialog As Form = Nothing
+            For i As Integer = 1 To 200
+                If result.IsCompleted Then Exit For
+                dialog = OpenForms().Except(before).FirstOrDefault()
+                If dialog IsNot Nothing Then Exit For
+                Thread.Sleep(50)
+            Next
+            If dialog IsNot Nothing Then _form.Invoke(Sub() answer(dialog))
+            _form.EndInvoke(result)
+        End Sub
+
+        ''' <summary>
+        ''' Clicks the button of a dialog or message box whose text starts with the given text.
+        ''' </summary>
+        Public Sub Click(ByVal dialog As Form, ByVal text As String)
+            Dim button As Button = AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "").StartsWith(text))
+            button.PerformClick()
+        End Sub
+
+        Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+            Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+        End Function
+
+        ''' <summary>
+        ''' Closes the main window without asking to save, which ends the UI thread.
+        ''' </summary>
+        Public Sub Close()
+            If _form Is Nothing Then Return
+            Run(Sub(form)
+                    For Each page As TabPage In form.TabControlTests.TabPages
+                        CType(page.Tag, UTestDoc).IsChanged = False
+                    Next
+                    form.Close()
+                End Sub)
+        End Sub
+
+        Private Function OpenForms() As Form()
+            Return CType(_form.Invoke(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToArray()), Form())
+        End Function
+
+        Private Sub Start()
+            If _form IsNot Nothing Then Return
+            Dim ready As New ManualResetEvent(False)
+            Dim ui As New Thread(Sub()
+                                     Dim myProject As Type = GetType(FormWorkspace).Assembly.GetType("My.MyProject")
+                                     Dim forms As Object = myProject.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+                                     Dim form As FormWorkspace = CType(forms.GetType().GetProperty("FormWorkspace").GetValue(forms), FormWorkspace)
+                                     AddHandler form.Shown, Sub() ready.Set()
+                                     _form = form
+                                     Application.Run(form)
+                                 End Sub)
+            ui.SetApartmentState(ApartmentState.STA)
+            ui.IsBackground = True
+            ui.Start()
+            ready.WaitOne()
+        End Sub
+    End Module
+End Namespace
+
+Namespace ZallaLor.ValraVo.Tests
+    ''' <summary>
+    ''' Every test that runs through the main window is in this collection, so they run one after
+    ''' another; the window closes once they are done.
+    ''' </summary>
+    <CollectionDefinition("Workspace")>
+    Public Class WorkspaceCollection
+        Implements ICollectionFixture(Of WorkspaceFixture)
+    End Class
+
+    Public Class WorkspaceFixture
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Workspace.Close()
+        End Sub
+    End Class
+End Namespace
