@@ -1,1 +1,0 @@
-' Stand-in library for outside code that no registry here serves (see README.md).
