@@ -525,6 +525,7 @@ Partial Public Class UItemMatching
         Next
 
         'Place rich text items into listbox
+        Dim slots As New List(Of Integer)
         For i As Integer = 0 To textBoxArray.Length - 1
             ' Slots with no text and no image are left out of the shuffle. They end up blank, and
             ' their labels are not rewritten in the rebuild loop.
@@ -537,6 +538,7 @@ Partial Public Class UItemMatching
                 objRandomMatchingItem.Thumbnail = pictureBoxes(i).Image
                 objRandomMatchingItem.Image = Me.ItemImages(i).Image
                 randomizedList.Items.Add(objRandomMatchingItem)
+                slots.Add(i)
             End If
         Next
 
@@ -550,9 +552,10 @@ Partial Public Class UItemMatching
             Me.ItemImages(i).Image = Nothing
         Next
 
-        'Rebuild from list
-        For i As Integer = 0 To randomizedList.Items.Count - 1
-            objRandomMatchingItem = CType(randomizedList.Items(i), RandomMatchingItem)
+        'Rebuild from list, into the slots the entries came from, so blank rows keep their place
+        For n As Integer = 0 To randomizedList.Items.Count - 1
+            Dim i As Integer = slots(n)
+            objRandomMatchingItem = CType(randomizedList.Items(n), RandomMatchingItem)
             textBoxArray(i).Rtf = objRandomMatchingItem.RichRightMatchItem
 
             ' The thumbnail is restored only when a full image exists, so a slot never shows a

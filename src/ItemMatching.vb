@@ -263,11 +263,13 @@ Public Class ItemMatching
         Me.MatchIndexes.Clear()
 
         Dim i As Integer
+        Dim keptRows As New List(Of Integer)
         For i = 0 To rightControlsArray.Length - 1
             ' A row is kept when its right box has non-blank text or it has an image. Left text
             ' alone does not keep a row. Kept rows are packed: with form rows 0 to 3 and row 1
             ' blank, the items come from form rows 0, 2 and 3.
             If (CType(rightControlsArray(i), AYTRichTextBox).Text.Trim = String.Empty AndAlso uItemMatching.ItemImages(i).Image Is Nothing) = False Then
+                keptRows.Add(i)
                 tempLeftMatchItem = New LeftMatchItem
                 tempLeftMatchItem.TextString = CType(leftControlsArray(i), AYTRichTextBox).Text
                 tempLeftMatchItem.TextRtf = CType(leftControlsArray(i), RichTextBox).Rtf
@@ -291,6 +293,14 @@ Public Class ItemMatching
                 tempMatchIndex.Index = lettersControlsArray(i).Text
                 Me.MatchIndexes.Add(tempMatchIndex)
             End If
+        Next
+
+        ' A letter names a form row of the right column; with the rows packed, it is moved to the
+        ' packed place of that row, so "d" becomes "c" when row c was blank.
+        Const letters As String = "abcdefghijklmnopqrstuvwxyz"
+        For Each matchLetter As MatchIndex In Me.MatchIndexes
+            Dim packedRow As Integer = keptRows.IndexOf(If(matchLetter.Index.Trim.Length = 1, letters.IndexOf(matchLetter.Index.Trim), -1))
+            If packedRow >= 0 Then matchLetter.Index = letters(packedRow)
         Next
 
         'add image

@@ -63,6 +63,27 @@ Namespace DevComponents.DotNetBar
         Public Property CanvasColor As Color
         Public Property ColorSchemeStyle As eDotNetBarStyle
         Public ReadOnly Property Style As New ItemStyle
+
+        Protected Overrides Function CreateControlsInstance() As Control.ControlCollection
+            Return New FillFirstCollection(Me)
+        End Function
+
+        ''' <summary>
+        ''' Mono loads a control while adding it, before docking it, so an editor would read its
+        ''' designer size in Load; a filling child gets the panel's size first, as in .NET.
+        ''' </summary>
+        Private Class FillFirstCollection
+            Inherits Control.ControlCollection
+
+            Public Sub New(ByVal owner As Control)
+                MyBase.New(owner)
+            End Sub
+
+            Public Overrides Sub Add(ByVal value As Control)
+                If value IsNot Nothing AndAlso value.Dock = DockStyle.Fill Then value.Bounds = Owner.DisplayRectangle
+                MyBase.Add(value)
+            End Sub
+        End Class
     End Class
 
     Public Class LabelX
