@@ -80,7 +80,7 @@ Public Class FSymbols
     ''' Repaints every cell onto a new bitmap, so a change to a cell shows only after this runs.
     ''' </summary>
     Private Sub DrawGrid()
-        picGrid.Image = New System.Drawing.Bitmap(picGrid.Width, picGrid.Height, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+        picGrid.Image = New System.Drawing.Bitmap(picGrid.Width, picGrid.Height)
         Dim gr As Graphics = Graphics.FromImage(picGrid.Image)
 
         gr.Clear(Color.White)

@@ -371,7 +371,7 @@ Namespace DevComponents.DotNetBar
         Public Property SubItemsExpandWidth As Integer
 
         Public Sub New()
-            MyBase.New(New CheckBox With {.Appearance = Appearance.Button, .AutoCheck = False, .AutoSize = True,
+            MyBase.New(New ItemBox With {.Appearance = Appearance.Button, .AutoCheck = False, .AutoSize = True,
                        .FlatStyle = FlatStyle.Flat, .Margin = New Padding(1), .TextImageRelation = TextImageRelation.ImageBeforeText})
             Box.FlatAppearance.BorderSize = 0
             AddHandler Box.CheckedChanged, Sub() Box.BackColor = If(Box.Checked, SystemColors.GradientActiveCaption, Color.Empty)
@@ -383,6 +383,14 @@ Namespace DevComponents.DotNetBar
                 Return DirectCast(View, CheckBox)
             End Get
         End Property
+
+        ''' <summary>Like a bar item, the button takes no focus, so a text box keeps its own.</summary>
+        Private Class ItemBox
+            Inherits CheckBox
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+            End Sub
+        End Class
 
         Public Property Checked As Boolean
             Get

@@ -15,20 +15,24 @@ Namespace ZallaLor.ValraVo.Tests
         End Sub
 
         ''' <summary>
-        ''' Runs an action that opens a modal window, then hands that window to answer.
+        ''' Runs an action that opens a modal window, then hands that window to answer; each
+        ''' further window that the action opens afterwards goes to answer in turn.
         ''' </summary>
         Public Sub RunWithDialog(ByVal action As Action(Of FormWorkspace), ByVal answer As Action(Of Form))
             Start()
-            Dim before As Form() = OpenForms()
+            Dim seen As New List(Of Form)(OpenForms())
             Dim result As IAsyncResult = _form.BeginInvoke(Sub() action(_form))
-            Dim dialog As Form = Nothing
-            For i As Integer = 1 To 200
-                If result.IsCompleted Then Exit For
-                dialog = OpenForms().Except(before).FirstOrDefault()
-                If dialog IsNot Nothing Then Exit For
+            Dim waited As Integer = 0
+            While waited < 200 AndAlso Not result.IsCompleted
+                Dim dialog As Form = OpenForms().Except(seen).FirstOrDefault()
+                If dialog IsNot Nothing Then
+                    seen.Add(dialog)
+                    _form.Invoke(Sub() answer(dialog))
+                    waited = 0
+                End If
                 Thread.Sleep(50)
-            Next
-            If dialog IsNot Nothing Then _form.Invoke(Sub() answer(dialog))
+                waited += 1
+            End While
             _form.EndInvoke(result)
         End Sub
 
