@@ -23,7 +23,7 @@ Public Class DocumentDiagram
         IsQuestion = True
         IsLimited = True
         m_LineSpacing = properties.DocumentLayout.LineSpacing
-        NumberingSpacing = numberingSpacing
+        Me.NumberingSpacing = numberingSpacing
         QuestionPadding = properties.QuestionItems.QuestionPadding
         MaxWidth = columnWidth  'Maximun width used in wrapping graphics
         Dim objItem As ItemDiagram = CType(objDataItem, ItemDiagram)

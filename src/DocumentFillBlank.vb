@@ -17,7 +17,7 @@ Public Class DocumentFillBlank
         'Set the basic properties
         MyType = "Fill-in-the-Blanks"
         IsQuestion = True
-        NumberingSpacing = numberingSpacing
+        Me.NumberingSpacing = numberingSpacing
         MaxWidth = columnWidth  'Maximun width used in wrapping graphics
         QuestionPadding = properties.QuestionItems.QuestionPadding
         Dim objItem As ItemFillBlank = CType(objDataItem, ItemFillBlank)

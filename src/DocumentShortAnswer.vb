@@ -19,7 +19,7 @@ Namespace ZallaLor.ValraVo
 
             MyType = "Short Answer"
             IsQuestion = True
-            NumberingSpacing = numberingSpacing
+            Me.NumberingSpacing = numberingSpacing
             MaxWidth = columnWidth
             m_linesVisible = properties.QuestionItems.ShortAnswer.LinesVisible
             QuestionPadding = properties.QuestionItems.QuestionPadding

@@ -14,7 +14,7 @@ Namespace ZallaLor.ValraVo
 
             MyType = "True False"
             IsQuestion = True
-            NumberingSpacing = numberingSpacing
+            Me.NumberingSpacing = numberingSpacing
             QuestionPadding = properties.QuestionItems.QuestionPadding
             Me.Layout = layout
 

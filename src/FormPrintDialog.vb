@@ -38,7 +38,7 @@ Public Class FormPrintDialog
     End Property
 
     Public Sub PrepareDialog(ByVal document As PrintDocument, ByVal numberOfPages As Integer)
-        MyPrinterSettings = CType(document.PrinterSettings.Clone(), PrinterSettings)
+        MyPrinterSettings = CType(DeepClone(document.PrinterSettings), PrinterSettings)
         m_numberOfPages = Math.Max(1, numberOfPages)
 
         m_loading = True
@@ -88,7 +88,7 @@ Public Class FormPrintDialog
 
         MyPrinterSettings.PrinterName = printerName
         ' The handler keeps the settings it is given, so it gets its own copy.
-        RaiseEvent OnPrinterChanged(Me, New PrinterChangeEventArgs(CType(MyPrinterSettings.Clone(), PrinterSettings)))
+        RaiseEvent OnPrinterChanged(Me, New PrinterChangeEventArgs(CType(DeepClone(MyPrinterSettings), PrinterSettings)))
     End Sub
 
     Private Sub ButtonOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOk.Click

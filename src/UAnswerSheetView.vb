@@ -13,6 +13,7 @@ Public Class UAnswerSheetView
 
     Public Sub New()
         AnswerSheet.Zoom = FormWorkspace.AppSettings.AnswerSheetZoom
+        AddHandler AnswerSheet.OnUpdateGraphics, Sub(sender, e) UpdatePage()
         SetupView()
     End Sub
 

@@ -27,7 +27,14 @@ Public MustInherit Class UPageView
 
     Protected Sub SetupView()
         PropertyGridOptions.Setup()
-        SplitContainer1.SplitterDistance = Math.Max(SplitContainer1.Panel1MinSize, SplitContainer1.Width - OptionsWidth)
+    End Sub
+
+    ''' <summary>
+    ''' The options pane takes its saved width once the view is placed and scaled to its font.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        SplitContainer1.SplitterDistance = Math.Max(SplitContainer1.Panel1MinSize, SplitContainer1.Width - SplitContainer1.SplitterWidth - OptionsWidth)
         m_blockOptionsWidth = False
     End Sub
 
@@ -65,7 +72,7 @@ Public MustInherit Class UPageView
         If PropertyGridOptions.FirstProperty IsNot Nothing Then PropertyGridOptions.SavePropertyExpansion(PropertyExpansion)
     End Sub
 
-    Private Sub UpdatePage()
+    Protected Sub UpdatePage()
         If PageCurrent > PageCount - 1 Then PageCurrent = Math.Max(0, PageCount - 1)
         PanelPage.Size = New Size(CInt(PageSize.Width * ModelZoom / 100), CInt(PageSize.Height * ModelZoom / 100))
         ToolStripLabelPage.Text = "Page " & If(PageCount = 0, 0, PageCurrent + 1) & " of " & PageCount

@@ -418,7 +418,7 @@ Module Utilities
     ''' <summary>
     ''' Copies an object graph by binary serialization, so every object in it must be serializable.
     ''' Any of the listed failures is swallowed and the function returns Nothing; callers cast the
-    ''' result themselves.
+    ''' result themselves. Printer and page settings are copied without serialization.
     ''' </summary>
     Public Function DeepClone(ByVal value As Object) As Object
         'Even though the graph being serialized is deep, serialization is efficient 
@@ -453,7 +453,26 @@ Module Utilities
             End Try
         End Using
 
+        ' Mono cannot serialize printer or page settings.
+        If clone Is Nothing AndAlso TypeOf value Is Printing.PageSettings Then clone = CType(value, Printing.PageSettings).Clone()
+        If clone Is Nothing AndAlso TypeOf value Is Printing.PrinterSettings Then clone = CopyPrinterSettings(CType(value, Printing.PrinterSettings))
         Return clone
+    End Function
+
+    ''' <summary>
+    ''' Mono's PrinterSettings.Clone keeps only the printer name, so this copies what the program
+    ''' sets: the page range, the copies and the default page settings.
+    ''' </summary>
+    Private Function CopyPrinterSettings(ByVal source As Printing.PrinterSettings) As Printing.PrinterSettings
+        Dim copy As New Printing.PrinterSettings With {.PrinterName = source.PrinterName, .Copies = source.Copies, .Collate = source.Collate,
+            .MinimumPage = source.MinimumPage, .MaximumPage = source.MaximumPage, .FromPage = source.FromPage, .ToPage = source.ToPage, .PrintRange = source.PrintRange}
+        With copy.DefaultPageSettings
+            .Landscape = source.DefaultPageSettings.Landscape
+            .Margins = CType(source.DefaultPageSettings.Margins.Clone(), Printing.Margins)
+            .PaperSize = source.DefaultPageSettings.PaperSize
+            .PaperSource = source.DefaultPageSettings.PaperSource
+        End With
+        Return copy
     End Function
 
     ''' <summary>

@@ -85,9 +85,11 @@ Namespace C1.C1Pdf
         End Sub
 
         ''' <summary>
-        ''' Text placed at the point as the format's alignments say, as in GDI+.
+        ''' Text placed at the point as the format's alignments say, as in GDI+. Empty text draws
+        ''' nothing (its font is not read).
         ''' </summary>
         Public Sub DrawString(ByVal text As String, ByVal font As Font, ByVal brush As Brush, ByVal point As PointF, ByVal format As StringFormat)
+            If String.IsNullOrEmpty(text) Then Return
             Page().DrawString(text, ToXFont(font), ToXBrush(brush), point.X, point.Y, ToXFormat(format))
         End Sub
 
@@ -96,6 +98,7 @@ Namespace C1.C1Pdf
         ''' into lines at spaces (unless the format says NoWrap) and the block is aligned as in GDI+.
         ''' </summary>
         Public Sub DrawString(ByVal text As String, ByVal font As Font, ByVal brush As Brush, ByVal rect As RectangleF, ByVal format As StringFormat)
+            If String.IsNullOrEmpty(text) Then Return
             Dim gfx As XGraphics = Page()
             Dim xfont As XFont = ToXFont(font)
             Dim xformat As XStringFormat = ToXFormat(format)
