@@ -362,7 +362,7 @@ Partial Public Class UDesignView
                 permittedChoices = lineParts.Length
             End If
             For j As Integer = 1 To lineParts.Length - 1
-                If lineParts(j).Trim <> String.Empty Then
+                If lineParts(j).Trim <> String.Empty AndAlso mc.Choices.Count < permittedChoices Then
                     answerChoiceText = New ChoiceItem
                     ' Substring is safe here because the trimmed part is known to be non-empty.
                     ' More than one choice can carry "@", and each is marked as a key. The text

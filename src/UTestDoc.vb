@@ -338,6 +338,7 @@ Public Class UTestDoc
                 'set item QuestionNumber
                 MyDesignView.ResetQuestionNumbers()
                 MyDesignView.UpdateItemTypeCounts()
+                MyDesignView.ShowItem(True)
                 MyDesignView.RefreshList()
             End If
             ' Page settings are applied only after the document and answer sheet properties have

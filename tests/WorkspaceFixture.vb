@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 
@@ -9,26 +10,36 @@ Namespace ZallaLor.ValraVo.Tests
     Public Module Workspace
         Private _form As FormWorkspace
 
+        ''' <summary>
+        ''' The test named on the command line: the program opens it in its first tab as it starts.
+        ''' </summary>
+        Public ReadOnly StartFile As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Workspace).Assembly.Location), "..", "..", "..", "data", "start.tst"))
+
         Public Sub Run(ByVal action As Action(Of FormWorkspace))
             Start()
             _form.Invoke(Sub() action(_form))
         End Sub
 
         ''' <summary>
-        ''' Runs an action that opens a modal window, then hands that window to answer.
+        ''' Runs an action that opens a modal window, then hands that window to answer; each further
+        ''' answer gets the next modal window that opens (e.g. a file dialog after an options dialog).
         ''' </summary>
-        Public Sub RunWithDialog(ByVal action As Action(Of FormWorkspace), ByVal answer As Action(Of Form))
+        Public Sub RunWithDialog(ByVal action As Action(Of FormWorkspace), ByVal ParamArray answers() As Action(Of Form))
             Start()
             Dim before As Form() = OpenForms()
             Dim result As IAsyncResult = _form.BeginInvoke(Sub() action(_form))
-            Dim dialog As Form = Nothing
-            For i As Integer = 1 To 200
-                If result.IsCompleted Then Exit For
-                dialog = OpenForms().Except(before).FirstOrDefault()
-                If dialog IsNot Nothing Then Exit For
-                Thread.Sleep(50)
+            For Each answer As Action(Of Form) In answers
+                Dim dialog As Form = Nothing
+                For i As Integer = 1 To 200
+                    If result.IsCompleted Then Exit For
+                    dialog = OpenForms().Except(before).FirstOrDefault()
+                    If dialog IsNot Nothing Then Exit For
+                    Thread.Sleep(50)
+                Next
+                If dialog Is Nothing Then Exit For
+                _form.Invoke(Sub() answer(dialog))
+                before = before.Concat({dialog}).ToArray()
             Next
-            If dialog IsNot Nothing Then _form.Invoke(Sub() answer(dialog))
             _form.EndInvoke(result)
         End Sub
 
@@ -64,6 +75,7 @@ Namespace ZallaLor.ValraVo.Tests
         Private Sub Start()
             If _form IsNot Nothing Then Return
             Dim ready As New ManualResetEvent(False)
+            MyGlobalVariables.OpenWithFilePath = StartFile
             Dim ui As New Thread(Sub()
                                      Dim myProject As Type = GetType(FormWorkspace).Assembly.GetType("My.MyProject")
                                      Dim forms As Object = myProject.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)

@@ -1,0 +1,221 @@
+Imports System.IO
+
+Namespace ZallaLor.ValraVo.Tests
+    ''' <summary>
+    ''' The design commands reached from the main window's bars, run on the current test.
+    ''' </summary>
+    <Collection("Workspace")>
+    Public Class DesignCommandTests
+
+        <Fact>
+        Public Sub UndoAndRedoADeleteThroughTheButtons()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Helpers.AddItems(test, "Multiple Choice", "True False")
+                              Assert.False(form.ButtonItemUndo.Enabled)
+                              Helpers.SelectRows(test, 0)
+                              form.ButtonItemDeleteItem.Command.Execute(form.ButtonItemDeleteItem)
+                              Assert.Equal({"True False"}, Helpers.Types(test))
+                              Assert.True(form.ButtonItemUndo.Enabled)
+                              Assert.False(form.ButtonItemRedo.Enabled)
+                              Helpers.ClickItem(form.ButtonItemUndo)
+                              Assert.Equal({"Multiple Choice", "True False"}, Helpers.Types(test))
+                              Assert.False(form.ButtonItemUndo.Enabled)
+                              Assert.True(form.ButtonItemRedo.Enabled)
+                              Helpers.ClickItem(form.ButtonItemRedo)
+                              Assert.Equal({"True False"}, Helpers.Types(test))
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub CutPasteDeleteAndMoveItems()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Helpers.AddItems(test, "Multiple Choice", "True False", "Order")
+                              Helpers.SelectRows(test, 0)
+                              form.ButtonItemMoveDown.Command.Execute(form.ButtonItemMoveDown)
+                              Assert.Equal({"True False", "Multiple Choice", "Order"}, Helpers.Types(test))
+                              Helpers.SelectRows(test, 2)
+                              form.ButtonItemMoveUp.Command.Execute(form.ButtonItemMoveUp)
+                              Assert.Equal({"True False", "Order", "Multiple Choice"}, Helpers.Types(test))
+                              Helpers.SelectRows(test, 0)
+                              form.ButtonItemCutItem.Command.Execute(form.ButtonItemCutItem)
+                              Assert.Equal({"Order", "Multiple Choice"}, Helpers.Types(test))
+                              Helpers.SelectRows(test, 1)
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Assert.Equal({"Order", "Multiple Choice", "True False"}, Helpers.Types(test))
+                              Helpers.SelectRows(test, 0)
+                              form.ButtonItemDeleteItem.Command.Execute(form.ButtonItemDeleteItem)
+                              Assert.Equal({"Multiple Choice", "True False"}, Helpers.Types(test))
+                              Assert.Equal(2, test.MyDesignView.ListViewDesignTestItems.Items.Count)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub ImportMultipleChoiceFromATextFile()
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import.txt")
+            IO.File.WriteAllText(file, "What is 2+2?|3|@4|5" & vbCrLf & vbCrLf & "Capital of France?|@Paris|Rome" & vbCrLf)
+            Dim test As UTestDoc = Nothing
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              test = form.CurrentTest
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) Helpers.ClickItem(form.ButtonItemImport),
+                                    Sub(d) Workspace.Click(d, "Continue"),
+                                    Sub(d) Helpers.ChooseFile(d, file))
+            Workspace.Run(Sub(form)
+                              Dim items As ItemMultipleChoice() = test.MyDesignView.TestItems.Cast(Of ItemMultipleChoice).ToArray()
+                              Assert.Equal({"What is 2+2?", "Capital of France?"}, items.Select(Function(i) i.TextString1))
+                              Assert.Equal({"3", "4", "5"}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString))
+                              Assert.Equal({False, True, False}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.SelectedKey))
+                              Assert.True(items(1).Choices(0).SelectedKey)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub DesignEditFillsMarksDown()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, "True False", "True False", "Divider", "True False")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.ButtonItemDesignEdit.Command.Execute(form.ButtonItemDesignEdit),
+                                    Sub(d)
+                                        Dim grid As DataGridView = CType(d, FormTestDesign).DataGridViewX1
+                                        grid.Rows(0).Cells(4).Value = "3"
+                                        grid.ClearSelection()
+                                        For row As Integer = 0 To 3
+                                            grid.Rows(row).Cells(4).Selected = True
+                                        Next
+                                        Helpers.ClickItem(CType(d, FormTestDesign).ButtonItemFillDown)
+                                        Workspace.Click(d, "Apply")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              Assert.Equal({"3", "3", "", "3"}, form.CurrentTest.MyDesignView.TestItems.Cast(Of TestItem).Select(Function(i) i.MarksValue))
+                              Assert.Equal("Total Marks: 9", form.LabelItemTotalMarks.Text)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub RandomizeShufflesTheSelectedItems()
+            Dim names As String() = {"Multiple Choice", "True False", "Order", "List", "Matching", "Short Answer", "Long Answer", "Divider"}
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, names)
+                              Helpers.SelectRows(form.CurrentTest, 0, 1, 2, 3, 4, 5, 6, 7)
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.ButtonItemRandomize.Command.Execute(form.ButtonItemRandomize),
+                                    Sub(d)
+                                        CType(d, FRandomize).chkTestItems.Checked = True
+                                        Workspace.Click(d, "OK")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              Dim shuffled As String() = Helpers.Types(form.CurrentTest)
+                              Assert.NotEqual(names, shuffled)
+                              Assert.Equal(names.OrderBy(Function(n) n), shuffled.OrderBy(Function(n) n))
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub SaveReminderAsksToSaveAChangedTest()
+            Dim asked As String = Nothing
+            Workspace.Run(Sub(form)
+                              form.SetSaveReminderInterval(2)
+                              Assert.Equal(600000, form.TimerSaveReminder.Interval)
+                              Assert.True(form.TimerSaveReminder.Enabled)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, "True False")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.TimerSaveReminder, {EventArgs.Empty}),
+                                    Sub(d)
+                                        asked = d.Text
+                                        Workspace.Click(d, "No")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              Assert.NotNull(asked)
+                              form.SetSaveReminderInterval(0)
+                              Assert.False(form.TimerSaveReminder.Enabled)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub ImportRulesTabDelimiterKeysAndBlankFields()
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import-tab.txt")
+            IO.File.WriteAllText(file, "Pick primes" & vbTab & "@2" & vbTab & vbTab & "4" & vbTab & "@ 3" & vbTab & "6|7" & vbLf & "No choices")
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              form.CurrentTest.MyDesignView.ImportMultipleChoice(file, 1)
+                              Dim items As ItemMultipleChoice() = form.CurrentTest.MyDesignView.TestItems.Cast(Of ItemMultipleChoice).ToArray()
+                              Assert.Equal({"2", "4", " 3", "6|7"}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString))
+                              Assert.Equal({True, False, True, False}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.SelectedKey))
+                              Assert.Equal("No choices", items(1).TextString1)
+                              Assert.Empty(items(1).Choices)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub ImportKeepsFourChoicesInTheLimitedEdition()
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import-limited.txt")
+            IO.File.WriteAllText(file, "Count|1||2|3|@4|5|6")
+            Workspace.Run(Sub(form) form.NewTest())
+            MyGlobalVariables.Limited = True
+            Try
+                Workspace.RunWithDialog(Sub(form) form.CurrentTest.MyDesignView.ImportMultipleChoice(file, 0),
+                                        Sub(notice) CType(notice, FormNotification).ButtonOk.PerformClick())
+            Finally
+                MyGlobalVariables.Limited = False
+            End Try
+            Workspace.Run(Sub(form)
+                              Dim mc As ItemMultipleChoice = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemMultipleChoice)
+                              Assert.Equal({"1", "2", "3", "4"}, mc.Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString))
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub DesignEditSortsMarksAsNumbers()
+            Dim design As FormTestDesign = Nothing
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, "True False", "Order", "List")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.ButtonItemDesignEdit.Command.Execute(form.ButtonItemDesignEdit),
+                                    Sub(d)
+                                        design = CType(d, FormTestDesign)
+                                        For row As Integer = 0 To 2
+                                            design.DataGridViewX1.Rows(row).Cells(4).Value = {"9", "10", "2"}(row)
+                                        Next
+                                        design.BeginInvoke(Sub() Helpers.ClickItem(design.ButtonItemSort))
+                                    End Sub,
+                                    Sub(d)
+                                        CType(d, FormSort).ComboBoxSort.SelectedIndex = 3
+                                        CType(d, FormSort).ComboBoxOrder.SelectedIndex = 1
+                                        Workspace.Click(d, "OK")
+                                        design.BeginInvoke(Sub() Workspace.Click(design, "Apply"))
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              Assert.Equal({"Order", "True False", "List"}, Helpers.Types(form.CurrentTest))
+                              Assert.Equal({"10", "9", "2"}, form.CurrentTest.MyDesignView.TestItems.Cast(Of TestItem).Select(Function(i) i.MarksValue))
+                              Assert.Equal("Total Marks: 21", form.LabelItemTotalMarks.Text)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub UndoKeepsTheLastTenEdits()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Helpers.AddItems(test, Enumerable.Repeat("True False", 12).ToArray())
+                              For i As Integer = 1 To 12
+                                  Helpers.SelectRows(test, 0)
+                                  form.ButtonItemDeleteItem.Command.Execute(form.ButtonItemDeleteItem)
+                              Next
+                              Assert.Equal(10, test.MyDesignView.UndoRedo.UndoStack.Count)
+                              While form.ButtonItemUndo.Enabled
+                                  Helpers.ClickItem(form.ButtonItemUndo)
+                              End While
+                              Assert.Equal(10, test.MyDesignView.TestItems.Count)
+                          End Sub)
+        End Sub
+    End Class
+End Namespace
