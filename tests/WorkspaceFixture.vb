@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 
@@ -9,23 +10,30 @@ Namespace ZallaLor.ValraVo.Tests
     Public Module Workspace
         Private _form As FormWorkspace
 
+        ''' <summary>
+        ''' The test named on the command line: the program opens it in its first tab as it starts.
+        ''' </summary>
+        Public ReadOnly StartFile As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Workspace).Assembly.Location), "..", "..", "..", "data", "start.tst"))
+
         Public Sub Run(ByVal action As Action(Of FormWorkspace))
             Start()
             _form.Invoke(Sub() action(_form))
         End Sub
 
         ''' <summary>
-        ''' Runs an action that opens a modal window, then hands that window to answer; each
-        ''' further window that the action opens afterwards goes to answer in turn.
+        ''' Runs an action that opens a modal window, then hands that window to the first answer;
+        ''' each further window that the action opens goes to the next answer, or to the last one.
         ''' </summary>
-        Public Sub RunWithDialog(ByVal action As Action(Of FormWorkspace), ByVal answer As Action(Of Form))
+        Public Sub RunWithDialog(ByVal action As Action(Of FormWorkspace), ByVal ParamArray answers() As Action(Of Form))
             Start()
             Dim seen As New List(Of Form)(OpenForms())
+            Dim opened As Integer = seen.Count
             Dim result As IAsyncResult = _form.BeginInvoke(Sub() action(_form))
             Dim waited As Integer = 0
             While waited < 200 AndAlso Not result.IsCompleted
                 Dim dialog As Form = OpenForms().Except(seen).FirstOrDefault()
                 If dialog IsNot Nothing Then
+                    Dim answer As Action(Of Form) = answers(Math.Min(seen.Count - opened, answers.Length - 1))
                     seen.Add(dialog)
                     _form.Invoke(Sub() answer(dialog))
                     waited = 0
@@ -68,6 +76,7 @@ Namespace ZallaLor.ValraVo.Tests
         Private Sub Start()
             If _form IsNot Nothing Then Return
             Dim ready As New ManualResetEvent(False)
+            MyGlobalVariables.OpenWithFilePath = StartFile
             Dim ui As New Thread(Sub()
                                      Dim myProject As Type = GetType(FormWorkspace).Assembly.GetType("My.MyProject")
                                      Dim forms As Object = myProject.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
