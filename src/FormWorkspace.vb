@@ -153,6 +153,8 @@ Public Class FormWorkspace
         test.Close()
         RemoveHandler test.ViewChanged, AddressOf TestViewChanged
         _testDocs.Remove(test)
+        ' Mono keeps the old index while the selected tab is removed, so a neighbour is selected first.
+        If TabControlTests.SelectedTab Is test.Parent AndAlso TabControlTests.SelectedIndex > 0 Then TabControlTests.SelectedIndex -= 1
         TabControlTests.TabPages.Remove(CType(test.Parent, TabPage))
         test.Dispose()
         If _testDocs.Count = 0 Then NewTest()
