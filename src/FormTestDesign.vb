@@ -650,7 +650,7 @@ Public Class FormTestDesign
 
         Next
 
-        TotalMarks = CStr(totalMarks)
+        Me.TotalMarks = CStr(totalMarks)
 
         UpdateTotalMarks(TotalMarks)
 
@@ -754,7 +754,8 @@ Public Class FormTestDesign
             Next
         End If
         ' Categories narrow the level result. Only questions still shown are tested, so a question
-        ' must pass both filters. A blank category always passes.
+        ' must pass both filters. A blank category always passes, and with no categories the
+        ' level result stands.
         If FilterCategories.Count > 0 Then
             For n = 0 To DataGridViewX1.Rows.Count - 1
                 r = DataGridViewX1.Rows(n)
@@ -776,13 +777,6 @@ Public Class FormTestDesign
                             Next
                         End If
                     End If
-                End If
-            Next
-        Else
-            For m = 0 To DataGridViewX1.Rows.Count - 1
-                r = DataGridViewX1.Rows(m)
-                If CBool(r.Cells.Item("IsQuestion").FormattedValue) Then
-                    r.Cells.Item("FilterShow").Value = True
                 End If
             Next
         End If

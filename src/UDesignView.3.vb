@@ -851,6 +851,8 @@ Partial Public Class UDesignView
             Return
         End If
 
+        ' Showing the item's active state is no check click, so ItemCheck leaves it alone.
+        m_blockListViewItemCheck = True
         ' IsQuestion decides the cast. An item reporting True must be a TestQuestionItem, and any
         ' other item must be a TestDesignItem, or DirectCast throws.
         If TestItems(index).IsQuestion Then
@@ -877,6 +879,7 @@ Partial Public Class UDesignView
             item.SubItems(7).Text = dItem.HasPicture
             item.SubItems(8).Text = String.Empty
         End If
+        m_blockListViewItemCheck = False
     End Sub
 #End Region
 

@@ -80,7 +80,8 @@ Public Class UItemPicture
         ' A Nothing result removes the picture and clears the thumbnail.
         QuestionImage = UTestItem.EditPicture(QuestionImage)
         PictureBoxPicture.Image = If(QuestionImage Is Nothing, Nothing, ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxPicture.Width, PictureBoxPicture.Height))
-        EventItemChanged()
+        ' The design view writes the item back and shows the picture in its list at once.
+        EventPictureChanged()
     End Sub
 
     Private Sub Panel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.Click

@@ -1,8 +1,96 @@
 ' Small stand-in for the AYTRichTextBoxPrintControl library, written from the project's callers:
-' they use only what it inherits from the spell-checking rich text box.
+' they use what it inherits from the spell-checking rich text box, here with the RTF round trips
+' made to behave under Mono as they do on Windows.
+Imports System.Text.RegularExpressions
+
 Namespace ZallaLor.AYTRichTextBoxPrintControl
 
+    ''' <summary>
+    ''' Evens out where Mono's rich text box differs from the Windows one in the RTF round trips
+    ''' the editors make. Mono reads the paragraph mark that ends an RTF as one more line break,
+    ''' puts the line breaks of RTF set into a selection at the end of the text, gives RTF set at
+    ''' the end of the text the format of the character before it, reads the format of a text's
+    ''' last character from the character before it unless a line break follows, and drops the
+    ''' formats when the box's window is made. So RTF given out always ends with a paragraph mark;
+    ''' RTF set or pasted into a selection, or set into a box on a form, is taken without its final
+    ''' marks; a box on no form, used to work through a copy of some text character by character,
+    ''' keeps one.
+    ''' </summary>
     Public Class RichTextBoxControl
         Inherits Keyoti.RapidSpell.AYTRichTextBox
+
+        Private m_busy As Boolean
+
+        Public Shadows Property Rtf As String
+            Get
+                Return If(TextLength = 0, MyBase.Rtf, WithFinalParagraph(MyBase.Rtf))
+            End Get
+            Set(value As String)
+                MyBase.Rtf = If(Parent Is Nothing, WithFinalParagraph(WithoutFinalParagraphs(value)), WithoutFinalParagraphs(value))
+            End Set
+        End Property
+
+        Public Shadows Property SelectedRtf As String
+            Get
+                Return MyBase.SelectedRtf
+            End Get
+            Set(value As String)
+                value = WithoutFinalParagraphs(value)
+                If SelectionStart + SelectionLength < TextLength Then
+                    MyBase.SelectedRtf = value
+                    Return
+                End If
+                Dim start As Integer = SelectionStart
+                Dim length As Integer = SelectionLength
+                m_busy = True
+                Try
+                    AppendText(vbLf)
+                    MyBase.Select(start, length)
+                    MyBase.SelectedRtf = value
+                    MyBase.Select(TextLength - 1, 1)
+                    MyBase.SelectedText = String.Empty
+                Finally
+                    m_busy = False
+                End Try
+                OnTextChanged(EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Shadows Sub Paste()
+            If Clipboard.ContainsText(TextDataFormat.Rtf) Then
+                SelectedRtf = Clipboard.GetText(TextDataFormat.Rtf)
+            Else
+                MyBase.Paste()
+            End If
+        End Sub
+
+        Protected Overrides Sub CreateHandle()
+            Dim formatted As String = If(TextLength > 0, Rtf, Nothing)
+            MyBase.CreateHandle()
+            If formatted Is Nothing Then Return
+            m_busy = True
+            Try
+                MyBase.Rtf = WithoutFinalParagraphs(formatted)
+            Finally
+                m_busy = False
+            End Try
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If Not m_busy Then MyBase.OnTextChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnSelectionChanged(e As EventArgs)
+            If Not m_busy Then MyBase.OnSelectionChanged(e)
+        End Sub
+
+        Private Shared Function WithoutFinalParagraphs(rtf As String) As String
+            Return Regex.Replace(rtf, "(\\par\s*)+}\s*$", "}")
+        End Function
+
+        Private Shared Function WithFinalParagraph(rtf As String) As String
+            If Regex.IsMatch(rtf, "\\par\s*}\s*$") Then Return rtf
+            Return Regex.Replace(rtf, "}\s*$", "\par" & vbLf & "}")
+        End Function
     End Class
 End Namespace
