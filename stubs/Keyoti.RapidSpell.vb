@@ -219,19 +219,6 @@ Namespace Keyoti.RapidSpell
         Public Property UseUndoCompatibleTextAccess As Boolean
 
         ''' <summary>
-        ''' Mono reads the \par that ends every RTF document as one more line break, so each load of
-        ''' saved text would add a blank line; that closing \par is dropped, as Windows does.
-        ''' </summary>
-        Public Shadows Property Rtf As String
-            Get
-                Return MyBase.Rtf
-            End Get
-            Set(ByVal value As String)
-                MyBase.Rtf = If(value Is Nothing, value, Regex.Replace(value, "\\par\s*\}\s*$", "}"))
-            End Set
-        End Property
-
-        ''' <summary>
         ''' Marks the words the dictionary does not know, except the one being typed at the caret.
         ''' </summary>
         Friend Sub CheckSpelling()

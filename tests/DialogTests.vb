@@ -206,7 +206,7 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
             Workspace.RunWithDialog(Sub(form) form.ButtonItemDesignEdit.Command.Execute(form.ButtonItemDesignEdit),
                                     Sub(dialog)
-                                        Editing.ClickThrough(dialog, Sub() Editing.Press(CType(dialog, FormTestDesign).ButtonItemFilter),
+                                        Editing.ClickThrough(dialog, Sub() Helpers.ClickItem(CType(dialog, FormTestDesign).ButtonItemFilter),
                                                              Sub(filter)
                                                                  Dim editor As FormSelectionFilterEditor = CType(filter, FormSelectionFilterEditor)
                                                                  editor.CheckedListBoxLevels.SetItemChecked(editor.CheckedListBoxLevels.Items.IndexOf("Hard"), False)
@@ -289,7 +289,7 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
             Workspace.RunWithDialog(Sub(form) form.ButtonItemDesignEdit.Command.Execute(form.ButtonItemDesignEdit),
                                     Sub(dialog)
-                                        Editing.ClickThrough(dialog, Sub() Editing.Press(CType(dialog, FormTestDesign).ButtonItemFilter),
+                                        Editing.ClickThrough(dialog, Sub() Helpers.ClickItem(CType(dialog, FormTestDesign).ButtonItemFilter),
                                                              Sub(filter)
                                                                  Dim editor As FormSelectionFilterEditor = CType(filter, FormSelectionFilterEditor)
                                                                  editor.CheckedListBoxLevels.SetItemChecked(editor.CheckedListBoxLevels.Items.IndexOf("Hard"), False)

@@ -11,7 +11,7 @@ Namespace ZallaLor.ValraVo.Tests
         ''' Adds an item with a question to the design view, as the multiple-choice import does:
         ''' the question as RTF, its spans and characters; then numbers the questions.
         ''' </summary>
-        Function AddItem(Of T As TestItem)(ByVal test As UTestDoc, ByVal item As T, Optional ByVal question As String = Nothing) As T
+        Function AddQuestion(Of T As TestItem)(ByVal test As UTestDoc, ByVal item As T, Optional ByVal question As String = Nothing) As T
             If question IsNot Nothing Then
                 item.TextRtf1 = ToRtf(question)
                 item.TextString1 = question
@@ -47,7 +47,7 @@ Namespace ZallaLor.ValraVo.Tests
         End Function
 
         Function TrueFalse(ByVal test As UTestDoc, ByVal question As String) As ItemTrueFalse
-            Dim item As ItemTrueFalse = AddItem(test, New ItemTrueFalse, question)
+            Dim item As ItemTrueFalse = AddQuestion(test, New ItemTrueFalse, question)
             item.Choices.Add(Choice("True", True))
             item.Choices.Add(Choice("False"))
             Return item
@@ -58,12 +58,12 @@ Namespace ZallaLor.ValraVo.Tests
         ''' fill-in-the-blank (1 blank) question.
         ''' </summary>
         Sub AddFourQuestions(ByVal test As UTestDoc)
-            Dim mc As ItemMultipleChoice = AddItem(test, New ItemMultipleChoice, "Which planet is largest?")
+            Dim mc As ItemMultipleChoice = AddQuestion(test, New ItemMultipleChoice, "Which planet is largest?")
             mc.Choices.Add(Choice("Mars"))
             mc.Choices.Add(Choice("Jupiter", True))
             mc.Choices.Add(Choice("Venus"))
             TrueFalse(test, "Paris is in France.")
-            Dim matching As ItemMatching = AddItem(test, New ItemMatching, "Match each country to its capital.")
+            Dim matching As ItemMatching = AddQuestion(test, New ItemMatching, "Match each country to its capital.")
             For Each pair As String() In {New String() {"France", "Paris", "a"}, New String() {"Italy", "Rome", "b"}}
                 Dim left As New LeftMatchItem With {.TextString = pair(0), .TextRtf = ToRtf(pair(0))}
                 left.TextCharacters = Characters(left.TextRtf)
@@ -73,7 +73,7 @@ Namespace ZallaLor.ValraVo.Tests
                 matching.RightMatchItems.Add(right)
                 matching.MatchIndexes.Add(New MatchIndex With {.Index = pair(2)})
             Next
-            Dim blank As ItemFillBlank = AddItem(test, New ItemFillBlank, "The capital of Spain is [1]__________")
+            Dim blank As ItemFillBlank = AddQuestion(test, New ItemFillBlank, "The capital of Spain is [1]__________")
             blank.TextRtf2 = ToRtf("The capital of Spain is [1]Madrid", "Madrid")
             blank.TextSpans2 = New RichTextSpanCollection(blank.TextRtf2)
             blank.TextCharacters2 = Characters(blank.TextRtf2)
@@ -193,7 +193,7 @@ Namespace ZallaLor.ValraVo.Tests
                               form.NewTest()
                               Dim test As UTestDoc = form.CurrentTest
                               TrueFalse(test, "First page question.")
-                              AddItem(test, New ItemPageBreak)
+                              AddQuestion(test, New ItemPageBreak)
                               TrueFalse(test, "Second page question.")
                               test.TabControlViews.SelectedTabIndex = 1
                               Dim view As UDocumentView = test.MyDocumentView
@@ -255,7 +255,7 @@ Namespace ZallaLor.ValraVo.Tests
                               For i As Integer = 5 To 30
                                   TrueFalse(test, "Question " & i)
                               Next
-                              AddItem(test, New ItemPageBreak)
+                              AddQuestion(test, New ItemPageBreak)
                               TrueFalse(test, "After the break")
                               test.TabControlViews.SelectedTabIndex = 0
                               test.TabControlViews.SelectedTabIndex = 1
@@ -275,7 +275,7 @@ Namespace ZallaLor.ValraVo.Tests
                               form.NewTest()
                               Dim test As UTestDoc = form.CurrentTest
                               AddFourQuestions(test)
-                              AddItem(test, New ItemPageBreak)
+                              AddQuestion(test, New ItemPageBreak)
                               TrueFalse(test, "The Nile is in Egypt.")
                               test.TabControlViews.SelectedTabIndex = 1
                               Dim pdf As Tuple(Of Integer, String) = ExportPdf(test.MyDocumentView)
@@ -293,7 +293,7 @@ Namespace ZallaLor.ValraVo.Tests
                               form.NewTest()
                               Dim test As UTestDoc = form.CurrentTest
                               For Each question As String In {"One?", "Two?", "Three?"}
-                                  If question <> "One?" Then AddItem(test, New ItemPageBreak)
+                                  If question <> "One?" Then AddQuestion(test, New ItemPageBreak)
                                   TrueFalse(test, question)
                               Next
                               document = test.MyDocumentView.Document
@@ -314,7 +314,7 @@ Namespace ZallaLor.ValraVo.Tests
                               form.NewTest()
                               Dim test As UTestDoc = form.CurrentTest
                               For Each question As String In {"One?", "Two?", "Three?", "Four?"}
-                                  If question <> "One?" Then AddItem(test, New ItemPageBreak)
+                                  If question <> "One?" Then AddQuestion(test, New ItemPageBreak)
                                   TrueFalse(test, question)
                               Next
                               document = test.MyDocumentView.Document

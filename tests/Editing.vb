@@ -5,15 +5,13 @@ Imports System.Threading
 Namespace ZallaLor.ValraVo.Tests
     ''' <summary>
     ''' Steps the item editor and dialog tests share: adding an item as the Repeat Add button does,
-    ''' typing into a box, choosing a clipart picture in the picture editor, answering a dialog
-    ''' opened from a dialog, and clicking a DotNetBar item.
+    ''' typing into a box, choosing a clipart picture in the picture editor, and answering a dialog
+    ''' opened from a dialog.
     ''' </summary>
     Friend Module Editing
         Function AddItem(ByVal form As FormWorkspace, ByVal type As String) As UTestItem
-            Dim view As UDesignView = form.CurrentTest.MyDesignView
-            view.TreeViewDesignItems.SelectedNode = view.TreeViewDesignItems.Nodes.Cast(Of TreeNode)().SelectMany(Function(f) f.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = type)
-            view.RepeatAddItem()
-            Return view.CurrentUTestItem
+            Helpers.AddItems(form.CurrentTest, type)
+            Return form.CurrentTest.MyDesignView.CurrentUTestItem
         End Function
 
         Sub TypeText(ByVal box As RichTextBox, ByVal text As String)
@@ -70,11 +68,5 @@ Namespace ZallaLor.ValraVo.Tests
             watcher.Join(10000)
         End Sub
 
-        ''' <summary>
-        ''' Clicks a DotNetBar item of a dialog, as the mouse does.
-        ''' </summary>
-        Sub Press(ByVal item As DevComponents.DotNetBar.BaseItem)
-            GetType(DevComponents.DotNetBar.BaseItem).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, Nothing)
-        End Sub
     End Module
 End Namespace
