@@ -511,15 +511,16 @@ Namespace ZallaLor.ValraVo
                         Try
                             dummyRichTextBox.Rtf = ClipboardWrapper.GetRtf()
                             selectedText = dummyRichTextBox.Text
-                            ' In limited mode, text over 100 characters is cut to its first 100.
+                            ' In limited mode, text over 100 characters is cut to its first 99:
+                            ' 150 characters become 99, while exactly 100 are kept.
                             If MyGlobalVariables.Limited AndAlso selectedText.Length() > 100 Then
-                                selectedText = selectedText.Substring(0, 100)
+                                selectedText = selectedText.Substring(0, 99)
                             End If
                             CurrentRichTextBox.SelectedText = selectedText
                         Catch ex As ArgumentException
                             selectedText = ClipboardWrapper.GetAnyText()
                             If MyGlobalVariables.Limited AndAlso selectedText.Length() > 100 Then
-                                selectedText = selectedText.Substring(0, 100)
+                                selectedText = selectedText.Substring(0, 99)
                             End If
                             CurrentRichTextBox.SelectedText = selectedText
                         End Try
@@ -528,7 +529,7 @@ Namespace ZallaLor.ValraVo
                 Else
                     selectedText = ClipboardWrapper.GetAnyText()
                     If MyGlobalVariables.Limited AndAlso selectedText.Length() > 100 Then
-                        selectedText = selectedText.Substring(0, 100)
+                        selectedText = selectedText.Substring(0, 99)
                     End If
                     CurrentRichTextBox.SelectedText = selectedText
                 End If

@@ -203,10 +203,10 @@ Namespace ZallaLor.ValraVo.Tests
         End Sub
 
         ''' <summary>
-        ''' In the Limited edition Paste Unformatted keeps the first 100 characters of a longer text.
+        ''' In the Limited edition Paste Unformatted cuts a text over 100 characters to its first 99.
         ''' </summary>
         <Fact>
-        Public Sub LimitedPasteUnformattedKeepsOneHundredCharacters()
+        Public Sub LimitedPasteUnformattedCutsLongText()
             Dim limited As Boolean = MyGlobalVariables.Limited
             Try
                 Workspace.Run(Sub(form)
@@ -219,7 +219,7 @@ Namespace ZallaLor.ValraVo.Tests
                                           editor.TextQuestion.Focus()
                                           editor.TextQuestion.SelectAll()
                                           form.ButtonItemPasteUnformatted.Command.Execute(form.ButtonItemPasteUnformatted)
-                                          Assert.Equal(If(isLimited, 100, length), editor.TextQuestion.TextLength)
+                                          Assert.Equal(If(isLimited AndAlso length > 100, 99, length), editor.TextQuestion.TextLength)
                                       Next
                                   Next
                               End Sub)
