@@ -9,6 +9,7 @@ Namespace ZallaLor.ValraVo.Tests
     ''' </summary>
     Public Module Workspace
         Private _form As FormWorkspace
+        Private _ui As Thread
 
         ''' <summary>
         ''' The test named on the command line: the program opens it in its first tab as it starts.
@@ -57,7 +58,8 @@ Namespace ZallaLor.ValraVo.Tests
         End Function
 
         ''' <summary>
-        ''' Closes the main window without asking to save, which ends the UI thread.
+        ''' Closes the main window without asking to save, then waits for the UI thread to end, so
+        ''' that no window is still tearing down its fonts while Mono finalizes them at exit.
         ''' </summary>
         Public Sub Close()
             If _form Is Nothing Then Return
@@ -67,6 +69,7 @@ Namespace ZallaLor.ValraVo.Tests
                     Next
                     form.Close()
                 End Sub)
+            _ui.Join(TimeSpan.FromSeconds(60))
         End Sub
 
         Private Function OpenForms() As Form()
@@ -77,7 +80,7 @@ Namespace ZallaLor.ValraVo.Tests
             If _form IsNot Nothing Then Return
             Dim ready As New ManualResetEvent(False)
             MyGlobalVariables.OpenWithFilePath = StartFile
-            Dim ui As New Thread(Sub()
+            _ui = New Thread(Sub()
                                      Dim myProject As Type = GetType(FormWorkspace).Assembly.GetType("My.MyProject")
                                      Dim forms As Object = myProject.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
                                      Dim form As FormWorkspace = CType(forms.GetType().GetProperty("FormWorkspace").GetValue(forms), FormWorkspace)
@@ -85,9 +88,9 @@ Namespace ZallaLor.ValraVo.Tests
                                      _form = form
                                      Application.Run(form)
                                  End Sub)
-            ui.SetApartmentState(ApartmentState.STA)
-            ui.IsBackground = True
-            ui.Start()
+            _ui.SetApartmentState(ApartmentState.STA)
+            _ui.IsBackground = True
+            _ui.Start()
             ready.WaitOne()
         End Sub
     End Module
