@@ -171,9 +171,8 @@ Namespace ZallaLor.ValraVo.Tests
         ''' Adds items as the Repeat Add button does: select the type in the tree, click the button.
         ''' </summary>
         Public Sub AddItems(ByVal test As UTestDoc, ByVal ParamArray names() As String)
-            Dim tree As TreeView = test.MyDesignView.TreeViewDesignItems
             For Each name As String In names
-                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode).SelectMany(Function(f) f.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = name)
+                test.MyDesignView.TreeViewDesignItems.SelectedNode = DesignTree.ItemNodes(test.MyDesignView).First(Function(n) n.Text = name)
                 ClickItem(My.Forms.FormWorkspace.ButtonItemRepeatAdd)
             Next
         End Sub
