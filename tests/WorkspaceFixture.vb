@@ -79,6 +79,8 @@ Namespace ZallaLor.ValraVo.Tests
         Private Sub Start()
             If _form IsNot Nothing Then Return
             Dim ready As New ManualResetEvent(False)
+            ' As MyApplication_Startup: the Limited edition, and the test named on the command line.
+            MyGlobalVariables.Limited = True
             MyGlobalVariables.OpenWithFilePath = StartFile
             _ui = New Thread(Sub()
                                      Dim myProject As Type = GetType(FormWorkspace).Assembly.GetType("My.MyProject")
@@ -91,7 +93,18 @@ Namespace ZallaLor.ValraVo.Tests
             _ui.SetApartmentState(ApartmentState.STA)
             _ui.IsBackground = True
             _ui.Start()
-            ready.WaitOne()
+            ' The Limited edition's notices open while the first item loads: a user who has read
+            ' one asks not to see it again.
+            While Not ready.WaitOne(100)
+                If _form IsNot Nothing AndAlso _form.IsHandleCreated Then _form.Invoke(New MethodInvoker(AddressOf AnswerNotices))
+            End While
+        End Sub
+
+        Private Sub AnswerNotices()
+            For Each notice As FormNotification In Application.OpenForms.OfType(Of FormNotification)().ToArray()
+                notice.CheckBoxNotShow.Checked = True
+                notice.ButtonOk.PerformClick()
+            Next
         End Sub
     End Module
 End Namespace
