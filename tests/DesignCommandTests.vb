@@ -158,15 +158,9 @@ Namespace ZallaLor.ValraVo.Tests
         Public Sub ImportKeepsFourChoicesInTheLimitedEdition()
             Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import-limited.txt")
             IO.File.WriteAllText(file, "Count|1||2|3|@4|5|6")
-            Workspace.Run(Sub(form) form.NewTest())
-            MyGlobalVariables.Limited = True
-            Try
-                Workspace.RunWithDialog(Sub(form) form.CurrentTest.MyDesignView.ImportMultipleChoice(file, 0),
-                                        Sub(notice) CType(notice, FormNotification).ButtonOk.PerformClick())
-            Finally
-                MyGlobalVariables.Limited = False
-            End Try
             Workspace.Run(Sub(form)
+                              form.NewTest()
+                              form.CurrentTest.MyDesignView.ImportMultipleChoice(file, 0)
                               Dim mc As ItemMultipleChoice = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemMultipleChoice)
                               Assert.Equal({"1", "2", "3", "4"}, mc.Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString))
                           End Sub)

@@ -248,31 +248,23 @@ Namespace ZallaLor.ValraVo.Tests
         ''' </summary>
         <Fact>
         Public Sub ReplaceAllKeepsTheLimitedQuestionLength()
-            Dim limited As Boolean = MyGlobalVariables.Limited
             Dim search As FormSearch = Nothing
-            Try
-                Workspace.Run(Sub(form)
-                                  MyGlobalVariables.Limited = True
-                                  form.AppSettings.NotificationHideDiagramLimited = True
-                                  form.NewTest()
-                                  Editing.TypeText(CType(Editing.AddItem(form, "Diagram"), UItemDiagram).TextQuestion, "cat" & New String("x"c, 96))
-                                  AddQuestion(form, "A cat.")
-                                  form.ButtonItemFind.Command.Execute(form.ButtonItemFind)
-                                  search = Application.OpenForms.OfType(Of FormSearch)().Single()
-                                  search.TextBoxFind.Text = "cat"
-                                  search.TextBoxReplace.Text = "tiger"
-                              End Sub)
-                Workspace.RunWithDialog(Sub(form) search.ButtonReplaceAll.PerformClick(),
-                                        Sub(box) Workspace.Click(box, "OK"))
-                Workspace.Run(Sub(form)
-                                  search.Close()
-                                  Dim items As TestItemCollection = form.CurrentTest.MyDesignView.TestItems
-                                  Assert.Equal({"cat" & New String("x"c, 96), "A tiger."}, {items(0).TextString1, items(1).TextString1})
-                              End Sub)
-            Finally
-                MyGlobalVariables.Limited = limited
-                Workspace.Run(Sub(form) form.AppSettings.NotificationHideDiagramLimited = False)
-            End Try
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Editing.TypeText(CType(Editing.AddItem(form, "Diagram"), UItemDiagram).TextQuestion, "cat" & New String("x"c, 96))
+                              AddQuestion(form, "A cat.")
+                              form.ButtonItemFind.Command.Execute(form.ButtonItemFind)
+                              search = Application.OpenForms.OfType(Of FormSearch)().Single()
+                              search.TextBoxFind.Text = "cat"
+                              search.TextBoxReplace.Text = "tiger"
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) search.ButtonReplaceAll.PerformClick(),
+                                    Sub(box) Workspace.Click(box, "OK"))
+            Workspace.Run(Sub(form)
+                              search.Close()
+                              Dim items As TestItemCollection = form.CurrentTest.MyDesignView.TestItems
+                              Assert.Equal({"cat" & New String("x"c, 96), "A tiger."}, {items(0).TextString1, items(1).TextString1})
+                          End Sub)
         End Sub
 
         ''' <summary>

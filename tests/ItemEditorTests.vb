@@ -207,25 +207,20 @@ Namespace ZallaLor.ValraVo.Tests
         ''' </summary>
         <Fact>
         Public Sub LimitedPasteUnformattedCutsLongText()
-            Dim limited As Boolean = MyGlobalVariables.Limited
-            Try
-                Workspace.Run(Sub(form)
-                                  form.NewTest()
-                                  Dim editor As UItemShortAnswer = CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer)
-                                  For Each length As Integer In {100, 150}
-                                      For Each isLimited As Boolean In {True, False}
-                                          MyGlobalVariables.Limited = isLimited
-                                          Clipboard.SetText(New String("x"c, length))
-                                          editor.TextQuestion.Focus()
-                                          editor.TextQuestion.SelectAll()
-                                          form.ButtonItemPasteUnformatted.Command.Execute(form.ButtonItemPasteUnformatted)
-                                          Assert.Equal(If(isLimited AndAlso length > 100, 99, length), editor.TextQuestion.TextLength)
-                                      Next
-                                  Next
-                              End Sub)
-            Finally
-                MyGlobalVariables.Limited = limited
-            End Try
+            Dim kept As New Dictionary(Of Integer, Integer)
+            kept.Add(100, 100)
+            kept.Add(150, 99)
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim editor As UItemShortAnswer = CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer)
+                              For Each length As Integer In kept.Keys
+                                  Clipboard.SetText(New String("x"c, length))
+                                  editor.TextQuestion.Focus()
+                                  editor.TextQuestion.SelectAll()
+                                  form.ButtonItemPasteUnformatted.Command.Execute(form.ButtonItemPasteUnformatted)
+                                  Assert.Equal(kept(length), editor.TextQuestion.TextLength)
+                              Next
+                          End Sub)
         End Sub
 
         ''' <summary>

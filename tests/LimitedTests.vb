@@ -1,5 +1,3 @@
-Imports System.IO
-
 Namespace ZallaLor.ValraVo.Tests
     <Collection("Workspace")>
     Public Class LimitedTests
@@ -11,56 +9,40 @@ Namespace ZallaLor.ValraVo.Tests
                 {"List with Prompts", Function(e) CapsAt(CType(e, UItemListWithPrompts).GetTextBoxItemsArray(), 5) AndAlso CapsAt(CType(e, UItemListWithPrompts).GetTextBoxPromptsArray(), 5)},
                 {"Diagram", Function(e) CType(e, UItemDiagram).TextQuestion.MaxLength = 100},
                 {"Multiple Choice", Function(e) CapsAt(CType(e, UItemMultipleChoice).GetTextBoxChoicesArray(), 4) AndAlso Not CType(e, UItemMultipleChoice).ButtonXAnswer5.Enabled}}
-            AsLimited(Sub()
-                          For Each kind As String In caps.Keys
-                              Dim notice As String = Nothing
-                              Workspace.RunWithDialog(Sub(form)
-                                                          form.NewTest()
-                                                          DesignTree.Add(form.CurrentTest.MyDesignView, kind)
-                                                      End Sub, Sub(dialog)
-                                                                   ' The editor waits until the notice is closed.
-                                                                   If dialog.Modal Then notice = CType(dialog, FormNotification).Label1.Text
-                                                                   Workspace.Click(dialog, "OK")
-                                                               End Sub)
-                              Assert.Contains("Limited edition", notice)
-                              Workspace.Run(Sub(form) Assert.True(caps(kind)(form.CurrentTest.MyDesignView.CurrentUTestItem), kind))
-                          Next
-                      End Sub)
+            Workspace.Run(AddressOf ShowAllNotices)
+            For Each kind As String In caps.Keys
+                Dim notice As String = Nothing
+                Workspace.RunWithDialog(Sub(form)
+                                            form.NewTest()
+                                            DesignTree.Add(form.CurrentTest.MyDesignView, kind)
+                                        End Sub, Sub(dialog)
+                                                     ' The editor waits until the notice is closed; read, it is hidden again.
+                                                     If dialog.Modal Then
+                                                         notice = CType(dialog, FormNotification).Label1.Text
+                                                         CType(dialog, FormNotification).CheckBoxNotShow.Checked = True
+                                                     End If
+                                                     Workspace.Click(dialog, "OK")
+                                                 End Sub)
+                Assert.Contains("Limited edition", notice)
+                Workspace.Run(Sub(form) Assert.True(caps(kind)(form.CurrentTest.MyDesignView.CurrentUTestItem), kind))
+            Next
         End Sub
 
         <Fact>
         Public Sub TickedNoticeIsNotShownAgain()
-            AsLimited(Sub()
-                          Dim shown As Integer = 0
-                          For i As Integer = 1 To 2
-                              Workspace.RunWithDialog(Sub(form)
-                                                          form.NewTest()
-                                                          DesignTree.Add(form.CurrentTest.MyDesignView, "List")
-                                                      End Sub, Sub(dialog)
-                                                                   shown += 1
-                                                                   CType(dialog, FormNotification).CheckBoxNotShow.Checked = True
-                                                                   Workspace.Click(dialog, "OK")
-                                                               End Sub)
-                          Next
-                          Assert.Equal(1, shown)
-                      End Sub)
-        End Sub
-
-        <Fact>
-        Public Sub LimitedImportKeepsFourChoices()
-            Dim file As String = Path.GetTempFileName()
-            IO.File.WriteAllText(file, "Which is even?|1|3|5|@4|6|8" & Environment.NewLine)
-            AsLimited(Sub()
-                          Workspace.RunWithDialog(Sub(form)
-                                                      form.NewTest()
-                                                      form.CurrentTest.MyDesignView.ImportMultipleChoice(file, 0)
-                                                  End Sub, Sub(dialog) Workspace.Click(dialog, "OK"))
-                          Workspace.Run(Sub(form)
-                                            Dim item As ItemMultipleChoice = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemMultipleChoice)
-                                            Assert.Equal({"1", "3", "5", "4"}, item.Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString.Trim))
-                                        End Sub)
-                      End Sub)
-            IO.File.Delete(file)
+            Workspace.Run(Sub(form) form.AppSettings.NotificationHideListLimited = False)
+            Dim shown As Integer = 0
+            For i As Integer = 1 To 2
+                Workspace.RunWithDialog(Sub(form)
+                                            form.NewTest()
+                                            DesignTree.Add(form.CurrentTest.MyDesignView, "List")
+                                        End Sub, Sub(dialog)
+                                                     shown += 1
+                                                     CType(dialog, FormNotification).CheckBoxNotShow.Checked = True
+                                                     Workspace.Click(dialog, "OK")
+                                                 End Sub)
+            Next
+            Assert.Equal(1, shown)
         End Sub
 
         Private Shared Function CapsAt(ByVal boxes() As AYTRichTextBoxPrintControl.RichTextBoxControl, ByVal count As Integer) As Boolean
@@ -68,20 +50,8 @@ Namespace ZallaLor.ValraVo.Tests
         End Function
 
         ''' <summary>
-        ''' Runs with the Limited edition on and no notice hidden, then puts the edition back.
+        ''' As a new user who has hidden no notice yet.
         ''' </summary>
-        Private Shared Sub AsLimited(ByVal action As Action)
-            Dim wasLimited As Boolean = MyGlobalVariables.Limited
-            MyGlobalVariables.Limited = True
-            Try
-                Workspace.Run(AddressOf ShowAllNotices)
-                action()
-            Finally
-                MyGlobalVariables.Limited = wasLimited
-                Workspace.Run(AddressOf ShowAllNotices)
-            End Try
-        End Sub
-
         Private Shared Sub ShowAllNotices(ByVal form As FormWorkspace)
             form.AppSettings.NotificationHideMatchingLimited = False
             form.AppSettings.NotificationHideListLimited = False

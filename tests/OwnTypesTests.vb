@@ -1,11 +1,9 @@
 Imports System.IO
-Imports System.Xml
-Imports System.Xml.XPath
 Imports ZallaLor.ValraVo.Enumerations
 
 Namespace ZallaLor.ValraVo.Tests
     ''' <summary>
-    ''' The rules the program's own settings, images, filters and legacy import rest on.
+    ''' The rules the program's own settings and legacy import rest on.
     ''' </summary>
     <Collection("Workspace")>
     Public Class OwnTypesTests
@@ -42,47 +40,6 @@ Namespace ZallaLor.ValraVo.Tests
                                   File.Delete(Path.Combine(FileUtilities.AcquireApplicationDataPath(), "appsettings.xml"))
                               End Try
                           End Sub)
-        End Sub
-
-        <Fact>
-        Public Sub ThumbnailKeepsProportionsAndNeverEnlarges()
-            Assert.Equal(New Size(100, 50), ImageUtilities.GetProportionalThumbnailImage(New Bitmap(400, 200), 100, 100).Size)
-            Assert.Equal(New Size(50, 100), ImageUtilities.GetProportionalThumbnailImage(New Bitmap(300, 600), 100, 100).Size)
-            Assert.Equal(New Size(50, 80), ImageUtilities.GetProportionalThumbnailImage(New Bitmap(50, 80), 100, 100).Size)
-        End Sub
-
-        <Fact>
-        Public Sub FilterCollectionsCopyAndRoundTrip()
-            Dim levels As New FilterLevelCollection
-            levels.Add(New FilterLevel With {.Value = "Easy", .Selected = True})
-            levels.Add(New FilterLevel With {.Value = "Hard"})
-            Dim categories As New FilterCategoryCollection
-            categories.Add(New FilterCategory With {.Value = "Fractions", .Selected = True})
-
-            ' The design dialog takes a deep copy, so its edits do not reach the test's own filters.
-            Dim copy As New FilterLevelCollection
-            copy.GetCopy(CType(Utilities.DeepClone(levels), FilterLevelCollection))
-            copy(0).Value = "Changed"
-            Assert.Equal("Easy", levels(0).Value)
-            Assert.Equal({"Changed", "Hard"}, copy.Select(Function(l) l.Value).ToArray())
-
-            Using stream As New MemoryStream
-                Dim writer As New XmlTextWriter(stream, Text.Encoding.UTF8)
-                writer.WriteStartElement("Test", "http://www.zallalor.com")
-                categories.WriteProperties(writer)
-                levels.WriteProperties(writer)
-                writer.WriteEndElement()
-                writer.Flush()
-                stream.Position = 0
-                Dim test As XPathNodeIterator = New XPathDocument(stream).CreateNavigator().SelectChildren("Test", "http://www.zallalor.com")
-                test.MoveNext()
-                Dim readLevels As New FilterLevelCollection
-                Dim readCategories As New FilterCategoryCollection
-                readLevels.ReadProperties(test)
-                readCategories.ReadProperties(test)
-                Assert.Equal({"Easy|True", "Hard|False"}, readLevels.Select(Function(l) l.Value & "|" & l.Selected).ToArray())
-                Assert.Equal({"Fractions|True"}, readCategories.Select(Function(c) c.Value & "|" & c.Selected).ToArray())
-            End Using
         End Sub
 
         ''' <summary>

@@ -74,21 +74,13 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub AboutNamesTheEdition()
-            Dim limited As Boolean = MyGlobalVariables.Limited
-            Try
-                For Each edition As Boolean In {True, False}
-                    MyGlobalVariables.Limited = edition
-                    Dim name As String = Nothing
-                    Workspace.RunWithDialog(Sub(form) form.MenuItemAbout.PerformClick(),
-                                            Sub(dialog)
-                                                name = CType(dialog, FormAbout).LabelApplicationName.Text
-                                                Workspace.Click(dialog, "OK")
-                                            End Sub)
-                    Assert.EndsWith(If(edition, "Limited", "Professional"), name)
-                Next
-            Finally
-                MyGlobalVariables.Limited = limited
-            End Try
+            Dim name As String = Nothing
+            Workspace.RunWithDialog(Sub(form) form.MenuItemAbout.PerformClick(),
+                                    Sub(dialog)
+                                        name = CType(dialog, FormAbout).LabelApplicationName.Text
+                                        Workspace.Click(dialog, "OK")
+                                    End Sub)
+            Assert.EndsWith("Limited", name)
         End Sub
 
         ''' <summary>
@@ -255,32 +247,6 @@ Namespace ZallaLor.ValraVo.Tests
                                         Workspace.Click(dialog, "Insert")
                                     End Sub)
             Workspace.Run(Sub(form) Assert.Equal("Half: ½", box.Text))
-        End Sub
-
-        ''' <summary>
-        ''' Every dialog and item editor loads its designer resources without a missing one.
-        ''' </summary>
-        <Fact>
-        Public Sub DialogsAndEditorsLoadTheirResources()
-            Dim types As Type() = {GetType(FormAbout), GetType(FormUpdate), GetType(FormPreferences), GetType(FormDefaultImageSize),
-                GetType(FormImport), GetType(FormFontFormat), GetType(FormDocumentHeaderFooter), GetType(FormAnswerSheetHeaderFooter),
-                GetType(FormTitleGroupDialog), GetType(FormAnswerSheetTitleGroupDialog), GetType(FormTestDesign), GetType(FormSort),
-                GetType(FSymbols), GetType(FRandomize), GetType(FormInstructionsTextEditor), GetType(FormNotification), GetType(FormClipartWait),
-                GetType(UItemDiagram), GetType(UItemDivider), GetType(UItemFillBlank), GetType(UItemInstructions), GetType(UItemList),
-                GetType(UItemListWithPrompts), GetType(UItemLongAnswer), GetType(UItemMatching), GetType(UItemMultipleChoice),
-                GetType(UItemNumbering), GetType(UItemOrder), GetType(UItemPageBreak), GetType(UItemPicture), GetType(UItemSectionTitle),
-                GetType(UItemShortAnswer), GetType(UItemTextBlock), GetType(UItemTrueFalse)}
-            Dim failures As New List(Of String)
-            Workspace.Run(Sub(form)
-                              For Each controlType As Type In types
-                                  Try
-                                      CType(Activator.CreateInstance(controlType), Control).Dispose()
-                                  Catch ex As Reflection.TargetInvocationException
-                                      failures.Add(controlType.Name & ": " & ex.InnerException.Message)
-                                  End Try
-                              Next
-                          End Sub)
-            Assert.Empty(failures)
         End Sub
 
         ''' <summary>

@@ -98,6 +98,18 @@ Namespace ZallaLor.ValraVo.Tests
             While Not ready.WaitOne(100)
                 If _form IsNot Nothing AndAlso _form.IsHandleCreated Then _form.Invoke(New MethodInvoker(AddressOf AnswerNotices))
             End While
+            _form.Invoke(New MethodInvoker(AddressOf HideNotices))
+        End Sub
+
+        ''' <summary>
+        ''' The user has read the other editors' notices as well (LimitedTests shows them again).
+        ''' </summary>
+        Private Sub HideNotices()
+            _form.AppSettings.NotificationHideMatchingLimited = True
+            _form.AppSettings.NotificationHideListLimited = True
+            _form.AppSettings.NotificationHideListPromptsLimited = True
+            _form.AppSettings.NotificationHideDiagramLimited = True
+            _form.AppSettings.NotificationHideMultipleChoiceLimited = True
         End Sub
 
         Private Sub AnswerNotices()
