@@ -63,7 +63,11 @@ Public Class FormFontDialog
         ButtonColor.Visible = Not HideColorOption
         PanelColor.Visible = Not HideColorOption
         ' Color.Empty (never set) shows as black.
-        PanelColor.BackColor = If(MyColor.IsEmpty, Color.Black, MyColor)
+        If MyColor.IsEmpty Then
+            PanelColor.BackColor = Color.Black
+        Else
+            PanelColor.BackColor = MyColor
+        End If
 
         m_loading = False
         UpdateSample()
@@ -100,7 +104,11 @@ Public Class FormFontDialog
         LabelSample.Font = sampleFont
         If m_sampleFont IsNot Nothing Then m_sampleFont.Dispose()
         m_sampleFont = sampleFont
-        LabelSample.ForeColor = If(HideColorOption, Color.Black, PanelColor.BackColor)
+        If HideColorOption Then
+            LabelSample.ForeColor = Color.Black
+        Else
+            LabelSample.ForeColor = PanelColor.BackColor
+        End If
     End Sub
 
     Private Sub Selection_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) _

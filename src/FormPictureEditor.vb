@@ -80,7 +80,11 @@ Public Class FormPictureEditor
                 .Width = Me.Width
                 .Height = Me.Height
             End If
-            .WindowState = If(Me.WindowState = FormWindowState.Maximized, FormWindowState.Maximized, FormWindowState.Normal)
+            If Me.WindowState = FormWindowState.Maximized Then
+                .WindowState = FormWindowState.Maximized
+            Else
+                .WindowState = FormWindowState.Normal
+            End If
             .SplitterDistance = SplitContainer1.SplitterDistance
         End With
     End Sub

@@ -118,7 +118,8 @@ Public Class FormSearch
 
         For i As Integer = m_boxIndex To boxes.Length - 1
             Dim box As RichTextBoxControl = boxes(i)
-            Dim start As Integer = If(i = m_boxIndex, m_position, 0)
+            Dim start As Integer = 0
+            If i = m_boxIndex Then start = m_position
             If box IsNot Nothing AndAlso start <= box.TextLength Then
                 Dim found As Integer = box.Find(TextBoxFind.Text, start, options)
                 If found >= 0 Then

@@ -299,7 +299,9 @@ Public Class ItemMatching
         ' packed place of that row, so "d" becomes "c" when row c was blank.
         Const letters As String = "abcdefghijklmnopqrstuvwxyz"
         For Each matchLetter As MatchIndex In Me.MatchIndexes
-            Dim packedRow As Integer = keptRows.IndexOf(If(matchLetter.Index.Trim.Length = 1, letters.IndexOf(matchLetter.Index.Trim), -1))
+            Dim formRow As Integer = -1
+            If matchLetter.Index.Trim.Length = 1 Then formRow = letters.IndexOf(matchLetter.Index.Trim)
+            Dim packedRow As Integer = keptRows.IndexOf(formRow)
             If packedRow >= 0 Then matchLetter.Index = letters(packedRow)
         Next
 

@@ -13,7 +13,7 @@ Public Class UAnswerSheetView
 
     Public Sub New()
         AnswerSheet.Zoom = FormWorkspace.AppSettings.AnswerSheetZoom
-        AddHandler AnswerSheet.OnUpdateGraphics, Sub(sender, e) UpdatePage()
+        AddHandler AnswerSheet.OnUpdateGraphics, AddressOf UpdateGraphics
         SetupView()
     End Sub
 

@@ -20,7 +20,7 @@ Public Class UDocumentView
     Public Sub New()
         Document.Zoom = FormWorkspace.AppSettings.DocumentZoom
         ' A printer chosen in the print dialog lays the pages out again.
-        AddHandler Document.OnUpdateGraphics, Sub(sender, e) UpdatePage()
+        AddHandler Document.OnUpdateGraphics, AddressOf UpdateGraphics
         SetupView()
     End Sub
 

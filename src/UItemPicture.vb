@@ -79,7 +79,11 @@ Public Class UItemPicture
     Private Sub Picture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPicture.Click, PictureBoxPicture.DoubleClick
         ' A Nothing result removes the picture and clears the thumbnail.
         QuestionImage = UTestItem.EditPicture(QuestionImage)
-        PictureBoxPicture.Image = If(QuestionImage Is Nothing, Nothing, ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxPicture.Width, PictureBoxPicture.Height))
+        If QuestionImage Is Nothing Then
+            PictureBoxPicture.Image = Nothing
+        Else
+            PictureBoxPicture.Image = ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxPicture.Width, PictureBoxPicture.Height)
+        End If
         ' The design view writes the item back and shows the picture in its list at once.
         EventPictureChanged()
     End Sub

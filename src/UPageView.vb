@@ -75,8 +75,17 @@ Public MustInherit Class UPageView
     Protected Sub UpdatePage()
         If PageCurrent > PageCount - 1 Then PageCurrent = Math.Max(0, PageCount - 1)
         PanelPage.Size = New Size(CInt(PageSize.Width * ModelZoom / 100), CInt(PageSize.Height * ModelZoom / 100))
-        ToolStripLabelPage.Text = "Page " & If(PageCount = 0, 0, PageCurrent + 1) & " of " & PageCount
+        Dim pageShown As Integer = 0
+        If PageCount <> 0 Then pageShown = PageCurrent + 1
+        ToolStripLabelPage.Text = "Page " & pageShown & " of " & PageCount
         PanelPage.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Handles the model's OnUpdateGraphics, which it raises when it has laid its pages out again.
+    ''' </summary>
+    Protected Sub UpdateGraphics(ByVal sender As Object, ByVal e As MyEventArgs)
+        UpdatePage()
     End Sub
 
     Private Sub MoveTo(ByVal page As Integer)

@@ -40,7 +40,9 @@ Namespace ZallaLor.ValraVo
             If Not String.IsNullOrEmpty(prefix) Then writer.WriteStartElement(prefix)
             For Each prop As PropertyInfo In GetSavedProperties(source.GetType())
                 Dim value As Object = prop.GetValue(source, Nothing)
-                writer.WriteElementString(prop.Name, If(value Is Nothing, String.Empty, ToXmlText(value)))
+                Dim text As String = String.Empty
+                If value IsNot Nothing Then text = ToXmlText(value)
+                writer.WriteElementString(prop.Name, text)
             Next
             If Not String.IsNullOrEmpty(prefix) Then writer.WriteEndElement()
 
@@ -66,7 +68,7 @@ Namespace ZallaLor.ValraVo
             Dim children As XPathNodeIterator = parent.SelectChildren(XPathNodeType.Element)
             While children.MoveNext()
                 Dim node As XPathNavigator = children.Current
-                Dim prop As PropertyInfo = properties.Find(Function(p) p.Name = node.LocalName)
+                Dim prop As PropertyInfo = FindProperty(properties, node.LocalName)
                 If prop Is Nothing OrElse node.SelectChildren(XPathNodeType.Element).Count > 0 Then Continue While
                 Try
                     prop.SetValue(target, FromXmlText(node.Value, prop.PropertyType), Nothing)
@@ -100,12 +102,20 @@ Namespace ZallaLor.ValraVo
                 Dim browsable As BrowsableAttribute = CType(Attribute.GetCustomAttribute(prop, GetType(BrowsableAttribute), True), BrowsableAttribute)
                 If browsable IsNot Nothing AndAlso browsable.Browsable AndAlso prop.CanRead AndAlso prop.GetSetMethod() IsNot Nothing _
                     AndAlso prop.GetIndexParameters().Length = 0 AndAlso IsSimpleType(prop.PropertyType) _
-                    AndAlso Not properties.Exists(Function(p) p.Name = prop.Name) Then
+                    AndAlso FindProperty(properties, prop.Name) Is Nothing Then
                     properties.Add(prop)
                 End If
             Next
             savedProperties(sourceType) = properties
             Return properties
+        End Function
+
+        ' The property with the given name, or Nothing.
+        Private Function FindProperty(ByVal properties As List(Of PropertyInfo), ByVal name As String) As PropertyInfo
+            For Each prop As PropertyInfo In properties
+                If prop.Name = name Then Return prop
+            Next
+            Return Nothing
         End Function
 
         Private Function IsSimpleType(ByVal valueType As Type) As Boolean
@@ -124,7 +134,9 @@ Namespace ZallaLor.ValraVo
             ElseIf TypeOf value Is Image Then
                 Dim valueImage As Image = CType(value, Image)
                 Using stream As New MemoryStream
-                    valueImage.Save(stream, If(valueImage.RawFormat.Equals(ImageFormat.Jpeg), ImageFormat.Jpeg, ImageFormat.Png))
+                    Dim format As ImageFormat = ImageFormat.Png
+                    If valueImage.RawFormat.Equals(ImageFormat.Jpeg) Then format = ImageFormat.Jpeg
+                    valueImage.Save(stream, format)
                     Return Convert.ToBase64String(stream.ToArray())
                 End Using
             End If
@@ -139,7 +151,10 @@ Namespace ZallaLor.ValraVo
                 If text.StartsWith("#", StringComparison.Ordinal) Then Return Color.FromArgb(Integer.Parse(text.Substring(1), NumberStyles.HexNumber, CultureInfo.InvariantCulture))
                 Return Color.FromName(text)
             End If
-            If valueType Is GetType(Font) Then Return If(text.Length = 0, Nothing, FontUtilities.GetFontFromString(text))
+            If valueType Is GetType(Font) Then
+                If text.Length = 0 Then Return Nothing
+                Return FontUtilities.GetFontFromString(text)
+            End If
             If GetType(Image).IsAssignableFrom(valueType) Then Return ImageUtilities.ImageFromBase64String(text)
             Return Convert.ChangeType(text, valueType, CultureInfo.InvariantCulture)
         End Function
