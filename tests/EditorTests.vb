@@ -133,10 +133,9 @@ Namespace ZallaLor.ValraVo.Tests
                                         matching.TextRight1.Text = "Paris"
                                         matching.TextLeft2.Text = "Norway"
                                         matching.TextRight2.Text = "Oslo"
-                                        matching.TextLeft26.Text = "Italy"
-                                        matching.TextRight26.Text = "Rome"
-                                        matching.ButtonShowMore.PerformClick()
-                                        matching.ButtonPictureItem26.PerformClick()
+                                        matching.TextLeft5.Text = "Italy"
+                                        matching.TextRight5.Text = "Rome"
+                                        matching.ButtonPictureItem5.PerformClick()
                                         ' A shuffle with blank rows between the pairs keeps every pair.
                                         matching.ButtonRandomize.PerformClick()
                                     End Sub, AddressOf PickPicture)
