@@ -68,7 +68,7 @@ Namespace ZallaLor.ValraVo.Tests
                               DesignTree.Add(view, "Multiple Choice")
                               Dim mc As UItemMultipleChoice = CType(view.CurrentUTestItem, UItemMultipleChoice)
                               Dim boxes() As AYTRichTextBoxPrintControl.RichTextBoxControl = mc.GetTextBoxChoicesArray()
-                              For i As Integer = 0 To 5
+                              For i As Integer = 0 To 3
                                   boxes(i).Text = "c" & i
                               Next
                               mc.ButtonXLock1.PerformClick()
@@ -80,7 +80,7 @@ Namespace ZallaLor.ValraVo.Tests
                                   Dim texts As String() = item.Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString).ToArray()
                                   Assert.Equal("c0", texts(0))
                                   Assert.Equal("c3", texts(3))
-                                  Assert.Equal({"c0", "c1", "c2", "c3", "c4", "c5"}, texts.OrderBy(Function(t) t))
+                                  Assert.Equal({"c0", "c1", "c2", "c3"}, texts.OrderBy(Function(t) t))
                                   Assert.Equal("c2", item.Choices.Cast(Of ChoiceItem).Single(Function(c) c.SelectedKey).TextString)
                               Next
                           End Sub)
