@@ -155,6 +155,7 @@ Partial Public Class UDesignView
             Me.ListViewDesignTestItems.Items(e.Index).ForeColor = SystemColors.GrayText
         End If
 
+        Me.UpdateCurrentUTestItem()
         ' ResetQuestionNumbers must come first: ResetListNumbers copies the new QuestionNumber
         ' values into the list.
         Me.ResetQuestionNumbers()
