@@ -103,8 +103,7 @@ Partial Public Class UDesignView
             Next
             m_blockListViewItemCheck = False
 
-            ' Index 0 is never reselected here, only later indexes.
-            If Me.CurrentDataItemIndex > 0 Then
+            If Me.CurrentDataItemIndex >= 0 Then
 
                 If Me.ListViewDesignTestItems.Items.Count > 0 Then
                     If Not Me.ListViewDesignTestItems.Items(Me.CurrentDataItemIndex) Is Nothing Then

@@ -24,5 +24,31 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal("Paris", view.TestItems(1).TextString2)
                           End Sub)
         End Sub
+
+        <Fact>
+        Public Sub TheFirstRowStaysSelectedWhenItsEditorRebuildsTheList()
+            Dim test As UTestDoc = Nothing
+            Workspace.RunWithDialog(Sub(form)
+                                        form.NewTest()
+                                        test = form.CurrentTest
+                                        Helpers.AddItems(test, "Matching")
+                                        CType(test.MyDesignView.CurrentUTestItem, UItemMatching).TextMarks.Text = "2"
+                                        Helpers.AddItems(test, "True False")
+                                        Helpers.SelectRows(test, 0)
+                                    End Sub, AddressOf AnswerNotice)
+            Workspace.Run(Sub(form)
+                              Assert.True(test.MyDesignView.ListViewDesignTestItems.Items(0).Selected)
+                              form.ButtonItemMoveDown.Command.Execute(form.ButtonItemMoveDown)
+                              Assert.Equal({"True False", "Matching"}, Helpers.Types(test))
+                          End Sub)
+        End Sub
+
+        ''' <summary>
+        ''' A user who has read the Limited edition's notice asks not to see it again.
+        ''' </summary>
+        Private Shared Sub AnswerNotice(ByVal notice As Form)
+            CType(notice, FormNotification).CheckBoxNotShow.Checked = True
+            CType(notice, FormNotification).ButtonOk.PerformClick()
+        End Sub
     End Class
 End Namespace
