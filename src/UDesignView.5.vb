@@ -385,8 +385,8 @@ Partial Public Class UDesignView
             item = New TestItem
             item = CType(TestItems(currentIndex).Clone(), TestItem)
 
-            'add it to clipboard items list
-            FormWorkspace.MyClipboardItems.Add(item)
+            'add it to the top of the clipboard items list, which keeps the rows' order
+            FormWorkspace.MyClipboardItems.Insert(0, item)
 
             TestItems.Remove(currentIndex)
         Next

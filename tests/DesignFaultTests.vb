@@ -43,6 +43,20 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
         End Sub
 
+        <Fact>
+        Public Sub CutAndPasteKeepTheItemsOrder()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Helpers.AddItems(test, "Multiple Choice", "True False", "Order")
+                              Helpers.SelectRows(test, 0, 1)
+                              form.ButtonItemCutItem.Command.Execute(form.ButtonItemCutItem)
+                              Helpers.SelectRows(test, 0)
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Assert.Equal({"Order", "Multiple Choice", "True False"}, Helpers.Types(test))
+                          End Sub)
+        End Sub
+
         ''' <summary>
         ''' A user who has read the Limited edition's notice asks not to see it again.
         ''' </summary>
