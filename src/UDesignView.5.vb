@@ -133,6 +133,7 @@ Partial Public Class UDesignView
                 command.ItemIndexes.Add(longCurrentDataItemIndex)
             Next
             DoMoveUpCommand(command)
+            AddUndo(command)
         End If
     End Sub
 
@@ -238,6 +239,7 @@ Partial Public Class UDesignView
                 command.ItemIndexes.Add(longCurrentDataItemIndex)
             Next
             DoMoveDownCommand(command)
+            AddUndo(command)
         End If
     End Sub
 

@@ -215,6 +215,12 @@ Partial Public Class UDesignView
             Case "InsertItem"
                 UndoInsertCommand(command)
 
+            Case "MoveUp"
+                UndoMoveUpCommand(command)
+
+            Case "MoveDown"
+                UndoMoveDownCommand(command)
+
         End Select
 
         My.Forms.FormWorkspace.UpdateUndoButtons()
@@ -232,6 +238,12 @@ Partial Public Class UDesignView
 
             Case "InsertItem"
                 DoInsertCommand(command)
+
+            Case "MoveUp"
+                DoMoveUpCommand(command)
+
+            Case "MoveDown"
+                DoMoveDownCommand(command)
 
         End Select
 

@@ -57,6 +57,34 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
         End Sub
 
+        <Fact>
+        Public Sub UndoAndRedoAMoveRestoreTheOrder()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Helpers.AddItems(test, "Multiple Choice", "True False", "Order")
+                              Helpers.SelectRows(test, 1)
+                              form.ButtonItemCopyItem.Command.Execute(form.ButtonItemCopyItem)
+                              Helpers.SelectRows(test, 2)
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Helpers.SelectRows(test, 3)
+                              form.ButtonItemMoveUp.Command.Execute(form.ButtonItemMoveUp)
+                              Assert.Equal({"Multiple Choice", "True False", "True False", "Order"}, Helpers.Types(test))
+                              Helpers.ClickItem(form.ButtonItemUndo)
+                              Assert.Equal({"Multiple Choice", "True False", "Order", "True False"}, Helpers.Types(test))
+                              Helpers.ClickItem(form.ButtonItemUndo)
+                              Assert.Equal({"Multiple Choice", "True False", "Order"}, Helpers.Types(test))
+                              Helpers.ClickItem(form.ButtonItemRedo)
+                              Helpers.ClickItem(form.ButtonItemRedo)
+                              Assert.Equal({"Multiple Choice", "True False", "True False", "Order"}, Helpers.Types(test))
+                              Helpers.SelectRows(test, 0, 1)
+                              form.ButtonItemMoveDown.Command.Execute(form.ButtonItemMoveDown)
+                              Assert.Equal({"True False", "Multiple Choice", "True False", "Order"}, Helpers.Types(test))
+                              Helpers.ClickItem(form.ButtonItemUndo)
+                              Assert.Equal({"Multiple Choice", "True False", "True False", "Order"}, Helpers.Types(test))
+                          End Sub)
+        End Sub
+
         ''' <summary>
         ''' A user who has read the Limited edition's notice asks not to see it again.
         ''' </summary>
