@@ -170,6 +170,7 @@ Public Class FormTestDesign
             ModifiedTestItems(n).IsActive = CBool(r.Cells.Item(0).FormattedValue)
             ModifiedTestItems(n).QuestionNumber = CStr(r.Cells.Item(2).Value)
             ModifiedTestItems(n).MarksValue = CStr(r.Cells.Item(4).Value)
+            ModifiedTestItems(n).IsSample = CBool(r.Cells.Item(10).FormattedValue)
             ModifiedTestItems(n).Level = CStr(r.Cells.Item(5).Value)
             ModifiedTestItems(n).Category = CStr(r.Cells.Item(6).Value)
             ModifiedTestItems(n).FilterShow = CBool(r.Cells.Item(11).FormattedValue)

@@ -85,6 +85,25 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
         End Sub
 
+        <Fact>
+        Public Sub DesignEditMarksZeroMakeASample()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, "True False", "True False")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.ButtonItemDesignEdit.Command.Execute(form.ButtonItemDesignEdit),
+                                    Sub(d)
+                                        CType(d, FormTestDesign).DataGridViewX1.Rows(0).Cells(4).Value = "0"
+                                        Workspace.Click(d, "Apply")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              Dim view As UDesignView = form.CurrentTest.MyDesignView
+                              Assert.True(view.TestItems(0).IsSample)
+                              Assert.Equal("S", view.ListViewDesignTestItems.Items(0).SubItems(2).Text)
+                              Assert.Equal("1", view.ListViewDesignTestItems.Items(1).SubItems(2).Text)
+                          End Sub)
+        End Sub
+
         ''' <summary>
         ''' A user who has read the Limited edition's notice asks not to see it again.
         ''' </summary>
