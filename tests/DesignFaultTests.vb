@@ -27,16 +27,13 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub TheFirstRowStaysSelectedWhenItsEditorRebuildsTheList()
-            Dim test As UTestDoc = Nothing
-            Workspace.RunWithDialog(Sub(form)
-                                        form.NewTest()
-                                        test = form.CurrentTest
-                                        Helpers.AddItems(test, "Matching")
-                                        CType(test.MyDesignView.CurrentUTestItem, UItemMatching).TextMarks.Text = "2"
-                                        Helpers.AddItems(test, "True False")
-                                        Helpers.SelectRows(test, 0)
-                                    End Sub, AddressOf AnswerNotice)
             Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Helpers.AddItems(test, "Matching")
+                              CType(test.MyDesignView.CurrentUTestItem, UItemMatching).TextMarks.Text = "2"
+                              Helpers.AddItems(test, "True False")
+                              Helpers.SelectRows(test, 0)
                               Assert.True(test.MyDesignView.ListViewDesignTestItems.Items(0).Selected)
                               form.ButtonItemMoveDown.Command.Execute(form.ButtonItemMoveDown)
                               Assert.Equal({"True False", "Matching"}, Helpers.Types(test))
@@ -102,14 +99,6 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal("S", view.ListViewDesignTestItems.Items(0).SubItems(2).Text)
                               Assert.Equal("1", view.ListViewDesignTestItems.Items(1).SubItems(2).Text)
                           End Sub)
-        End Sub
-
-        ''' <summary>
-        ''' A user who has read the Limited edition's notice asks not to see it again.
-        ''' </summary>
-        Private Shared Sub AnswerNotice(ByVal notice As Form)
-            CType(notice, FormNotification).CheckBoxNotShow.Checked = True
-            CType(notice, FormNotification).ButtonOk.PerformClick()
         End Sub
     End Class
 End Namespace
