@@ -449,23 +449,11 @@ Implements IDisposable
 
         Using pageSetupDialog1 As New System.Windows.Forms.PageSetupDialog
             pageSetupDialog1.Document = MyPrintDocument
-            ' In metric regions the margins are converted before the dialog opens, so the dialog
-            ' shows them in the right units.
-            If System.Globalization.RegionInfo.CurrentRegion.IsMetric Then
-                pageSetupDialog1.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog1.PageSettings.Margins, _
-                                                            PrinterUnit.ThousandthsOfAnInch, PrinterUnit.HundredthsOfAMillimeter)
-            End If
             Try
                 If pageSetupDialog1.ShowDialog(FormWorkspace) = DialogResult.OK Then
                     UpdatePageSettings()
                     Return DialogResult.OK
                 Else
-                    ' A cancelled dialog leaves the pre-converted margins on the page settings, so
-                    ' they are converted back here.
-                    If System.Globalization.RegionInfo.CurrentRegion.IsMetric Then
-                        pageSetupDialog1.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog1.PageSettings.Margins, _
-                                                                    PrinterUnit.HundredthsOfAMillimeter, PrinterUnit.ThousandthsOfAnInch)
-                    End If
                     Return DialogResult.Cancel
                 End If
             Catch ex As System.Drawing.Printing.InvalidPrinterException

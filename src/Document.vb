@@ -537,12 +537,6 @@ Namespace ZallaLor.ValraVo
             Using pageSetupDialog As New PageSetupDialog
                 pageSetupDialog.Document = MyPrintDocument
 
-                ' In metric regions the margins are converted before the dialog opens. They are
-                ' converted back only when the dialog is cancelled.
-                If RegionInfo.CurrentRegion.IsMetric Then
-                    pageSetupDialog.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog.PageSettings.Margins, PrinterUnit.ThousandthsOfAnInch, PrinterUnit.HundredthsOfAMillimeter)
-                End If
-
                 '//case: dialog ok
                 Try
                     If pageSetupDialog.ShowDialog(FormWorkspace) = DialogResult.OK Then
@@ -550,10 +544,6 @@ Namespace ZallaLor.ValraVo
                         Dim paperKind As String = pageSetupDialog.PrinterSettings.DefaultPageSettings.PaperSize.Kind.ToString
                         UpdatePageSettings()
                         Return DialogResult.OK
-                    End If
-
-                    If RegionInfo.CurrentRegion.IsMetric Then
-                        pageSetupDialog.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog.PageSettings.Margins, PrinterUnit.HundredthsOfAMillimeter, PrinterUnit.ThousandthsOfAnInch)
                     End If
 
                     Return DialogResult.Cancel
