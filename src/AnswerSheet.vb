@@ -352,6 +352,9 @@ Implements IDisposable
 
     Public Sub SetPrinterAndPageSettings()
         MyPrintDocument.PrinterSettings = DeepClone(FormWorkspace.CurrentPrinterSettings)
+        ' Mono's PrintDocument keeps its own page settings when it gets printer settings: it takes
+        ' theirs here, so the paper set on them below is the one laid out and saved.
+        MyPrintDocument.DefaultPageSettings = MyPrintDocument.PrinterSettings.DefaultPageSettings
 
         'This step is very important as it verifies that a proper
         'papersize exists on the selected printer and if not, it 

@@ -435,6 +435,9 @@ Namespace ZallaLor.ValraVo
         Public Sub SetPrinterAndPageSettings()
             '//set the default page settings
             MyPrintDocument.PrinterSettings = CType(Utilities.DeepClone(FormWorkspace.CurrentPrinterSettings), System.Drawing.Printing.PrinterSettings)
+            ' Mono's PrintDocument keeps its own page settings when it gets printer settings: it takes
+            ' theirs here, so the paper set on them below is the one laid out and saved.
+            MyPrintDocument.DefaultPageSettings = MyPrintDocument.PrinterSettings.DefaultPageSettings
 
             '//set the document properties from the settings stored in the xml file
             MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
