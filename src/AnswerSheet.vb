@@ -356,14 +356,13 @@ Implements IDisposable
         ' theirs here, so the paper set on them below is the one laid out and saved.
         MyPrintDocument.DefaultPageSettings = MyPrintDocument.PrinterSettings.DefaultPageSettings
 
-        'This step is very important as it verifies that a proper
-        'papersize exists on the selected printer and if not, it 
-        'synchronizes the printer papersize and selected papersize
-        MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
-
         ' A blank stored paper name means no page settings were saved yet, so the printer's own
-        ' orientation and margins are kept.
+        ' paper, orientation and margins are kept.
         If Not Properties.PageSettings.PaperName.Trim = String.Empty Then
+            'This step is very important as it verifies that a proper
+            'papersize exists on the selected printer and if not, it 
+            'synchronizes the printer papersize and selected papersize
+            MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
             MyPrintDocument.DefaultPageSettings.Landscape = Properties.PageSettings.Landscape
             MyPrintDocument.DefaultPageSettings.Margins.Left = Properties.PageSettings.MarginLeft
             MyPrintDocument.DefaultPageSettings.Margins.Top = Properties.PageSettings.MarginTop

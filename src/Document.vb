@@ -439,12 +439,11 @@ Namespace ZallaLor.ValraVo
             ' theirs here, so the paper set on them below is the one laid out and saved.
             MyPrintDocument.DefaultPageSettings = MyPrintDocument.PrinterSettings.DefaultPageSettings
 
-            '//set the document properties from the settings stored in the xml file
-            MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
-
-            ' Stored orientation and margins are applied only when a paper name was saved.
+            ' Stored paper, orientation and margins are applied only when a paper name was saved.
             ' Otherwise the printer defaults remain.
             If Properties.PageSettings.PaperName.Trim <> String.Empty Then
+                '//set the document properties from the settings stored in the xml file
+                MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
                 MyPrintDocument.DefaultPageSettings.Landscape = Properties.PageSettings.Landscape
                 MyPrintDocument.DefaultPageSettings.Margins.Left = Properties.PageSettings.MarginLeft
                 MyPrintDocument.DefaultPageSettings.Margins.Top = Properties.PageSettings.MarginTop

@@ -124,7 +124,9 @@ Public Class FormWorkspace
     End Function
 
     Public Sub NewTest()
-        AddTest("Test " & (_lastTestId + 1))
+        Dim test As UTestDoc = AddTest("Test " & (_lastTestId + 1))
+        test.MyDocumentView.Document.SetPrinterAndPageSettings()
+        test.MyAnswerSheetView.AnswerSheet.SetPrinterAndPageSettings()
     End Sub
 
     ''' <summary>

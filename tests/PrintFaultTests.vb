@@ -77,5 +77,17 @@ Namespace ZallaLor.ValraVo.Tests
             Assert.Equal(826, test.MyDocumentView.Document.MyPrintDocument.DefaultPageSettings.PaperSize.Height)
             Assert.Equal(826, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument.DefaultPageSettings.PaperSize.Height)
         End Sub
+
+        <Fact>
+        Public Sub NewTestIsLaidOutOnThePrintersPageAndSavesIt()
+            Workspace.Run(Sub(form)
+                              Dim paper As PaperSize = form.CurrentPrinterSettings.DefaultPageSettings.PaperSize
+                              form.NewTest()
+                              For Each test As UTestDoc In {form.CurrentTest, SaveAndReopen(form)}
+                                  Assert.Equal(New Size(paper.Width, paper.Height), New Size(test.MyDocumentView.Document.BoundsWidth, test.MyDocumentView.Document.BoundsHeight))
+                                  Assert.Equal(New Size(paper.Width, paper.Height), New Size(test.MyAnswerSheetView.AnswerSheet.BoundsWidth, test.MyAnswerSheetView.AnswerSheet.BoundsHeight))
+                              Next
+                          End Sub)
+        End Sub
     End Class
 End Namespace
