@@ -564,14 +564,12 @@ Implements IDisposable
             ' StandardPrintController does not show the status dialog that PrintDocument shows by
             ' default.
             MyPrintDocument.PrintController = New StandardPrintController
-            MyPrintDocument.OriginAtMargins = True
             formAnswerSheetPrintDialog.PrepareDialog(MyPrintDocument, Pages.Count)
             AddHandler formAnswerSheetPrintDialog.OnPrinterChanged, AddressOf OnPrinterChanged
             Dim result As DialogResult = formAnswerSheetPrintDialog.ShowDialog()
             If result = DialogResult.OK Then
                 formAnswerSheetPrintDialog.Refresh()
                 MyPrintDocument.PrinterSettings = DeepClone(formAnswerSheetPrintDialog.MyPrinterSettings)
-                MyPrintDocument.DefaultPageSettings = DeepClone(formAnswerSheetPrintDialog.MyPrinterSettings.DefaultPageSettings)
 
                 m_evenOrOddPages = False
                 ' Odd-only or even-only printing applies only when there is more than one page,
@@ -652,10 +650,13 @@ Implements IDisposable
     End Sub
 
     Private Sub MyPrintDocumentPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles MyPrintDocument.PrintPage
-        Dim answerSheetMarginLeft As Integer = e.PageSettings.Margins.Left
-        Dim answerSheetMarginTop As Integer = e.PageSettings.Margins.Top
+        ' Mono's print graphics starts at the paper's corner and places text in points but shapes
+        ' in hundredths of an inch: drawn in points scaled to hundredths of an inch, both land
+        ' where the layout puts them.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
         Try
-            Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, answerSheetMarginLeft, answerSheetMarginTop, True)
+            Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, 0, 0, True)
         Catch ex As System.ArgumentOutOfRangeException
             ' An index past the last page ends the job instead of throwing out of the print loop.
             ' The counter is reset to 0 for the same reason as below.

@@ -679,9 +679,6 @@ Namespace ZallaLor.ValraVo
             MyPrintDocument.PrinterSettings.ToPage = Pages.Count
             ' StandardPrintController prints without the framework's status dialog.
             MyPrintDocument.PrintController = New StandardPrintController
-            ' With OriginAtMargins, the page graphics origin is the top-left margin corner rather
-            ' than the paper corner.
-            MyPrintDocument.OriginAtMargins = True
 
             formPrintDialog.PrepareDialog(MyPrintDocument, Pages.Count)
             AddHandler formPrintDialog.OnPrinterChanged, AddressOf OnPrinterChanged
@@ -694,9 +691,6 @@ Namespace ZallaLor.ValraVo
 
             '//set the default printer settings
             MyPrintDocument.PrinterSettings = CType(Utilities.DeepClone(formPrintDialog.MyPrinterSettings), System.Drawing.Printing.PrinterSettings)
-            ' Deep copies keep the document's settings independent of the dialog's objects after
-            ' the dialog is gone.
-            MyPrintDocument.DefaultPageSettings = CType(Utilities.DeepClone(formPrintDialog.MyPrinterSettings.DefaultPageSettings), System.Drawing.Printing.PageSettings)
 
             'print only odd or only even pages
             If Me.Pages.Count > 1 AndAlso (formPrintDialog.RadioButtonOddPages.Checked Or formPrintDialog.RadioButtonEvenPages.Checked) Then
@@ -776,15 +770,16 @@ Namespace ZallaLor.ValraVo
         ''' when printing odd or even pages only.
         ''' </summary>
         Private Sub MyPrintDocumentPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
-            Dim leftMargin As Integer
-            Dim topMargin As Integer
-            leftMargin = e.PageSettings.Margins.Left
-            topMargin = e.PageSettings.Margins.Top
+            ' Mono's print graphics starts at the paper's corner and places text in points but
+            ' shapes in hundredths of an inch: drawn in points scaled to hundredths of an inch,
+            ' both land where the layout puts them.
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
 
             Try
                 ' Always draws at zoom 1 and passes m_printKey, so the same page layout prints as
                 ' a worksheet or as an answer key.
-                Me.Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, leftMargin, topMargin, True)
+                Me.Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, 0, 0, True)
             Catch outOfRange As System.ArgumentOutOfRangeException
                 ' Ends the job cleanly when the index runs past the pages that exist, and resets
                 ' the counter for the next job.

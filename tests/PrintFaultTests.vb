@@ -89,5 +89,145 @@ Namespace ZallaLor.ValraVo.Tests
                               Next
                           End Sub)
         End Sub
+
+        ''' <summary>
+        ''' Answers Page Setup with 15 mm margins and the landscape page.
+        ''' </summary>
+        Private Shared Sub SetMarginsAndLandscape(ByVal dialog As Form)
+            For Each box As Control In Workspace.AllControls(dialog)
+                If box.Name.StartsWith("textbox_") Then box.Text = "15"
+                If box.Name = "radio_landscape" Then CType(box, RadioButton).Checked = True
+            Next
+            Workspace.Click(dialog, "OK")
+        End Sub
+
+        <Fact>
+        Public Sub PrintingLeavesThePageSetupAsItWas()
+            Dim printer As PrinterSettings = Nothing
+            Dim test As UTestDoc = Nothing
+            Workspace.Run(Sub(form)
+                              printer = form.CurrentPrinterSettings
+                              form.NewTest()
+                              test = form.CurrentTest
+                              TrueFalse(test, "Paris is in France.")
+                          End Sub)
+            For i As Integer = 1 To 2
+                Print(test.MyDocumentView.Document.MyPrintDocument, Function(form) form.MenuItemDocumentPrint, AddressOf AnswerNothing)
+                Print(test.MyAnswerSheetView.AnswerSheet.MyPrintDocument, Function(form) form.MenuItemAnswerSheetPrint, AddressOf AnswerNothing)
+                If i = 1 Then
+                    Workspace.RunWithDialog(Sub(form) form.MenuItemDocumentPageSetup.PerformClick(), AddressOf SetMarginsAndLandscape)
+                    Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetPageSetup.PerformClick(), AddressOf SetMarginsAndLandscape)
+                End If
+            Next
+            Workspace.Run(Sub(form)
+                              form.CurrentPrinterSettings = printer
+                              test = SaveAndReopen(form)
+                          End Sub)
+            For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
+                Assert.Equal(New Margins(59, 59, 59, 59), document.DefaultPageSettings.Margins)
+                Assert.True(document.DefaultPageSettings.Landscape)
+            Next
+        End Sub
+
+        Private Shared Sub AnswerNothing(ByVal dialog As FormPrintDialog)
+        End Sub
+
+        ''' <summary>
+        ''' Runs a tool and gives what it writes.
+        ''' </summary>
+        Private Shared Function RunTool(ByVal tool As String, ByVal arguments As String) As String
+            Dim info As New ProcessStartInfo(tool, arguments)
+            info.UseShellExecute = False
+            info.RedirectStandardOutput = True
+            Using p As Process = Process.Start(info)
+                Dim output As String = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                Return output
+            End Using
+        End Function
+
+        ''' <summary>
+        ''' Prints one worksheet or one key through the print dialog and gives the file that the
+        ''' CUPS queue PDF writes into the PDF folder of the user's home (tests/run sets HOME to
+        ''' another folder, so the home comes from the password file).
+        ''' </summary>
+        Private Shared Function PrintToPdf(ByVal document As PrintDocument, ByVal menu As Func(Of FormWorkspace, ToolStripMenuItem), ByVal key As Boolean) As String
+            Dim folder As String = Path.Combine(RunTool("getent", "passwd " & Environment.UserName).Split(":"c)(5), "PDF")
+            Dim before As New List(Of String)(Directory.GetFiles(folder))
+            Print(document, menu, Sub(dialog)
+                                      dialog.NumericUpDownDocs.Value = If(key, 0, 1)
+                                      dialog.NumericUpDownKeys.Value = If(key, 1, 0)
+                                  End Sub)
+            For i As Integer = 1 To 100
+                Threading.Thread.Sleep(300)
+                For Each file As String In Directory.GetFiles(folder)
+                    If Not before.Contains(file) AndAlso RunTool("lpstat", "-o").Trim() = String.Empty Then Return file
+                Next
+            Next
+            Throw New TimeoutException("The PDF queue wrote no file.")
+        End Function
+
+        ''' <summary>
+        ''' The first page of a PDF at 30 dots per inch, in grey.
+        ''' </summary>
+        Private Shared Function FirstPage(ByVal pdf As String) As Bitmap
+            RunTool("pdftoppm", "-r 30 -gray -png -singlefile -f 1 """ & pdf & """ """ & pdf & """")
+            Using image As New Bitmap(pdf & ".png")
+                Return New Bitmap(image)
+            End Using
+        End Function
+
+        ''' <summary>
+        ''' Compares the first printed page with the view's first page exported to PDF, with or
+        ''' without the key: gives the share of dark pixels of either page that have no dark pixel
+        ''' next to them on the other.
+        ''' </summary>
+        Private Shared Function PageDifference(ByVal printed As String, ByVal view As UPageView, ByVal key As Boolean) As Double
+            Dim exported As String = Path.GetTempFileName()
+            Workspace.Run(Sub(form)
+                              view.ButtonKeyView.Checked = key
+                              view.ExportPdf(exported)
+                              view.ButtonKeyView.Checked = False
+                          End Sub)
+            Dim pages As Bitmap() = {FirstPage(printed), FirstPage(exported)}
+            Dim dark As Integer
+            Dim unmatched As Integer
+            For Each page As Bitmap In pages
+                Dim other As Bitmap = pages(1 - Array.IndexOf(pages, page))
+                For x As Integer = 1 To Math.Min(page.Width, other.Width) - 2
+                    For y As Integer = 1 To Math.Min(page.Height, other.Height) - 2
+                        If page.GetPixel(x, y).R < 128 Then
+                            dark += 1
+                            Dim near As Boolean = False
+                            For Each dx As Integer In {-1, 0, 1}
+                                For Each dy As Integer In {-1, 0, 1}
+                                    If other.GetPixel(x + dx, y + dy).R < 128 Then near = True
+                                Next
+                            Next
+                            If Not near Then unmatched += 1
+                        End If
+                    Next
+                Next
+            Next
+            Return unmatched / dark
+        End Function
+
+        <Fact>
+        Public Sub PrintedPagesMatchTheExportedPdf()
+            Dim test As UTestDoc = Nothing
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              test = form.CurrentTest
+                              AddFourQuestions(test)
+                              test.TabControlViews.SelectedTabIndex = 1
+                              test.TabControlViews.SelectedTabIndex = 2
+                          End Sub)
+            Dim document As PrintDocument = test.MyDocumentView.Document.MyPrintDocument
+            Dim sheet As PrintDocument = test.MyAnswerSheetView.AnswerSheet.MyPrintDocument
+            ' Before the mend, 80 % and more of the printed page was out of place.
+            Assert.InRange(PageDifference(PrintToPdf(document, Function(form) form.MenuItemDocumentPrint, False), test.MyDocumentView, False), 0, 0.3)
+            Assert.InRange(PageDifference(PrintToPdf(document, Function(form) form.MenuItemDocumentPrint, True), test.MyDocumentView, True), 0, 0.3)
+            Assert.InRange(PageDifference(PrintToPdf(sheet, Function(form) form.MenuItemAnswerSheetPrint, False), test.MyAnswerSheetView, False), 0, 0.3)
+        End Sub
     End Class
 End Namespace
