@@ -228,7 +228,6 @@ Partial Class FormPrintDialog
         '
         'ButtonOk
         '
-        Me.ButtonOk.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.ButtonOk.Location = New System.Drawing.Point(216, 264)
         Me.ButtonOk.Name = "ButtonOk"
         Me.ButtonOk.Size = New System.Drawing.Size(75, 23)

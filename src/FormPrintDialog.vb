@@ -105,15 +105,28 @@ Public Class FormPrintDialog
         If RadioButtonEvenPages.Checked AndAlso fromPage Mod 2 = 1 Then fromPage += 1
 
         If fromPage > toPage Then
-            ' Keeps the dialog open.
-            Me.DialogResult = DialogResult.None
             ShowInfoMessage(Me, "There are no pages to print in this page range.")
             Return
         End If
 
-        MyPrinterSettings.PrintRange = If(RadioButtonRangePages.Checked, PrintRange.SomePages, PrintRange.AllPages)
+        If RadioButtonRangePages.Checked Then
+            MyPrinterSettings.PrintRange = PrintRange.SomePages
+        Else
+            MyPrinterSettings.PrintRange = PrintRange.AllPages
+        End If
         MyPrinterSettings.FromPage = fromPage
         MyPrinterSettings.ToPage = toPage
+        ' The Print button ends the dialog here only: Mono ends it at once when the button has a
+        ' DialogResult, and setting None afterwards does not keep it open.
+        Me.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Sub NumericUpDown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles NumericUpDownFromPage.Leave, NumericUpDownToPage.Leave, NumericUpDownDocs.Leave, NumericUpDownKeys.Leave
+        ' Mono may pass over a number typed into a box: leaving the box takes the typed number.
+        Dim box As NumericUpDown = CType(sender, NumericUpDown)
+        Dim number As Decimal
+        If Decimal.TryParse(box.Text, number) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, number))
     End Sub
 
 End Class

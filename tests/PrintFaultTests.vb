@@ -132,6 +132,47 @@ Namespace ZallaLor.ValraVo.Tests
         Private Shared Sub AnswerNothing(ByVal dialog As FormPrintDialog)
         End Sub
 
+        Private _printDialogClosed As Boolean
+
+        Private Sub NotePrintDialogClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+            _printDialogClosed = True
+        End Sub
+
+        ''' <summary>
+        ''' Asks for pages 2 to 1 and answers the message; then asks for pages 1 to 2 and types one
+        ''' key copy into its box, leaving it for the Print button.
+        ''' </summary>
+        Private Sub CorrectTheRangeAndTypeOneKey(ByVal dialog As FormPrintDialog)
+            AddHandler dialog.FormClosing, AddressOf NotePrintDialogClosing
+            dialog.RadioButtonRangePages.Checked = True
+            dialog.NumericUpDownFromPage.Value = 2
+            dialog.NumericUpDownToPage.Value = 1
+            Editing.ClickThrough(dialog, Sub() Workspace.Click(dialog, "Print"), Sub(message) Workspace.Click(message, "OK"))
+            Assert.False(_printDialogClosed)
+            dialog.NumericUpDownFromPage.Value = 1
+            dialog.NumericUpDownToPage.Value = 2
+            dialog.NumericUpDownKeys.Focus()
+            For Each box As Control In dialog.NumericUpDownKeys.Controls
+                If TypeOf box Is TextBox Then box.Text = "1"
+            Next
+            dialog.ButtonOk.Focus()
+        End Sub
+
+        <Fact>
+        Public Sub WrongPageRangeKeepsThePrintDialogOpenAndTypedCopiesCount()
+            Dim document As Document = Nothing
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              TrueFalse(form.CurrentTest, "One?")
+                              AddQuestion(form.CurrentTest, New ItemPageBreak)
+                              TrueFalse(form.CurrentTest, "Two?")
+                              document = form.CurrentTest.MyDocumentView.Document
+                          End Sub)
+            Dim jobs As List(Of Integer) = Print(document.MyPrintDocument, Function(form) form.MenuItemDocumentPrint, AddressOf CorrectTheRangeAndTypeOneKey)
+            ' The worksheet and the typed key, pages 1 and 2 each.
+            Assert.Equal({2, 2}, jobs)
+        End Sub
+
         ''' <summary>
         ''' Runs a tool and gives what it writes.
         ''' </summary>
