@@ -464,8 +464,15 @@ Module Utilities
     ''' sets: the page range, the copies and the default page settings.
     ''' </summary>
     Private Function CopyPrinterSettings(ByVal source As Printing.PrinterSettings) As Printing.PrinterSettings
-        Dim copy As New Printing.PrinterSettings With {.PrinterName = source.PrinterName, .Copies = source.Copies, .Collate = source.Collate,
-            .MinimumPage = source.MinimumPage, .MaximumPage = source.MaximumPage, .FromPage = source.FromPage, .ToPage = source.ToPage, .PrintRange = source.PrintRange}
+        Dim copy As New Printing.PrinterSettings
+        copy.PrinterName = source.PrinterName
+        copy.Copies = source.Copies
+        copy.Collate = source.Collate
+        copy.MinimumPage = source.MinimumPage
+        copy.MaximumPage = source.MaximumPage
+        copy.FromPage = source.FromPage
+        copy.ToPage = source.ToPage
+        copy.PrintRange = source.PrintRange
         With copy.DefaultPageSettings
             .Landscape = source.DefaultPageSettings.Landscape
             .Margins = CType(source.DefaultPageSettings.Margins.Clone(), Printing.Margins)
