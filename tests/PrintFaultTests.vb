@@ -41,8 +41,10 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub PageSetupTwiceWithOkKeepsTheMargins()
+            Dim printer As PrinterSettings = Nothing
             Dim test As UTestDoc = Nothing
             Workspace.Run(Sub(form)
+                              printer = form.CurrentPrinterSettings
                               form.NewTest()
                               test = form.CurrentTest
                           End Sub)
@@ -50,6 +52,7 @@ Namespace ZallaLor.ValraVo.Tests
                 Workspace.RunWithDialog(Sub(form) form.MenuItemDocumentPageSetup.PerformClick(), AddressOf AcceptPageSetup)
                 Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetPageSetup.PerformClick(), AddressOf AcceptPageSetup)
             Next
+            Workspace.Run(Sub(form) form.CurrentPrinterSettings = printer)
             ' One inch shows as 25 mm each time; Mono's dialog gives whole millimetres back.
             Assert.Equal({"25", "25", "25", "25"}, _shownMargins)
             For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
@@ -132,6 +135,11 @@ Namespace ZallaLor.ValraVo.Tests
         Private Shared Sub AnswerNothing(ByVal dialog As FormPrintDialog)
         End Sub
 
+        Private Shared Sub OneKeyOnly(ByVal dialog As FormPrintDialog)
+            dialog.NumericUpDownDocs.Value = 0
+            dialog.NumericUpDownKeys.Value = 1
+        End Sub
+
         Private _printDialogClosed As Boolean
 
         Private Sub NotePrintDialogClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
@@ -188,17 +196,14 @@ Namespace ZallaLor.ValraVo.Tests
         End Function
 
         ''' <summary>
-        ''' Prints one worksheet or one key through the print dialog and gives the file that the
+        ''' Prints through the print dialog, which answer sets up, and gives the file that the
         ''' CUPS queue PDF writes into the PDF folder of the user's home (tests/run sets HOME to
         ''' another folder, so the home comes from the password file).
         ''' </summary>
-        Private Shared Function PrintToPdf(ByVal document As PrintDocument, ByVal menu As Func(Of FormWorkspace, ToolStripMenuItem), ByVal key As Boolean) As String
+        Private Shared Function PrintToPdf(ByVal document As PrintDocument, ByVal menu As Func(Of FormWorkspace, ToolStripMenuItem), ByVal answer As Action(Of FormPrintDialog)) As String
             Dim folder As String = Path.Combine(RunTool("getent", "passwd " & Environment.UserName).Split(":"c)(5), "PDF")
             Dim before As New List(Of String)(Directory.GetFiles(folder))
-            Print(document, menu, Sub(dialog)
-                                      dialog.NumericUpDownDocs.Value = If(key, 0, 1)
-                                      dialog.NumericUpDownKeys.Value = If(key, 1, 0)
-                                  End Sub)
+            Print(document, menu, answer)
             For i As Integer = 1 To 100
                 Threading.Thread.Sleep(300)
                 For Each file As String In Directory.GetFiles(folder)
@@ -266,9 +271,9 @@ Namespace ZallaLor.ValraVo.Tests
             Dim document As PrintDocument = test.MyDocumentView.Document.MyPrintDocument
             Dim sheet As PrintDocument = test.MyAnswerSheetView.AnswerSheet.MyPrintDocument
             ' Before the mend, 80 % and more of the printed page was out of place.
-            Assert.InRange(PageDifference(PrintToPdf(document, Function(form) form.MenuItemDocumentPrint, False), test.MyDocumentView, False), 0, 0.3)
-            Assert.InRange(PageDifference(PrintToPdf(document, Function(form) form.MenuItemDocumentPrint, True), test.MyDocumentView, True), 0, 0.3)
-            Assert.InRange(PageDifference(PrintToPdf(sheet, Function(form) form.MenuItemAnswerSheetPrint, False), test.MyAnswerSheetView, False), 0, 0.3)
+            Assert.InRange(PageDifference(PrintToPdf(document, Function(form) form.MenuItemDocumentPrint, AddressOf AnswerNothing), test.MyDocumentView, False), 0, 0.3)
+            Assert.InRange(PageDifference(PrintToPdf(document, Function(form) form.MenuItemDocumentPrint, AddressOf OneKeyOnly), test.MyDocumentView, True), 0, 0.3)
+            Assert.InRange(PageDifference(PrintToPdf(sheet, Function(form) form.MenuItemAnswerSheetPrint, AddressOf AnswerNothing), test.MyAnswerSheetView, False), 0, 0.3)
         End Sub
     End Class
 End Namespace
