@@ -217,8 +217,9 @@ Namespace ZallaLor.ValraVo.Tests
         ''' The first page of a PDF at 30 dots per inch, in grey.
         ''' </summary>
         Private Shared Function FirstPage(ByVal pdf As String) As Bitmap
-            RunTool("pdftoppm", "-r 30 -gray -png -singlefile -f 1 """ & pdf & """ """ & pdf & """")
-            Using image As New Bitmap(pdf & ".png")
+            Dim file As String = Path.GetTempFileName()
+            RunTool("pdftoppm", "-r 30 -gray -png -singlefile -f 1 """ & pdf & """ """ & file & """")
+            Using image As New Bitmap(file & ".png")
                 Return New Bitmap(image)
             End Using
         End Function
