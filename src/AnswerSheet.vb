@@ -352,15 +352,17 @@ Implements IDisposable
 
     Public Sub SetPrinterAndPageSettings()
         MyPrintDocument.PrinterSettings = DeepClone(FormWorkspace.CurrentPrinterSettings)
-
-        'This step is very important as it verifies that a proper
-        'papersize exists on the selected printer and if not, it 
-        'synchronizes the printer papersize and selected papersize
-        MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
+        ' Mono's PrintDocument keeps its own page settings when it gets printer settings: it takes
+        ' theirs here, so the paper set on them below is the one laid out and saved.
+        MyPrintDocument.DefaultPageSettings = MyPrintDocument.PrinterSettings.DefaultPageSettings
 
         ' A blank stored paper name means no page settings were saved yet, so the printer's own
-        ' orientation and margins are kept.
+        ' paper, orientation and margins are kept.
         If Not Properties.PageSettings.PaperName.Trim = String.Empty Then
+            'This step is very important as it verifies that a proper
+            'papersize exists on the selected printer and if not, it 
+            'synchronizes the printer papersize and selected papersize
+            MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
             MyPrintDocument.DefaultPageSettings.Landscape = Properties.PageSettings.Landscape
             MyPrintDocument.DefaultPageSettings.Margins.Left = Properties.PageSettings.MarginLeft
             MyPrintDocument.DefaultPageSettings.Margins.Top = Properties.PageSettings.MarginTop
@@ -449,23 +451,11 @@ Implements IDisposable
 
         Using pageSetupDialog1 As New System.Windows.Forms.PageSetupDialog
             pageSetupDialog1.Document = MyPrintDocument
-            ' In metric regions the margins are converted before the dialog opens, so the dialog
-            ' shows them in the right units.
-            If System.Globalization.RegionInfo.CurrentRegion.IsMetric Then
-                pageSetupDialog1.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog1.PageSettings.Margins, _
-                                                            PrinterUnit.ThousandthsOfAnInch, PrinterUnit.HundredthsOfAMillimeter)
-            End If
             Try
                 If pageSetupDialog1.ShowDialog(FormWorkspace) = DialogResult.OK Then
                     UpdatePageSettings()
                     Return DialogResult.OK
                 Else
-                    ' A cancelled dialog leaves the pre-converted margins on the page settings, so
-                    ' they are converted back here.
-                    If System.Globalization.RegionInfo.CurrentRegion.IsMetric Then
-                        pageSetupDialog1.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog1.PageSettings.Margins, _
-                                                                    PrinterUnit.HundredthsOfAMillimeter, PrinterUnit.ThousandthsOfAnInch)
-                    End If
                     Return DialogResult.Cancel
                 End If
             Catch ex As System.Drawing.Printing.InvalidPrinterException
@@ -574,14 +564,12 @@ Implements IDisposable
             ' StandardPrintController does not show the status dialog that PrintDocument shows by
             ' default.
             MyPrintDocument.PrintController = New StandardPrintController
-            MyPrintDocument.OriginAtMargins = True
             formAnswerSheetPrintDialog.PrepareDialog(MyPrintDocument, Pages.Count)
             AddHandler formAnswerSheetPrintDialog.OnPrinterChanged, AddressOf OnPrinterChanged
             Dim result As DialogResult = formAnswerSheetPrintDialog.ShowDialog()
             If result = DialogResult.OK Then
                 formAnswerSheetPrintDialog.Refresh()
                 MyPrintDocument.PrinterSettings = DeepClone(formAnswerSheetPrintDialog.MyPrinterSettings)
-                MyPrintDocument.DefaultPageSettings = DeepClone(formAnswerSheetPrintDialog.MyPrinterSettings.DefaultPageSettings)
 
                 m_evenOrOddPages = False
                 ' Odd-only or even-only printing applies only when there is more than one page,
@@ -662,10 +650,13 @@ Implements IDisposable
     End Sub
 
     Private Sub MyPrintDocumentPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles MyPrintDocument.PrintPage
-        Dim answerSheetMarginLeft As Integer = e.PageSettings.Margins.Left
-        Dim answerSheetMarginTop As Integer = e.PageSettings.Margins.Top
+        ' Mono's print graphics starts at the paper's corner and places text in points but shapes
+        ' in hundredths of an inch: drawn in points scaled to hundredths of an inch, both land
+        ' where the layout puts them.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ScaleTransform(0.72F, 0.72F)
         Try
-            Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, answerSheetMarginLeft, answerSheetMarginTop, True)
+            Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, 0, 0, True)
         Catch ex As System.ArgumentOutOfRangeException
             ' An index past the last page ends the job instead of throwing out of the print loop.
             ' The counter is reset to 0 for the same reason as below.

@@ -435,13 +435,15 @@ Namespace ZallaLor.ValraVo
         Public Sub SetPrinterAndPageSettings()
             '//set the default page settings
             MyPrintDocument.PrinterSettings = CType(Utilities.DeepClone(FormWorkspace.CurrentPrinterSettings), System.Drawing.Printing.PrinterSettings)
+            ' Mono's PrintDocument keeps its own page settings when it gets printer settings: it takes
+            ' theirs here, so the paper set on them below is the one laid out and saved.
+            MyPrintDocument.DefaultPageSettings = MyPrintDocument.PrinterSettings.DefaultPageSettings
 
-            '//set the document properties from the settings stored in the xml file
-            MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
-
-            ' Stored orientation and margins are applied only when a paper name was saved.
+            ' Stored paper, orientation and margins are applied only when a paper name was saved.
             ' Otherwise the printer defaults remain.
             If Properties.PageSettings.PaperName.Trim <> String.Empty Then
+                '//set the document properties from the settings stored in the xml file
+                MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
                 MyPrintDocument.DefaultPageSettings.Landscape = Properties.PageSettings.Landscape
                 MyPrintDocument.DefaultPageSettings.Margins.Left = Properties.PageSettings.MarginLeft
                 MyPrintDocument.DefaultPageSettings.Margins.Top = Properties.PageSettings.MarginTop
@@ -537,12 +539,6 @@ Namespace ZallaLor.ValraVo
             Using pageSetupDialog As New PageSetupDialog
                 pageSetupDialog.Document = MyPrintDocument
 
-                ' In metric regions the margins are converted before the dialog opens. They are
-                ' converted back only when the dialog is cancelled.
-                If RegionInfo.CurrentRegion.IsMetric Then
-                    pageSetupDialog.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog.PageSettings.Margins, PrinterUnit.ThousandthsOfAnInch, PrinterUnit.HundredthsOfAMillimeter)
-                End If
-
                 '//case: dialog ok
                 Try
                     If pageSetupDialog.ShowDialog(FormWorkspace) = DialogResult.OK Then
@@ -550,10 +546,6 @@ Namespace ZallaLor.ValraVo
                         Dim paperKind As String = pageSetupDialog.PrinterSettings.DefaultPageSettings.PaperSize.Kind.ToString
                         UpdatePageSettings()
                         Return DialogResult.OK
-                    End If
-
-                    If RegionInfo.CurrentRegion.IsMetric Then
-                        pageSetupDialog.PageSettings.Margins = PrinterUnitConvert.Convert(pageSetupDialog.PageSettings.Margins, PrinterUnit.HundredthsOfAMillimeter, PrinterUnit.ThousandthsOfAnInch)
                     End If
 
                     Return DialogResult.Cancel
@@ -687,9 +679,6 @@ Namespace ZallaLor.ValraVo
             MyPrintDocument.PrinterSettings.ToPage = Pages.Count
             ' StandardPrintController prints without the framework's status dialog.
             MyPrintDocument.PrintController = New StandardPrintController
-            ' With OriginAtMargins, the page graphics origin is the top-left margin corner rather
-            ' than the paper corner.
-            MyPrintDocument.OriginAtMargins = True
 
             formPrintDialog.PrepareDialog(MyPrintDocument, Pages.Count)
             AddHandler formPrintDialog.OnPrinterChanged, AddressOf OnPrinterChanged
@@ -702,9 +691,6 @@ Namespace ZallaLor.ValraVo
 
             '//set the default printer settings
             MyPrintDocument.PrinterSettings = CType(Utilities.DeepClone(formPrintDialog.MyPrinterSettings), System.Drawing.Printing.PrinterSettings)
-            ' Deep copies keep the document's settings independent of the dialog's objects after
-            ' the dialog is gone.
-            MyPrintDocument.DefaultPageSettings = CType(Utilities.DeepClone(formPrintDialog.MyPrinterSettings.DefaultPageSettings), System.Drawing.Printing.PageSettings)
 
             'print only odd or only even pages
             If Me.Pages.Count > 1 AndAlso (formPrintDialog.RadioButtonOddPages.Checked Or formPrintDialog.RadioButtonEvenPages.Checked) Then
@@ -784,15 +770,16 @@ Namespace ZallaLor.ValraVo
         ''' when printing odd or even pages only.
         ''' </summary>
         Private Sub MyPrintDocumentPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
-            Dim leftMargin As Integer
-            Dim topMargin As Integer
-            leftMargin = e.PageSettings.Margins.Left
-            topMargin = e.PageSettings.Margins.Top
+            ' Mono's print graphics starts at the paper's corner and places text in points but
+            ' shapes in hundredths of an inch: drawn in points scaled to hundredths of an inch,
+            ' both land where the layout puts them.
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
 
             Try
                 ' Always draws at zoom 1 and passes m_printKey, so the same page layout prints as
                 ' a worksheet or as an answer key.
-                Me.Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, leftMargin, topMargin, True)
+                Me.Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, 0, 0, True)
             Catch outOfRange As System.ArgumentOutOfRangeException
                 ' Ends the job cleanly when the index runs past the pages that exist, and resets
                 ' the counter for the next job.
