@@ -1,0 +1,36 @@
+Imports System.IO
+
+Namespace ZallaLor.ValraVo.Tests
+    ''' <summary>
+    ''' Faults of the editors and the main window seen when their jobs were tried (issue 13).
+    ''' </summary>
+    <Collection("Workspace")>
+    Public Class EditorFaultTests
+
+        ''' <summary>
+        ''' Types a number into a number box as a user does, then leaves it by Tab.
+        ''' </summary>
+        Private Shared Sub TypeNumber(ByVal box As NumericUpDown, ByVal text As String)
+            box.Focus()
+            box.Text = text
+            box.Parent.SelectNextControl(box, True, True, True, True)
+        End Sub
+
+        <Fact>
+        Public Sub TypedExtraLinesReachTheSavedFile()
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t13b-lines.tst")
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim longAnswer As UItemLongAnswer = CType(Editing.AddItem(form, "Long Answer"), UItemLongAnswer)
+                              TypeNumber(longAnswer.NumericUpDownExtraLines, "5")
+                              Dim shortAnswer As UItemShortAnswer = CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer)
+                              TypeNumber(shortAnswer.NumericUpDownExtraLines, "7")
+                              form.CurrentTest.TestFilePath = file
+                              form.MenuItemSave.PerformClick()
+                          End Sub)
+            Dim saved As String = IO.File.ReadAllText(file)
+            Assert.Contains("<ExtraLines>5</ExtraLines>", saved)
+            Assert.Contains("<ExtraLines>7</ExtraLines>", saved)
+        End Sub
+    End Class
+End Namespace
