@@ -241,8 +241,14 @@ Public Class UItemFillBlank
         End If
 
         m_updating = True
+        TextAnswer.Select(finish, 1)
+        Dim colorAfter As Color = TextAnswer.SelectionColor
         TextAnswer.Select(start, finish - start)
         TextAnswer.SelectionColor = KeyColor
+        ' Mono colours through to the end of the text when the selection ends one character before
+        ' it: the text after the selection gets its own colour back.
+        TextAnswer.Select(finish, 1)
+        TextAnswer.SelectionColor = colorAfter
         TextAnswer.Select(start, 0)
         TextAnswer.SelectionColor = KeyColor
         TextAnswer.SelectedText = "[#]"

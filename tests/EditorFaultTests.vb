@@ -32,5 +32,21 @@ Namespace ZallaLor.ValraVo.Tests
             Assert.Contains("<ExtraLines>5</ExtraLines>", saved)
             Assert.Contains("<ExtraLines>7</ExtraLines>", saved)
         End Sub
+
+        <Fact>
+        Public Sub MakeBlankLeavesTheFinalPeriodOutside()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim editor As UItemFillBlank = CType(Editing.AddItem(form, "Fill-in-the-Blanks"), UItemFillBlank)
+                              Editing.TypeText(editor.TextAnswer, "Water boils at 100 degrees.")
+                              editor.TextAnswer.Select(editor.TextAnswer.Text.IndexOf("degrees"), 7)
+                              editor.ButtonMakeBlank.PerformClick()
+                              form.CurrentTest.MyDesignView.UpdateCurrentUTestItem()
+
+                              Dim item As ItemFillBlank = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
+                              Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
+                              Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
+                          End Sub)
+        End Sub
     End Class
 End Namespace
