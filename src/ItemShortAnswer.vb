@@ -85,6 +85,39 @@ Namespace ZallaLor.ValraVo
         Me.TextSpans2.ReadProperties(iterator, "TextSpans2")
         Me.TextCharacters2 = RichTextUtilities.RichTextSpansToCharacters(Me.TextSpans2)
     End Sub
+    ''' <summary>
+    ''' Reads a Short Answer item of a legacy test: question, answer, marks and active from the
+    ''' attributes after the first ("type"), the question picture from its child.
+    ''' </summary>
+    Public Overrides Sub OpenLegacyV2(ByVal iterator As XPathNodeIterator, ByVal textFont As Font, ByVal textColor As Color)
+        If iterator.Current.HasAttributes Then
+            Dim attributes As XPathNodeIterator = iterator.Current.SelectChildren(XPathNodeType.Element)
+            attributes.Current.MoveToFirstAttribute()
+            Do While attributes.Current.MoveToNextAttribute
+                Select Case attributes.Current.Name
+                    Case "Text"
+                        Me.TextString1 = attributes.Current.Value
+                        Me.TextRtf1 = RichTextUtilities.LegacyTextToRtf(Me.TextString1, textFont, textColor)
+                        Me.TextSpans1 = New RichTextSpanCollection(Me.TextRtf1)
+                        Me.TextCharacters1 = RichTextUtilities.RichTextSpansToCharacters(Me.TextSpans1)
+                    Case "Answer"
+                        Me.TextString2 = attributes.Current.Value
+                        Me.TextRtf2 = RichTextUtilities.LegacyTextToRtf(Me.TextString2, textFont, textColor)
+                        Me.TextSpans2 = New RichTextSpanCollection(Me.TextRtf2)
+                        Me.TextCharacters2 = RichTextUtilities.RichTextSpansToCharacters(Me.TextSpans2)
+                    Case "Marks"
+                        Me.MarksValue = attributes.Current.Value
+                    Case "IsActive"
+                        Me.IsActive = Boolean.Parse(attributes.Current.Value)
+                End Select
+            Loop
+        End If
+        If iterator.Current.HasChildren Then
+            While iterator.MoveNext
+                If iterator.Current.Name = "QuestionImage" Then Me.PictureImage = ImageUtilities.ImageFromBase64String(iterator.Current.Value)
+            End While
+        End If
+    End Sub
 #End Region
 #Region "Test Editors"
     ''' <summary>

@@ -48,5 +48,23 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
                           End Sub)
         End Sub
+
+        <Fact>
+        Public Sub LegacyShortAnswerKeepsItsTextAnswerAndMarks()
+            Dim legacyFile As String = Path.Combine(Path.GetTempPath(), "t13b-short.sht")
+            IO.File.WriteAllText(legacyFile,
+                "<Test xmlns=""http://www.zallalor.com""><DocumentProperties>" &
+                "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" />" &
+                "</DocumentProperties><TestData>" &
+                "<Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />" &
+                "</TestData></Test>")
+            Workspace.Run(Sub(form)
+                              form.OpenTest(legacyFile, True)
+                              Dim item As ItemShortAnswer = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemShortAnswer)
+                              form.CloseTest()
+                              Assert.Equal({"Capital of France?", "Paris", "3"}, {item.TextString1, item.TextString2, item.MarksValue})
+                              Assert.False(item.IsActive)
+                          End Sub)
+        End Sub
     End Class
 End Namespace
