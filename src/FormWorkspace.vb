@@ -138,12 +138,19 @@ Public Class FormWorkspace
             End If
         Next
         Dim newTest As UTestDoc = AddTest(Path.GetFileName(filePath))
-        Dim opened As Boolean = If(legacy, newTest.OpenLegacy(filePath), newTest.Open(filePath))
+        Dim opened As Boolean
+        Try
+            If legacy Then opened = newTest.OpenLegacy(filePath) Else opened = newTest.Open(filePath)
+        Finally
+            ' The open leaves the progress bar to its caller; a file that fails to open, even by an
+            ' error, leaves no tab.
+            ProgressBarDocument.Visible = False
+            ProgressBarDocument.Value = 0
+            If Not opened Then RemoveTest(newTest)
+        End Try
         If opened Then
             newTest.Title = Path.GetFileName(filePath)
             newTest.MyDesignView.SetTotalMarks()
-        Else
-            RemoveTest(newTest)
         End If
         UpdateRecentDocuments()
         CurrentTestChanged()
@@ -311,6 +318,11 @@ Public Class FormWorkspace
     Private Sub TimerSaveReminder_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerSaveReminder.Tick
         Dim test As UTestDoc = CurrentTest
         If test Is Nothing OrElse Not test.IsChanged Then Return
+        ' Over an open dialog the reminder leaves that dialog unresponsive under Mono: it waits
+        ' for a tick with no dialog open.
+        For Each openForm As Form In Application.OpenForms
+            If openForm.Modal Then Return
+        Next
         TimerSaveReminder.Enabled = False
         If ShowQuestionMessageYesNo(Me, test.Title & " has changes that are not saved. Do you want to save it now?") = DialogResult.Yes Then SaveTest(False)
         TimerSaveReminder.Enabled = True

@@ -66,5 +66,58 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.False(item.IsActive)
                           End Sub)
         End Sub
+
+        <Fact>
+        Public Sub OpeningLeavesNoEmptyTabAndNoProgressBar()
+            Dim badFile As String = Path.Combine(Path.GetTempPath(), "t13b-bad.sht")
+            IO.File.WriteAllText(badFile,
+                "<Test xmlns=""http://www.zallalor.com""><DocumentProperties>" &
+                "<Property name=""PaperWidth"" type=""System.Int32"" value=""ten"" />" &
+                "</DocumentProperties></Test>")
+            Dim goodFile As String = Path.Combine(Path.GetTempPath(), "t13b-good.tst")
+            IO.File.Copy(Workspace.StartFile, goodFile, True)
+            Workspace.Run(Sub(form)
+                              Dim tabs As Integer = form.TabControlTests.TabPages.Count
+                              Assert.Throws(Of InvalidCastException)(Sub() form.OpenTest(badFile, True))
+                              Assert.Equal(tabs, form.TabControlTests.TabPages.Count)
+                              form.OpenTest(goodFile)
+                              Assert.Equal("t13b-good.tst", form.TabControlTests.SelectedTab.Text)
+                              Assert.False(form.ProgressBarDocument.Visible)
+                              form.CloseTest()
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub SaveReminderWaitsWhileADialogIsOpen()
+            Dim reminded As Boolean = False
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, "Divider")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.MenuItemSaveAs.PerformClick(),
+                                    Sub(dialog)
+                                        ' The reminder's tick comes while the Save As dialog is open; a
+                                        ' reminder shown over it is answered No.
+                                        Using answer As New Timer
+                                            answer.Interval = 200
+                                            AddHandler answer.Tick, Sub()
+                                                                        For Each message As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                                            If message IsNot dialog AndAlso message IsNot My.Forms.FormWorkspace AndAlso message.Visible Then
+                                                                                reminded = True
+                                                                                Workspace.Click(message, "No")
+                                                                            End If
+                                                                        Next
+                                                                    End Sub
+                                            answer.Start()
+                                            GetType(FormWorkspace).GetMethod("TimerSaveReminder_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(My.Forms.FormWorkspace, {Nothing, EventArgs.Empty})
+                                        End Using
+                                        Workspace.Click(dialog, "Cancel")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              form.CurrentTest.IsChanged = False
+                              form.CloseTest()
+                          End Sub)
+            Assert.False(reminded)
+        End Sub
     End Class
 End Namespace
