@@ -10,6 +10,8 @@ Public Class FormAbout
         ' never show.
         LabelApplicationName.Font = FontUtilities.GetSafeFont("Segoe UI", 22, FontStyle.Regular)
         LabelVersion.Font = FontUtilities.GetSafeFont("Segoe UI", 12, FontStyle.Regular)
+        ' Under Mono a label draws no line that does not fit whole: the label takes the font's height.
+        LabelVersion.Height = LabelVersion.PreferredHeight
         LabelCopyright.Font = FontUtilities.GetSafeFont("Segoe UI", 8.25, FontStyle.Regular)
 
         LabelCopyright.ForeColor = Color.Gray

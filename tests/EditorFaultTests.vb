@@ -119,5 +119,30 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
             Assert.False(reminded)
         End Sub
+
+        <Fact>
+        Public Sub AboutShowsItsVersionAndCopyrightLines()
+            Workspace.RunWithDialog(Sub(form) form.MenuItemAbout.PerformClick(),
+                                    Sub(dialog)
+                                        Dim about As FormAbout = CType(dialog, FormAbout)
+                                        Assert.Matches(" \d+\.\d+\.\d+\.\d+ $", about.LabelVersion.Text)
+                                        Assert.True(TextRenderer.MeasureText(about.LabelVersion.Text, about.LabelVersion.Font).Height <= about.LabelVersion.ClientSize.Height)
+                                        Assert.NotEqual("", about.LabelCopyright.Text)
+                                        Workspace.Click(dialog, "OK")
+                                    End Sub)
+            ' The program itself names its copyright, which the About box shows when it runs.
+            Dim copyright As Reflection.AssemblyCopyrightAttribute = CType(Attribute.GetCustomAttribute(GetType(FormAbout).Assembly, GetType(Reflection.AssemblyCopyrightAttribute)), Reflection.AssemblyCopyrightAttribute)
+            Assert.StartsWith("Copyright", copyright.Copyright)
+        End Sub
+
+        <Fact>
+        Public Sub NumberingRestartLabelEndsBeforeItsBox()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim editor As UItemNumbering = CType(Editing.AddItem(form, "Numbering Restart"), UItemNumbering)
+                              Dim label As Label = editor.LabelNumber
+                              Assert.True(label.Left + TextRenderer.MeasureText(label.Text, label.Font).Width <= editor.NumericUpDownNumber.Left)
+                          End Sub)
+        End Sub
     End Class
 End Namespace
