@@ -18,6 +18,8 @@ Public Class UItemNumbering
 
     Private Sub Me_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Panel1.Font = FontUtilities.GetSafeFont("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular)
+        ' The label grows with the font: the box goes after it, so that it does not cover the number.
+        NumericUpDownNumber.Left = LabelNumber.Right + 6
     End Sub
 
     Public Overrides Sub SetValues(ByVal objDataItem As TestItem)
