@@ -171,7 +171,8 @@ Public Class FormWorkspace
     Public Function SaveTest(ByVal saveAs As Boolean) As Boolean
         Dim test As UTestDoc = CurrentTest
         If test Is Nothing Then Return False
-        Dim saved As Boolean = If(saveAs, test.SaveAs(), test.Save())
+        Dim saved As Boolean
+        If saveAs Then saved = test.SaveAs() Else saved = test.Save()
         TabControlTests.SelectedTab.Text = test.Title
         UpdateRecentDocuments()
         Return saved
@@ -185,7 +186,7 @@ Public Class FormWorkspace
     Private Sub OpenTestDialog(ByVal legacy As Boolean)
         Using ofd As New OpenFileDialog
             ofd.InitialDirectory = FileUtilities.AcquireTestsFolder()
-            ofd.Filter = If(legacy, "Legacy Test (*.sht)|*.sht|All Files (*.*)|*.*", "Test Document (*.tst)|*.tst")
+            If legacy Then ofd.Filter = "Legacy Test (*.sht)|*.sht|All Files (*.*)|*.*" Else ofd.Filter = "Test Document (*.tst)|*.tst"
             If ofd.ShowDialog(Me) = DialogResult.OK Then OpenTest(ofd.FileName, legacy)
         End Using
     End Sub
@@ -194,9 +195,13 @@ Public Class FormWorkspace
         MenuItemRecent.DropDownItems.Clear()
         For Each document As String In AppSettings.RecentDocuments
             Dim item As ToolStripItem = MenuItemRecent.DropDownItems.Add(document)
-            AddHandler item.Click, Sub(s, a) OpenTest(CType(s, ToolStripItem).Text)
+            AddHandler item.Click, AddressOf RecentDocument_Click
         Next
         MenuItemRecent.Enabled = MenuItemRecent.DropDownItems.Count > 0
+    End Sub
+
+    Private Sub RecentDocument_Click(ByVal sender As Object, ByVal e As EventArgs)
+        OpenTest(CType(sender, ToolStripItem).Text)
     End Sub
 
     Private Sub TabControlTests_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControlTests.SelectedIndexChanged
@@ -284,7 +289,7 @@ Public Class FormWorkspace
 
     Public Sub SetCurrentFontSize(ByVal fontSize As Single)
         m_blockCommands = True
-        ComboBoxItemFontSize.Text = If(fontSize = 0, String.Empty, CStr(fontSize))
+        If fontSize = 0 Then ComboBoxItemFontSize.Text = String.Empty Else ComboBoxItemFontSize.Text = CStr(fontSize)
         m_blockCommands = False
     End Sub
 
@@ -467,13 +472,15 @@ Public Class FormWorkspace
     End Sub
 
     Private Sub MenuItemPdf_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemDocumentPdf.Click, MenuItemAnswerSheetPdf.Click
-        Dim test As UTestDoc = ShowView(If(sender Is MenuItemDocumentPdf, 1, 2))
+        Dim viewIndex As Integer = 2
+        If sender Is MenuItemDocumentPdf Then viewIndex = 1
+        Dim test As UTestDoc = ShowView(viewIndex)
         Using sfd As New SaveFileDialog
             sfd.DefaultExt = ".pdf"
             sfd.Filter = "PDF Document (*.pdf)|*.pdf"
             sfd.OverwritePrompt = True
             If Directory.Exists(AppSettings.ExportFolder) Then sfd.InitialDirectory = AppSettings.ExportFolder
-            sfd.FileName = Path.GetFileNameWithoutExtension(test.Title) & If(sender Is MenuItemDocumentPdf, "", " Answer Sheet")
+            If sender Is MenuItemDocumentPdf Then sfd.FileName = Path.GetFileNameWithoutExtension(test.Title) Else sfd.FileName = Path.GetFileNameWithoutExtension(test.Title) & " Answer Sheet"
             If sfd.ShowDialog(Me) <> DialogResult.OK Then Return
             AppSettings.ExportFolder = Path.GetDirectoryName(sfd.FileName)
             If sender Is MenuItemDocumentPdf Then

@@ -132,8 +132,12 @@ Public Class UItemFillBlank
             found.WordStart = marker.Index + marker.Length
             found.WordEnd = found.WordStart
             Dim keyed As Boolean = found.WordStart < text.Length AndAlso IsKeyColored(box, found.WordStart)
-            Do While found.WordEnd < text.Length AndAlso text(found.WordEnd) <> "["c _
-                AndAlso If(keyed, IsKeyColored(box, found.WordEnd), Not Char.IsWhiteSpace(text(found.WordEnd)))
+            Do While found.WordEnd < text.Length AndAlso text(found.WordEnd) <> "["c
+                If keyed Then
+                    If Not IsKeyColored(box, found.WordEnd) Then Exit Do
+                ElseIf Char.IsWhiteSpace(text(found.WordEnd)) Then
+                    Exit Do
+                End If
                 found.WordEnd += 1
             Loop
             blanks.Add(found)
@@ -321,7 +325,7 @@ Public Class UItemFillBlank
     Private Sub QuestionPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPictureQuestion.Click, PictureBoxQuestion.DoubleClick
         ' A Nothing result removes the picture and clears the thumbnail.
         QuestionImage = UTestItem.EditPicture(QuestionImage)
-        PictureBoxQuestion.Image = If(QuestionImage Is Nothing, Nothing, ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxQuestion.Width, PictureBoxQuestion.Height))
+        If QuestionImage Is Nothing Then PictureBoxQuestion.Image = Nothing Else PictureBoxQuestion.Image = ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxQuestion.Width, PictureBoxQuestion.Height)
         EventItemChanged()
     End Sub
 

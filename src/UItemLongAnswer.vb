@@ -151,13 +151,13 @@ Public Class UItemLongAnswer
     Private Sub QuestionPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPictureQuestion.Click, PictureBoxQuestion.DoubleClick
         ' A Nothing result removes the picture and clears the thumbnail.
         QuestionImage = UTestItem.EditPicture(QuestionImage)
-        PictureBoxQuestion.Image = If(QuestionImage Is Nothing, Nothing, ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxQuestion.Width, PictureBoxQuestion.Height))
+        If QuestionImage Is Nothing Then PictureBoxQuestion.Image = Nothing Else PictureBoxQuestion.Image = ImageUtilities.GetProportionalThumbnailImage(QuestionImage, PictureBoxQuestion.Width, PictureBoxQuestion.Height)
         EventItemChanged()
     End Sub
 
     Private Sub AnswerPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPictureAnswer.Click, PictureBoxAnswer.DoubleClick
         AnswerImage = UTestItem.EditPicture(AnswerImage)
-        PictureBoxAnswer.Image = If(AnswerImage Is Nothing, Nothing, ImageUtilities.GetProportionalThumbnailImage(AnswerImage, PictureBoxAnswer.Width, PictureBoxAnswer.Height))
+        If AnswerImage Is Nothing Then PictureBoxAnswer.Image = Nothing Else PictureBoxAnswer.Image = ImageUtilities.GetProportionalThumbnailImage(AnswerImage, PictureBoxAnswer.Width, PictureBoxAnswer.Height)
         EventItemChanged()
     End Sub
 

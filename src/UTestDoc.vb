@@ -1191,7 +1191,9 @@ Public Class UTestDoc
         Dim text As String = value.Replace("[Font:", String.Empty).Trim(" "c, "]"c)
         Dim name As RegularExpressions.Match = RegularExpressions.Regex.Match(text, "Name=([^,]+)")
         Dim size As RegularExpressions.Match = RegularExpressions.Regex.Match(text, "(?:Size=|,\s*)(\d+(?:\.\d+)?)")
-        Dim result As String = If(name.Success, name.Groups(1).Value, text.Split(","c)(0)).Trim() & "|" & If(size.Success, size.Groups(1).Value, "10")
+        Dim result As String = text.Split(","c)(0).Trim()
+        If name.Success Then result = name.Groups(1).Value.Trim()
+        If size.Success Then result &= "|" & size.Groups(1).Value Else result &= "|10"
         Dim styleIndex As Integer = text.IndexOf("style=", StringComparison.OrdinalIgnoreCase)
         If styleIndex >= 0 Then
             For Each style As String In New String() {"Bold", "Italic", "Underline"}

@@ -16,6 +16,15 @@ Namespace ZallaLor.ValraVo.Tests
             box.Parent.SelectNextControl(box, True, True, True, True)
         End Sub
 
+        ''' <summary>
+        ''' Writes a legacy test with the given document properties and items.
+        ''' </summary>
+        Private Shared Function LegacyTest(ByVal name As String, ByVal properties As String, ByVal items As String) As String
+            Dim file As String = Path.Combine(Path.GetTempPath(), name)
+            IO.File.WriteAllText(file, "<Test xmlns=""http://www.zallalor.com""><DocumentProperties>" & properties & "</DocumentProperties><TestData>" & items & "</TestData></Test>")
+            Return file
+        End Function
+
         <Fact>
         Public Sub TypedExtraLinesReachTheSavedFile()
             Dim file As String = Path.Combine(Path.GetTempPath(), "t13b-lines.tst")
@@ -51,13 +60,9 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub LegacyShortAnswerKeepsItsTextAnswerAndMarks()
-            Dim legacyFile As String = Path.Combine(Path.GetTempPath(), "t13b-short.sht")
-            IO.File.WriteAllText(legacyFile,
-                "<Test xmlns=""http://www.zallalor.com""><DocumentProperties>" &
-                "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" />" &
-                "</DocumentProperties><TestData>" &
-                "<Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />" &
-                "</TestData></Test>")
+            Dim legacyFile As String = LegacyTest("t13b-short.sht",
+                "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" />",
+                "<Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />")
             Workspace.Run(Sub(form)
                               form.OpenTest(legacyFile, True)
                               Dim item As ItemShortAnswer = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemShortAnswer)
@@ -69,11 +74,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub OpeningLeavesNoEmptyTabAndNoProgressBar()
-            Dim badFile As String = Path.Combine(Path.GetTempPath(), "t13b-bad.sht")
-            IO.File.WriteAllText(badFile,
-                "<Test xmlns=""http://www.zallalor.com""><DocumentProperties>" &
-                "<Property name=""PaperWidth"" type=""System.Int32"" value=""ten"" />" &
-                "</DocumentProperties></Test>")
+            Dim badFile As String = LegacyTest("t13b-bad.sht", "<Property name=""PaperWidth"" type=""System.Int32"" value=""ten"" />", "")
             Dim goodFile As String = Path.Combine(Path.GetTempPath(), "t13b-good.tst")
             IO.File.Copy(Workspace.StartFile, goodFile, True)
             Workspace.Run(Sub(form)
