@@ -1,0 +1,149 @@
+Imports System.IO
+
+Namespace ZallaLor.ValraVo.Tests
+    ''' <summary>
+    ''' Faults of the editors and the main window seen when their jobs were tried (issue 13).
+    ''' </summary>
+    <Collection("Workspace")>
+    Public Class EditorFaultTests
+
+        ''' <summary>
+        ''' Types a number into a number box as a user does, then leaves it by Tab.
+        ''' </summary>
+        Private Shared Sub TypeNumber(ByVal box As NumericUpDown, ByVal text As String)
+            box.Focus()
+            box.Text = text
+            box.Parent.SelectNextControl(box, True, True, True, True)
+        End Sub
+
+        ''' <summary>
+        ''' Writes a legacy test with the given document properties and items.
+        ''' </summary>
+        Private Shared Function LegacyTest(ByVal name As String, ByVal properties As String, ByVal items As String) As String
+            Dim file As String = Path.Combine(Path.GetTempPath(), name)
+            IO.File.WriteAllText(file, "<Test xmlns=""http://www.zallalor.com""><DocumentProperties>" & properties & "</DocumentProperties><TestData>" & items & "</TestData></Test>")
+            Return file
+        End Function
+
+        <Fact>
+        Public Sub TypedExtraLinesReachTheSavedFile()
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t13b-lines.tst")
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim longAnswer As UItemLongAnswer = CType(Editing.AddItem(form, "Long Answer"), UItemLongAnswer)
+                              TypeNumber(longAnswer.NumericUpDownExtraLines, "5")
+                              Dim shortAnswer As UItemShortAnswer = CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer)
+                              TypeNumber(shortAnswer.NumericUpDownExtraLines, "7")
+                              form.CurrentTest.TestFilePath = file
+                              form.MenuItemSave.PerformClick()
+                          End Sub)
+            Dim saved As String = IO.File.ReadAllText(file)
+            Assert.Contains("<ExtraLines>5</ExtraLines>", saved)
+            Assert.Contains("<ExtraLines>7</ExtraLines>", saved)
+        End Sub
+
+        <Fact>
+        Public Sub MakeBlankLeavesTheFinalPeriodOutside()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim editor As UItemFillBlank = CType(Editing.AddItem(form, "Fill-in-the-Blanks"), UItemFillBlank)
+                              Editing.TypeText(editor.TextAnswer, "Water boils at 100 degrees.")
+                              editor.TextAnswer.Select(editor.TextAnswer.Text.IndexOf("degrees"), 7)
+                              editor.ButtonMakeBlank.PerformClick()
+                              form.CurrentTest.MyDesignView.UpdateCurrentUTestItem()
+
+                              Dim item As ItemFillBlank = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
+                              Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
+                              Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub LegacyShortAnswerKeepsItsTextAnswerAndMarks()
+            Dim legacyFile As String = LegacyTest("t13b-short.sht",
+                "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" />",
+                "<Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />")
+            Workspace.Run(Sub(form)
+                              form.OpenTest(legacyFile, True)
+                              Dim item As ItemShortAnswer = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemShortAnswer)
+                              form.CloseTest()
+                              Assert.Equal({"Capital of France?", "Paris", "3"}, {item.TextString1, item.TextString2, item.MarksValue})
+                              Assert.False(item.IsActive)
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub OpeningLeavesNoEmptyTabAndNoProgressBar()
+            Dim badFile As String = LegacyTest("t13b-bad.sht", "<Property name=""PaperWidth"" type=""System.Int32"" value=""ten"" />", "")
+            Dim goodFile As String = Path.Combine(Path.GetTempPath(), "t13b-good.tst")
+            IO.File.Copy(Workspace.StartFile, goodFile, True)
+            Workspace.Run(Sub(form)
+                              Dim tabs As Integer = form.TabControlTests.TabPages.Count
+                              Assert.Throws(Of InvalidCastException)(Sub() form.OpenTest(badFile, True))
+                              Assert.Equal(tabs, form.TabControlTests.TabPages.Count)
+                              form.OpenTest(goodFile)
+                              Assert.Equal("t13b-good.tst", form.TabControlTests.SelectedTab.Text)
+                              Assert.False(form.ProgressBarDocument.Visible)
+                              form.CloseTest()
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub SaveReminderWaitsWhileADialogIsOpen()
+            Dim reminded As Boolean = False
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Helpers.AddItems(form.CurrentTest, "Divider")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.MenuItemSaveAs.PerformClick(),
+                                    Sub(dialog)
+                                        ' The reminder's tick comes while the Save As dialog is open; a
+                                        ' reminder shown over it is answered No.
+                                        Using answer As New Timer
+                                            answer.Interval = 200
+                                            AddHandler answer.Tick, Sub()
+                                                                        For Each message As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                                            If message IsNot dialog AndAlso message IsNot My.Forms.FormWorkspace AndAlso message.Visible Then
+                                                                                reminded = True
+                                                                                Workspace.Click(message, "No")
+                                                                            End If
+                                                                        Next
+                                                                    End Sub
+                                            answer.Start()
+                                            GetType(FormWorkspace).GetMethod("TimerSaveReminder_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(My.Forms.FormWorkspace, {Nothing, EventArgs.Empty})
+                                        End Using
+                                        Workspace.Click(dialog, "Cancel")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              form.CurrentTest.IsChanged = False
+                              form.CloseTest()
+                          End Sub)
+            Assert.False(reminded)
+        End Sub
+
+        <Fact>
+        Public Sub AboutShowsItsVersionAndCopyrightLines()
+            Workspace.RunWithDialog(Sub(form) form.MenuItemAbout.PerformClick(),
+                                    Sub(dialog)
+                                        Dim about As FormAbout = CType(dialog, FormAbout)
+                                        Assert.Matches(" \d+\.\d+\.\d+\.\d+ $", about.LabelVersion.Text)
+                                        Assert.True(TextRenderer.MeasureText(about.LabelVersion.Text, about.LabelVersion.Font).Height <= about.LabelVersion.ClientSize.Height)
+                                        Assert.NotEqual("", about.LabelCopyright.Text)
+                                        Workspace.Click(dialog, "OK")
+                                    End Sub)
+            ' The program itself names its copyright, which the About box shows when it runs.
+            Dim copyright As Reflection.AssemblyCopyrightAttribute = CType(Attribute.GetCustomAttribute(GetType(FormAbout).Assembly, GetType(Reflection.AssemblyCopyrightAttribute)), Reflection.AssemblyCopyrightAttribute)
+            Assert.StartsWith("Copyright", copyright.Copyright)
+        End Sub
+
+        <Fact>
+        Public Sub NumberingRestartLabelEndsBeforeItsBox()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim editor As UItemNumbering = CType(Editing.AddItem(form, "Numbering Restart"), UItemNumbering)
+                              Dim label As Label = editor.LabelNumber
+                              Assert.True(label.Left + TextRenderer.MeasureText(label.Text, label.Font).Width <= editor.NumericUpDownNumber.Left)
+                          End Sub)
+        End Sub
+    End Class
+End Namespace
