@@ -39,9 +39,21 @@ Public Class FormSpellCheck
     ''' </summary>
     Public Function FindNextWord() As Boolean
         Do
-            _word = SpellDictionary.FindWords(CheckedText).FirstOrDefault(Function(m) m.Index >= _position AndAlso NeedsCheck(_dictionary, m.Value))
+            _word = Nothing
+            For Each m As Match In SpellDictionary.FindWords(CheckedText)
+                If m.Index >= _position AndAlso NeedsCheck(_dictionary, m.Value) Then
+                    _word = m
+                    Exit For
+                End If
+            Next
             If _word Is Nothing Then Return False
-            Dim changeAll As ChangeAllItem = ChangeAllList.Find(Function(c) c.BadWord = _word.Value)
+            Dim changeAll As ChangeAllItem = Nothing
+            For Each item As ChangeAllItem In ChangeAllList
+                If item.BadWord = _word.Value Then
+                    changeAll = item
+                    Exit For
+                End If
+            Next
             If changeAll Is Nothing Then Exit Do
             ReplaceWord(changeAll.NewWord)
         Loop
@@ -83,7 +95,12 @@ Public Class FormSpellCheck
     End Sub
 
     Private Sub ButtonChangeAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonChangeAll.Click
-        ChangeAllList.Add(New ChangeAllItem With {.Index = ChangeAllList.Count, .Key = _word.Value, .BadWord = _word.Value, .NewWord = TextChangeTo.Text})
+        Dim changeAll As New ChangeAllItem
+        changeAll.Index = ChangeAllList.Count
+        changeAll.Key = _word.Value
+        changeAll.BadWord = _word.Value
+        changeAll.NewWord = TextChangeTo.Text
+        ChangeAllList.Add(changeAll)
         ReplaceWord(TextChangeTo.Text)
         GoOn()
     End Sub

@@ -27,7 +27,13 @@ Public Module SpellingUtilities
             Dim dictionaries As Dictionary(Of String, String) = InstalledDictionaries()
             Dim name As String = FormWorkspace.AppSettings.SpellingDictionaryName
             If name IsNot Nothing AndAlso dictionaries.ContainsKey(name) Then Return dictionaries(name)
-            Return If(dictionaries.Values.FirstOrDefault(Function(f) Path.GetFileName(f) = "en_US.dic"), If(dictionaries.Values.FirstOrDefault(), String.Empty))
+            For Each file As String In dictionaries.Values
+                If Path.GetFileName(file) = "en_US.dic" Then Return file
+            Next
+            For Each file As String In dictionaries.Values
+                Return file
+            Next
+            Return String.Empty
         End Get
     End Property
 
@@ -72,9 +78,15 @@ Public Module SpellingUtilities
         If _installedDictionaries Is Nothing Then
             _installedDictionaries = New Dictionary(Of String, String)
             If Directory.Exists(DictionaryFolder) Then
-                For Each file As String In Directory.GetFiles(DictionaryFolder, "*.dic").OrderBy(Function(f) f)
+                Dim files As String() = Directory.GetFiles(DictionaryFolder, "*.dic")
+                Array.Sort(files)
+                For Each file As String In files
                     Dim culture As CultureInfo = CultureOf(file)
-                    _installedDictionaries(If(culture Is CultureInfo.InvariantCulture, Path.GetFileNameWithoutExtension(file), culture.EnglishName)) = file
+                    If culture Is CultureInfo.InvariantCulture Then
+                        _installedDictionaries(Path.GetFileNameWithoutExtension(file)) = file
+                    Else
+                        _installedDictionaries(culture.EnglishName) = file
+                    End If
                 Next
             End If
         End If
@@ -99,11 +111,18 @@ Public Module SpellingUtilities
     ''' </summary>
     Public Function PreSpellCheck(ByVal text As String) As Boolean
         Dim dictionary As SpellDictionary = CurrentDictionary()
-        Return dictionary IsNot Nothing AndAlso SpellDictionary.FindWords(text).Any(Function(m) NeedsCheck(dictionary, m.Value))
+        If dictionary Is Nothing Then Return False
+        For Each m As System.Text.RegularExpressions.Match In SpellDictionary.FindWords(text)
+            If NeedsCheck(dictionary, m.Value) Then Return True
+        Next
+        Return False
     End Function
 
     Friend Function NeedsCheck(ByVal dictionary As SpellDictionary, ByVal word As String) As Boolean
-        Return Not IgnoreList.Contains(word, StringComparer.OrdinalIgnoreCase) AndAlso Not dictionary.Check(word)
+        For Each ignored As String In IgnoreList
+            If String.Equals(ignored, word, StringComparison.OrdinalIgnoreCase) Then Return False
+        Next
+        Return Not dictionary.Check(word)
     End Function
 
     ''' <summary>
@@ -111,7 +130,8 @@ Public Module SpellingUtilities
     ''' decision. CheckedText holds the text with the changes made, also after a cancel.
     ''' </summary>
     Public Function SpellCheckItem(ByVal text As String) As SpellCheckResult
-        Dim result As New SpellCheckResult With {.CheckedText = text}
+        Dim result As New SpellCheckResult
+        result.CheckedText = text
         Dim dictionary As SpellDictionary = CurrentDictionary()
         If dictionary Is Nothing Then Return result
         Using form As New FormSpellCheck(dictionary, text)

@@ -9,22 +9,13 @@ Imports System.Text.RegularExpressions
 Namespace Keyoti.RapidSpell
 
     ''' <summary>
-    ''' A Hunspell dictionary (.dic word list expanded by the prefix and suffix rules of its .aff file,
-    ''' single-character flags) plus an optional user word list, one word a line. Each pair of files is
-    ''' read once and kept.
+    ''' A Hunspell dictionary (.dic and .aff files, read by WeCantSpell.Hunspell) plus an optional
+    ''' user word list, one word a line. Each pair of files is read once and kept.
     ''' </summary>
     Public Class SpellDictionary
         Private Shared ReadOnly Loaded As New Dictionary(Of String, SpellDictionary)
         Private Shared ReadOnly WordPattern As New Regex("(?<![\p{L}\d])\p{L}+(?:['’]\p{L}+)*(?![\p{L}\d])")
-        Private ReadOnly _words As New HashSet(Of String)
-
-        Private Structure AffixRule
-            Public Prefix As Boolean
-            Public Cross As Boolean
-            Public Strip As String
-            Public Append As String
-            Public Condition As Regex
-        End Structure
+        Private ReadOnly _words As WeCantSpell.Hunspell.WordList
 
         ''' <summary>
         ''' The dictionary opened last; the thesaurus follows its language.
@@ -51,33 +42,7 @@ Namespace Keyoti.RapidSpell
 
         Private Sub New(ByVal dictFilePath As String, ByVal userDictFile As String)
             Language = Path.GetFileNameWithoutExtension(dictFilePath)
-            Dim rules As Dictionary(Of Char, List(Of AffixRule)) = ReadAffixRules(Path.ChangeExtension(dictFilePath, ".aff"))
-            ' The first line of a .dic file is the entry count; an entry is "word/FLAGS" with optional
-            ' fields after a tab.
-            For Each line As String In File.ReadLines(dictFilePath).Skip(1)
-                Dim entry As String() = line.Split(ControlChars.Tab)(0).Trim().Split(New Char() {"/"c}, 2)
-                If entry(0) = String.Empty Then Continue For
-                _words.Add(entry(0))
-                Dim applicable As New List(Of AffixRule)
-                If entry.Length > 1 Then
-                    For Each flag As Char In entry(1)
-                        If rules.ContainsKey(flag) Then applicable.AddRange(rules(flag))
-                    Next
-                End If
-                ' Suffixes first; a prefix goes on the stem and on the suffixed forms whose rules
-                ' both allow combining.
-                Dim crossForms As New List(Of String) From {entry(0)}
-                For Each rule As AffixRule In applicable.Where(Function(r) Not r.Prefix)
-                    Dim form As String = ApplyRule(rule, entry(0))
-                    If form IsNot Nothing AndAlso _words.Add(form) AndAlso rule.Cross Then crossForms.Add(form)
-                Next
-                For Each rule As AffixRule In applicable.Where(Function(r) r.Prefix)
-                    For Each baseForm As String In If(rule.Cross, crossForms, crossForms.Take(1))
-                        Dim form As String = ApplyRule(rule, baseForm)
-                        If form IsNot Nothing Then _words.Add(form)
-                    Next
-                Next
-            Next
+            _words = WeCantSpell.Hunspell.WordList.CreateFromFiles(dictFilePath)
             If Not String.IsNullOrEmpty(userDictFile) AndAlso File.Exists(userDictFile) Then
                 For Each line As String In File.ReadLines(userDictFile)
                     If line.Trim() <> String.Empty Then _words.Add(line.Trim())
@@ -85,85 +50,18 @@ Namespace Keyoti.RapidSpell
             End If
         End Sub
 
-        Private Shared Function ReadAffixRules(ByVal affPath As String) As Dictionary(Of Char, List(Of AffixRule))
-            Dim rules As New Dictionary(Of Char, List(Of AffixRule))
-            Dim cross As New Dictionary(Of Char, Boolean)
-            If Not File.Exists(affPath) Then Return rules
-            For Each line As String In File.ReadLines(affPath)
-                Dim f As String() = line.Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
-                If f.Length < 4 OrElse (f(0) <> "PFX" AndAlso f(0) <> "SFX") OrElse f(1).Length <> 1 Then Continue For
-                Dim flag As Char = f(1)(0)
-                If f.Length = 4 Then
-                    ' Header: "SFX flag Y|N count".
-                    cross(flag) = (f(2) = "Y")
-                    rules(flag) = New List(Of AffixRule)
-                ElseIf rules.ContainsKey(flag) Then
-                    ' Rule: "SFX flag strip append condition", "0" meaning nothing.
-                    Dim isPrefix As Boolean = (f(0) = "PFX")
-                    rules(flag).Add(New AffixRule With {
-                        .Prefix = isPrefix, .Cross = cross(flag),
-                        .Strip = If(f(2) = "0", String.Empty, f(2)),
-                        .Append = If(f(3).Split("/"c)(0) = "0", String.Empty, f(3).Split("/"c)(0)),
-                        .Condition = New Regex(If(isPrefix, "^" & f(4), f(4) & "$"))})
-                End If
-            Next
-            Return rules
-        End Function
-
-        Private Shared Function ApplyRule(ByVal rule As AffixRule, ByVal word As String) As String
-            If Not rule.Condition.IsMatch(word) Then Return Nothing
-            If rule.Prefix Then
-                If Not word.StartsWith(rule.Strip, StringComparison.Ordinal) Then Return Nothing
-                Return rule.Append & word.Substring(rule.Strip.Length)
-            End If
-            If Not word.EndsWith(rule.Strip, StringComparison.Ordinal) Then Return Nothing
-            Return word.Substring(0, word.Length - rule.Strip.Length) & rule.Append
-        End Function
-
         ''' <summary>
-        ''' True when the dictionary knows the word. A capitalised or upper-case word is also right
-        ''' when its lower-case or capitalised form is listed ("Hello", "HELLO", "PARIS").
+        ''' True when the dictionary knows the word.
         ''' </summary>
         Public Function Check(ByVal word As String) As Boolean
-            word = word.Replace("’"c, "'"c)
-            If _words.Contains(word) Then Return True
-            Dim lower As String = word.ToLowerInvariant()
-            Dim title As String = Char.ToUpperInvariant(lower(0)) & lower.Substring(1)
-            If word <> title AndAlso word <> word.ToUpperInvariant() Then Return False
-            Return _words.Contains(lower) OrElse _words.Contains(title)
+            Return _words.Check(word)
         End Function
 
         ''' <summary>
-        ''' Up to eight known words within two edits (insert, delete, change or swap of letters, case
-        ''' ignored), the likeliest first.
+        ''' The dictionary's suggestions for the word, the likeliest first.
         ''' </summary>
         Public Function Suggest(ByVal word As String) As List(Of String)
-            Dim a As String = word.Replace("’"c, "'"c).ToLowerInvariant()
-            Dim d(a.Length, a.Length + 2) As Integer
-            Dim found As New List(Of Tuple(Of Integer, String))
-            For Each candidate As String In _words
-                If Math.Abs(candidate.Length - a.Length) > 2 Then Continue For
-                Dim b As String = candidate.ToLowerInvariant()
-                For i As Integer = 0 To a.Length : d(i, 0) = i : Next
-                For j As Integer = 0 To b.Length : d(0, j) = j : Next
-                For i As Integer = 1 To a.Length
-                    For j As Integer = 1 To b.Length
-                        Dim v As Integer = Math.Min(Math.Min(d(i - 1, j), d(i, j - 1)) + 1, d(i - 1, j - 1) + If(a(i - 1) = b(j - 1), 0, 1))
-                        If i > 1 AndAlso j > 1 AndAlso a(i - 1) = b(j - 2) AndAlso a(i - 2) = b(j - 1) Then v = Math.Min(v, d(i - 2, j - 2) + 1)
-                        d(i, j) = v
-                    Next
-                Next
-                If d(a.Length, b.Length) > 2 OrElse candidate = word Then Continue For
-                ' Nearest first; among equals, words holding every letter of the misspelling
-                ' ("hello" for "helo", "the" for "teh"), then the nearest length, the same first
-                ' letter, and a case that fits the word (no proper nouns for a lower-case word).
-                Dim rest As New List(Of Char)(b)
-                Dim holdsAll As Boolean = a.All(Function(c) rest.Remove(c))
-                Dim caseFits As Boolean = Char.IsUpper(word(0)) OrElse candidate = b
-                found.Add(Tuple.Create(d(a.Length, b.Length) * 32 + If(holdsAll, 0, 16) + Math.Abs(b.Length - a.Length) * 4 + If(b(0) = a(0), 0, 2) + If(caseFits, 0, 1), candidate))
-            Next
-            Return found.OrderBy(Function(t) t.Item1).ThenBy(Function(t) t.Item2, StringComparer.Ordinal).
-                Select(Function(t) MatchCase(word, t.Item2)).Distinct().Take(8).ToList()
+            Return New List(Of String)(_words.Suggest(word))
         End Function
 
         ''' <summary>
@@ -171,14 +69,22 @@ Namespace Keyoti.RapidSpell
         ''' digits are left out.
         ''' </summary>
         Public Shared Function FindWords(ByVal text As String) As IEnumerable(Of Match)
-            Return WordPattern.Matches(If(text, String.Empty)).Cast(Of Match)()
+            Dim words As New List(Of Match)
+            If text Is Nothing Then Return words
+            For Each m As Match In WordPattern.Matches(text)
+                words.Add(m)
+            Next
+            Return words
         End Function
 
         ''' <summary>
         ''' The word that holds the position or ends at it, or Nothing.
         ''' </summary>
         Public Shared Function WordAt(ByVal text As String, ByVal position As Integer) As Match
-            Return FindWords(text).FirstOrDefault(Function(m) m.Index <= position AndAlso position <= m.Index + m.Length)
+            For Each m As Match In FindWords(text)
+                If m.Index <= position AndAlso position <= m.Index + m.Length Then Return m
+            Next
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -224,7 +130,8 @@ Namespace Keyoti.RapidSpell
         Friend Sub CheckSpelling()
             Dim hadMarks As Boolean = Misspelt.Count > 0
             Misspelt.Clear()
-            Dim dictionary As SpellDictionary = If(Speller IsNot Nothing AndAlso Speller.CheckAsYouType, Speller.Dictionary, Nothing)
+            Dim dictionary As SpellDictionary = Nothing
+            If Speller IsNot Nothing AndAlso Speller.CheckAsYouType Then dictionary = Speller.Dictionary
             If dictionary IsNot Nothing Then
                 For Each m As Match In SpellDictionary.FindWords(Text)
                     If (Not Focused OrElse m.Index + m.Length <> SelectionStart) AndAlso Not dictionary.Check(m.Value) Then Misspelt.Add(New CharacterRange(m.Index, m.Length))
@@ -269,7 +176,11 @@ Namespace Keyoti.RapidSpell
                     Dim y As Integer = start.Y + Font.Height + UnderlineYOffset - 2
                     Dim points As New List(Of Point)
                     For x As Integer = start.X To start.X + width Step 2
-                        points.Add(New Point(x, If((x - start.X) Mod 4 = 0, y, y - 2)))
+                        If (x - start.X) Mod 4 = 0 Then
+                            points.Add(New Point(x, y))
+                        Else
+                            points.Add(New Point(x, y - 2))
+                        End If
                     Next
                     If points.Count > 1 Then g.DrawLines(pen, points.ToArray())
                 Next
@@ -362,8 +273,39 @@ Namespace Keyoti.RapidSpell
             If box Is Nothing OrElse dictionary Is Nothing Then Return Nothing
             Dim word As Match = SpellDictionary.WordAt(box.Text, box.SelectionStart)
             If word Is Nothing OrElse dictionary.Check(word.Value) Then Return Nothing
-            Dim items As ToolStripItem() = dictionary.Suggest(word.Value).Select(Function(s) CType(New ToolStripMenuItem(s, Nothing, Sub() SpellDictionary.ReplaceWord(box, word.Index, word.Value, s)), ToolStripItem)).ToArray()
-            Return If(items.Length = 0, Nothing, items)
+            Dim items As New List(Of ToolStripItem)
+            For Each suggestion As String In dictionary.Suggest(word.Value)
+                items.Add(New SuggestionItem(suggestion, box, word))
+            Next
+            If items.Count = 0 Then Return Nothing
+            Return items.ToArray()
         End Function
+    End Class
+
+    ''' <summary>
+    ''' A menu item that puts its text in place of a word of a box when clicked.
+    ''' </summary>
+    Friend Class SuggestionItem
+        Inherits ToolStripMenuItem
+
+        Private ReadOnly _box As TextBoxBase
+        Private ReadOnly _index As Integer
+        Private ReadOnly _word As String
+
+        Public Sub New(ByVal text As String, ByVal box As TextBoxBase, ByVal word As Match)
+            Me.New(text, box, word.Index, word.Value)
+        End Sub
+
+        Public Sub New(ByVal text As String, ByVal box As TextBoxBase, ByVal index As Integer, ByVal word As String)
+            MyBase.New(text)
+            _box = box
+            _index = index
+            _word = word
+        End Sub
+
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            MyBase.OnClick(e)
+            SpellDictionary.ReplaceWord(_box, _index, _word, Text)
+        End Sub
     End Class
 End Namespace
