@@ -23,10 +23,20 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
 
         Public Shadows Property Rtf As String
             Get
-                Return If(TextLength = 0, MyBase.Rtf, WithFinalParagraph(MyBase.Rtf))
+                If TextLength = 0 Then Return MyBase.Rtf
+                ' Mono writes no colour table when all the text has the box's ForeColor, and
+                ' characters above U+00FF as \'hex.
+                Dim value As String = MyBase.Rtf
+                If Not value.Contains("\colortbl") Then value = value.Replace("{\*\generator", String.Format("{{\colortbl \red{0}\green{1}\blue{2};}}{{\*\generator", ForeColor.R, ForeColor.G, ForeColor.B))
+                For Each c As Char In Text
+                    If AscW(c) > 255 Then value = value.Replace("\'" & Hex(AscW(c)), "\u" & AscW(c) & "?")
+                Next
+                Return WithFinalParagraph(value)
             End Get
             Set(value As String)
-                MyBase.Rtf = If(Parent Is Nothing, WithFinalParagraph(WithoutFinalParagraphs(value)), WithoutFinalParagraphs(value))
+                value = WithoutFinalParagraphs(value)
+                If Parent Is Nothing Then value = WithFinalParagraph(value)
+                MyBase.Rtf = value
             End Set
         End Property
 
@@ -65,7 +75,8 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
         End Sub
 
         Protected Overrides Sub CreateHandle()
-            Dim formatted As String = If(TextLength > 0, Rtf, Nothing)
+            Dim formatted As String = Nothing
+            If TextLength > 0 Then formatted = Rtf
             MyBase.CreateHandle()
             If formatted Is Nothing Then Return
             m_busy = True

@@ -36,5 +36,72 @@ Namespace ZallaLor.ValraVo.Tests
             Assert.Contains("Explain", suggestions)
             Assert.Contains("water", suggestions)
         End Sub
+
+        <Fact>
+        Public Sub TestFontsColourStaysInTheEditedItems()
+            Dim defaultFont As Font = Nothing
+            Dim defaultColor As Color
+            Dim view As UDesignView = Nothing
+            Workspace.Run(Sub(form)
+                              defaultFont = form.AppSettings.DefaultFont
+                              defaultColor = form.AppSettings.DefaultTestItemsColor
+                              form.NewTest()
+                              view = form.CurrentTest.MyDesignView
+                              Editing.TypeText(CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer).TextQuestion, "First")
+                              Editing.TypeText(CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer).TextQuestion, "Second")
+                          End Sub)
+            Try
+                Workspace.RunWithDialog(Sub(form) form.ButtonItemFontGlobal.Command.Execute(form.ButtonItemFontGlobal),
+                                        Sub(dialog)
+                                            Dim format As FormFontFormat = CType(dialog, FormFontFormat)
+                                            format.ColorPickerButton1.SelectedColor = Color.Blue
+                                            format.CheckBoxSelectAll2.Checked = False
+                                            format.CheckBoxQuestions.Checked = True
+                                            format.CheckBoxApplyColor.Checked = True
+                                            format.CheckBoxMakeDefault.Checked = False
+                                            Workspace.Click(dialog, "OK")
+                                        End Sub)
+                Workspace.Run(Sub(form)
+                                  Helpers.SelectRows(form.CurrentTest, 0)
+                                  Helpers.SelectRows(form.CurrentTest, 1)
+                                  view.UpdateCurrentUTestItem()
+                                  For Each item As TestItem In view.TestItems
+                                      For Each span As RichTextSpan In item.TextSpans1
+                                          If span.Text.Trim() <> String.Empty Then Assert.Equal(Color.Blue.ToArgb(), span.Color.ToArgb())
+                                      Next
+                                  Next
+                              End Sub)
+            Finally
+                Workspace.Run(Sub(form)
+                                  form.AppSettings.DefaultFont = defaultFont
+                                  form.AppSettings.DefaultTestItemsColor = defaultColor
+                                  FontUtilities.SetCurrentTestFontsAndColors()
+                              End Sub)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub SymbolsAboveLatin1StayInTheSavedItem()
+            Dim view As UDesignView = Nothing
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              view = form.CurrentTest.MyDesignView
+                              Dim box As RichTextBox = CType(Editing.AddItem(form, "Text Block"), UItemTextBlock).TextBlock
+                              Editing.TypeText(box, "Pi ")
+                          End Sub)
+            Workspace.RunWithDialog(Sub(form) form.ButtonItemQuickSymbols.Command.Execute(form.ButtonItemQuickSymbols),
+                                    Sub(dialog)
+                                        CType(dialog, FSymbols).txtSelection.Text = "π €"
+                                        Workspace.Click(dialog, "Insert")
+                                    End Sub)
+            Workspace.Run(Sub(form)
+                              view.UpdateCurrentUTestItem()
+                              Dim text As String = String.Empty
+                              For Each span As RichTextSpan In view.TestItems(0).TextSpans1
+                                  text &= span.Text
+                              Next
+                              Assert.Equal("Pi π €", text.Trim())
+                          End Sub)
+        End Sub
     End Class
 End Namespace
