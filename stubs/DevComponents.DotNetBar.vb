@@ -156,7 +156,22 @@ Namespace DevComponents.DotNetBar
         End Property
 
         Private Sub ShowImage()
-            MyBase.Image = If(_checked AndAlso _pressedImage IsNot Nothing, _pressedImage, _image)
+            If _checked AndAlso _pressedImage IsNot Nothing Then
+                MyBase.Image = _pressedImage
+            Else
+                MyBase.Image = _image
+            End If
+            Invalidate()
+        End Sub
+
+        ' A checked button is drawn pressed, sunken and shaded, whatever its images.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Not _checked Then Return
+            Using shade As New SolidBrush(Color.FromArgb(96, SystemColors.Highlight))
+                e.Graphics.FillRectangle(shade, ClientRectangle)
+            End Using
+            ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle, Border3DStyle.Sunken)
         End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)

@@ -103,5 +103,27 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal("Pi π €", text.Trim())
                           End Sub)
         End Sub
+
+        <Fact>
+        Public Sub KeyAndLockedChoicesLookDifferent()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim editor As UItemMultipleChoice = CType(Editing.AddItem(form, "Multiple Choice"), UItemMultipleChoice)
+                              editor.ButtonXAnswer1.PerformClick()
+                              editor.ButtonXLock1.PerformClick()
+                              Assert.NotEqual(Picture(editor.ButtonXAnswer2), Picture(editor.ButtonXAnswer1))
+                              Assert.NotEqual(Picture(editor.ButtonXLock2), Picture(editor.ButtonXLock1))
+                          End Sub)
+        End Sub
+
+        Private Shared Function Picture(ByVal button As Control) As String
+            Using bmp As New Bitmap(button.Width, button.Height)
+                button.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                Using stream As New MemoryStream
+                    bmp.Save(stream, Imaging.ImageFormat.Bmp)
+                    Return Convert.ToBase64String(stream.ToArray())
+                End Using
+            End Using
+        End Function
     End Class
 End Namespace
