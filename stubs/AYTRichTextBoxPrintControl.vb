@@ -55,9 +55,9 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
                 m_busy = True
                 Try
                     AppendText(vbLf)
-                    MyBase.Select(start, length)
+                    MyBase.[Select](start, length)
                     MyBase.SelectedRtf = value
-                    MyBase.Select(TextLength - 1, 1)
+                    MyBase.[Select](TextLength - 1, 1)
                     MyBase.SelectedText = String.Empty
                 Finally
                     m_busy = False

@@ -39,7 +39,11 @@ Namespace C1.C1Pdf
             Dim kind As PdfSharp.PageSize
             If Not [Enum].TryParse(paperKind.ToString(), kind) Then kind = PdfSharp.PageSize.Letter
             Dim size As XSize = PageSizeConverter.ToSize(kind)
-            PageSize = If(landscape, New SizeF(CSng(size.Height), CSng(size.Width)), New SizeF(CSng(size.Width), CSng(size.Height)))
+            If landscape Then
+                PageSize = New SizeF(CSng(size.Height), CSng(size.Width))
+            Else
+                PageSize = New SizeF(CSng(size.Width), CSng(size.Height))
+            End If
         End Sub
 
         ''' <summary>
@@ -114,7 +118,11 @@ Namespace C1.C1Pdf
                         lines.Add(line)
                         line = Nothing
                     End If
-                    line = If(line Is Nothing, word, line & " " & word)
+                    If line Is Nothing Then
+                        line = word
+                    Else
+                        line = line & " " & word
+                    End If
                 Next
                 lines.Add(line)
             Next
@@ -126,7 +134,9 @@ Namespace C1.C1Pdf
             ' all of the room left in the rectangle.
             Dim lineHeight As Double = xfont.GetHeight()
             Dim top As Double = rect.Top + (rect.Height - lines.Count * lineHeight) * CInt(format.LineAlignment) / 2
-            Dim lineFormat As New XStringFormat With {.Alignment = xformat.Alignment, .LineAlignment = XLineAlignment.Near}
+            Dim lineFormat As New XStringFormat
+            lineFormat.Alignment = xformat.Alignment
+            lineFormat.LineAlignment = XLineAlignment.Near
             For i As Integer = 0 To lines.Count - 1
                 gfx.DrawString(lines(i), xfont, ToXBrush(brush), New XRect(rect.Left, top + i * lineHeight, rect.Width, lineHeight), lineFormat)
             Next
@@ -177,7 +187,8 @@ Namespace C1.C1Pdf
 
         Private Shared Function ToXBrush(ByVal brush As Brush) As XBrush
             Dim solid As SolidBrush = TryCast(brush, SolidBrush)
-            Return New XSolidBrush(ToXColor(If(solid Is Nothing, Color.Black, solid.Color)))
+            If solid Is Nothing Then Return New XSolidBrush(ToXColor(Color.Black))
+            Return New XSolidBrush(ToXColor(solid.Color))
         End Function
 
         Private Shared Function ToXPen(ByVal pen As Pen) As XPen
@@ -189,7 +200,10 @@ Namespace C1.C1Pdf
         End Function
 
         Private Shared Function ToXFormat(ByVal format As StringFormat) As XStringFormat
-            Return New XStringFormat With {.Alignment = CType(CInt(format.Alignment), XStringAlignment), .LineAlignment = CType(CInt(format.LineAlignment), XLineAlignment)}
+            Dim result As New XStringFormat
+            result.Alignment = CType(CInt(format.Alignment), XStringAlignment)
+            result.LineAlignment = CType(CInt(format.LineAlignment), XLineAlignment)
+            Return result
         End Function
 
 #End Region
@@ -203,8 +217,13 @@ Namespace C1.C1Pdf
             Implements IFontResolver
 
             Public Function ResolveTypeface(ByVal familyName As String, ByVal isBold As Boolean, ByVal isItalic As Boolean) As FontResolverInfo Implements IFontResolver.ResolveTypeface
-                Dim pattern As String = familyName & If(isBold, ":bold", "") & If(isItalic, ":italic", "") & ":fontformat=TrueType"
-                Dim info As New ProcessStartInfo("fc-match", "-f ""%{file}|%{weight}|%{slant}"" """ & pattern & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Dim pattern As String = familyName
+                If isBold Then pattern &= ":bold"
+                If isItalic Then pattern &= ":italic"
+                pattern &= ":fontformat=TrueType"
+                Dim info As New ProcessStartInfo("fc-match", "-f ""%{file}|%{weight}|%{slant}"" """ & pattern & """")
+                info.UseShellExecute = False
+                info.RedirectStandardOutput = True
                 Dim fields As String()
                 Using fcMatch As Process = Process.Start(info)
                     fields = fcMatch.StandardOutput.ReadToEnd().Split("|"c)

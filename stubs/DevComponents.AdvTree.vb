@@ -51,7 +51,11 @@ Namespace DevComponents.AdvTree
             Set(value As ElementStyle)
                 _style = value
                 NodeFont = value?.Font
-                ForeColor = If(value Is Nothing, Color.Empty, value.TextColor)
+                If value Is Nothing Then
+                    ForeColor = Color.Empty
+                Else
+                    ForeColor = value.TextColor
+                End If
             End Set
         End Property
     End Class

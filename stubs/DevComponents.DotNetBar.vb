@@ -215,14 +215,18 @@ Namespace DevComponents.DotNetBar
     Friend Module ColorPicking
         ''' <summary>The colour chosen in a ColorDialog, or Color.Empty when cancelled.</summary>
         Function PickColor(owner As Control, current As Color) As Color
-            Using dialog As New ColorDialog With {.Color = current, .FullOpen = True}
-                Return If(dialog.ShowDialog(owner.FindForm()) = DialogResult.OK, dialog.Color, Color.Empty)
+            Using dialog As New ColorDialog
+                dialog.Color = current
+                dialog.FullOpen = True
+                If dialog.ShowDialog(owner.FindForm()) = DialogResult.OK Then Return dialog.Color
+                Return Color.Empty
             End Using
         End Function
 
         ''' <summary>A copy of image (or a blank 16x16) with area, default its bottom 4 rows, filled with color.</summary>
         Function Swatch(image As Image, color As Color, area As Rectangle) As Image
-            Dim bmp As New Bitmap(If(image, New Bitmap(16, 16)))
+            If image Is Nothing Then image = New Bitmap(16, 16)
+            Dim bmp As New Bitmap(image)
             If area.IsEmpty Then area = New Rectangle(0, bmp.Height - 4, bmp.Width, 4)
             Using g As Graphics = Graphics.FromImage(bmp), brush As New SolidBrush(color)
                 g.FillRectangle(brush, area)
@@ -265,7 +269,9 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Boolean)
                 _checked = value
-                For Each item As ButtonItem In Items.OfType(Of ButtonItem)()
+                For Each subItem As Object In Items
+                    Dim item As ButtonItem = TryCast(subItem, ButtonItem)
+                    If item Is Nothing Then Continue For
                     item.Checked = value
                 Next
             End Set
@@ -346,7 +352,8 @@ Namespace DevComponents.DotNetBar
 
         Public Property Text As String
             Get
-                Return If(View Is Nothing, _text, View.Text)
+                If View Is Nothing Then Return _text
+                Return View.Text
             End Get
             Set(value As String)
                 _text = value
@@ -376,7 +383,8 @@ Namespace DevComponents.DotNetBar
 
         Public Overridable Property Width As Integer
             Get
-                Return If(View Is Nothing, _width, View.Width)
+                If View Is Nothing Then Return _width
+                Return View.Width
             End Get
             Set(value As Integer)
                 _width = value
@@ -407,11 +415,28 @@ Namespace DevComponents.DotNetBar
         Public Property SubItemsExpandWidth As Integer
 
         Public Sub New()
-            MyBase.New(New ItemBox With {.Appearance = Appearance.Button, .AutoCheck = False, .AutoSize = True,
-                       .FlatStyle = FlatStyle.Flat, .Margin = New Padding(1), .TextImageRelation = TextImageRelation.ImageBeforeText})
+            MyBase.New(New ItemBox)
+            Box.Appearance = Appearance.Button
+            Box.AutoCheck = False
+            Box.AutoSize = True
+            Box.FlatStyle = FlatStyle.Flat
+            Box.Margin = New Padding(1)
+            Box.TextImageRelation = TextImageRelation.ImageBeforeText
             Box.FlatAppearance.BorderSize = 0
-            AddHandler Box.CheckedChanged, Sub() Box.BackColor = If(Box.Checked, SystemColors.GradientActiveCaption, Color.Empty)
-            AddHandler View.Click, Sub() OnClick()
+            AddHandler Box.CheckedChanged, AddressOf Box_CheckedChanged
+            AddHandler View.Click, AddressOf View_Click
+        End Sub
+
+        Private Sub Box_CheckedChanged(sender As Object, e As EventArgs)
+            If Box.Checked Then
+                Box.BackColor = SystemColors.GradientActiveCaption
+            Else
+                Box.BackColor = Color.Empty
+            End If
+        End Sub
+
+        Private Sub View_Click(sender As Object, e As EventArgs)
+            OnClick()
         End Sub
 
         Private ReadOnly Property Box As CheckBox
@@ -452,8 +477,13 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As eImagePosition)
                 _imagePosition = value
-                Box.TextImageRelation = If(value = eImagePosition.Top, TextImageRelation.ImageAboveText,
-                    If(value = eImagePosition.Right, TextImageRelation.TextBeforeImage, TextImageRelation.ImageBeforeText))
+                If value = eImagePosition.Top Then
+                    Box.TextImageRelation = TextImageRelation.ImageAboveText
+                ElseIf value = eImagePosition.Right Then
+                    Box.TextImageRelation = TextImageRelation.TextBeforeImage
+                Else
+                    Box.TextImageRelation = TextImageRelation.ImageBeforeText
+                End If
             End Set
         End Property
     End Class
@@ -487,7 +517,11 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             MyBase.New(New ComboBox)
-            AddHandler Combo.SelectedIndexChanged, Sub() Execute()
+            AddHandler Combo.SelectedIndexChanged, AddressOf Combo_SelectedIndexChanged
+        End Sub
+
+        Private Sub Combo_SelectedIndexChanged(sender As Object, e As EventArgs)
+            Execute()
         End Sub
 
         Private ReadOnly Property Combo As ComboBox
@@ -521,7 +555,11 @@ Namespace DevComponents.DotNetBar
         Public Property TextAlignment As StringAlignment
 
         Public Sub New()
-            MyBase.New(New Label With {.AutoSize = True, .TextAlign = ContentAlignment.MiddleCenter, .Margin = New Padding(4)})
+            MyBase.New(New Label)
+            Dim label As Label = DirectCast(View, Label)
+            label.AutoSize = True
+            label.TextAlign = ContentAlignment.MiddleCenter
+            label.Margin = New Padding(4)
         End Sub
     End Class
 
@@ -597,7 +635,11 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As eOrientation)
                 _layoutOrientation = value
-                DirectCast(View, ItemFlow).FlowDirection = If(value = eOrientation.Vertical, FlowDirection.TopDown, FlowDirection.LeftToRight)
+                If value = eOrientation.Vertical Then
+                    DirectCast(View, ItemFlow).FlowDirection = FlowDirection.TopDown
+                Else
+                    DirectCast(View, ItemFlow).FlowDirection = FlowDirection.LeftToRight
+                End If
             End Set
         End Property
     End Class
@@ -637,7 +679,7 @@ Namespace DevComponents.DotNetBar
     Public Class Bar
         Inherits Panel
         Implements ISupportInitialize
-        Private ReadOnly _flow As New ItemFlow With {.Dock = DockStyle.Top}
+        Private ReadOnly _flow As New ItemFlow
         Private _grabHandleStyle As eGrabHandleStyle
         Public ReadOnly Property Items As New SubItemsCollection
         Public Property AutoCreateCaptionMenu As Boolean
@@ -657,6 +699,7 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             ResizeRedraw = True
+            _flow.Dock = DockStyle.Top
             _flow.Bind(Items)
             Controls.Add(_flow)
         End Sub
@@ -672,7 +715,11 @@ Namespace DevComponents.DotNetBar
         End Property
 
         Private Sub UpdateCaption()
-            Padding = New Padding(0, If(_grabHandleStyle = eGrabHandleStyle.Caption, Font.Height + 6, 0), 0, 0)
+            If _grabHandleStyle = eGrabHandleStyle.Caption Then
+                Padding = New Padding(0, Font.Height + 6, 0, 0)
+            Else
+                Padding = New Padding(0, 0, 0, 0)
+            End If
             Invalidate()
         End Sub
 
@@ -723,25 +770,40 @@ Namespace DevComponents.DotNetBar
     ''' <summary>Docked Left/Right it fills with its bar and can be resized by dragging its inner edge.</summary>
     Public Class DockSite
         Inherits Panel
-        Private ReadOnly _grip As New Control With {.Width = 3, .Cursor = Cursors.VSplit, .Visible = False}
+        Private ReadOnly _grip As New Control
         Private _grabX As Integer
         Public Property DocumentDockContainer As DocumentDockContainer
 
         Public Sub New()
+            _grip.Width = 3
+            _grip.Cursor = Cursors.VSplit
+            _grip.Visible = False
             Controls.Add(_grip)
-            AddHandler _grip.MouseDown, Sub(sender As Object, e As MouseEventArgs) _grabX = e.X
+            AddHandler _grip.MouseDown, AddressOf GripMouseDown
             AddHandler _grip.MouseMove, AddressOf GripMouseMove
+        End Sub
+
+        Private Sub GripMouseDown(sender As Object, e As MouseEventArgs)
+            _grabX = e.X
         End Sub
 
         Private Sub GripMouseMove(sender As Object, e As MouseEventArgs)
             If e.Button <> MouseButtons.Left Then Return
             Dim delta As Integer = e.X - _grabX
-            Width = Math.Max(30, If(Dock = DockStyle.Left, Width + delta, Width - delta))
+            If Dock = DockStyle.Left Then
+                Width = Math.Max(30, Width + delta)
+            Else
+                Width = Math.Max(30, Width - delta)
+            End If
         End Sub
 
         Protected Overrides Sub OnDockChanged(e As EventArgs)
             MyBase.OnDockChanged(e)
-            _grip.Dock = If(Dock = DockStyle.Left, DockStyle.Right, DockStyle.Left)
+            If Dock = DockStyle.Left Then
+                _grip.Dock = DockStyle.Right
+            Else
+                _grip.Dock = DockStyle.Left
+            End If
             _grip.Visible = Dock = DockStyle.Left OrElse Dock = DockStyle.Right
         End Sub
 
@@ -776,7 +838,8 @@ Namespace DevComponents.DotNetBar
 
         Public Overrides Property Width As Integer
             Get
-                Return If(Site() Is Nothing, MyBase.Width, Site().Width)
+                If Site() Is Nothing Then Return MyBase.Width
+                Return Site().Width
             End Get
             Set(value As Integer)
                 If Site() Is Nothing Then MyBase.Width = value Else Site().Width = value
@@ -869,7 +932,7 @@ Namespace DevComponents.DotNetBar
     Public Class SuperTabControl
         Inherits Panel
         Implements ISupportInitialize
-        Private ReadOnly _strip As New ItemFlow With {.Dock = DockStyle.Top}
+        Private ReadOnly _strip As New ItemFlow
         Private _selected As Integer = -1
         Private _tabFont, _selectedTabFont As Font
         Public Event SelectedTabChanging(sender As Object, e As SuperTabStripSelectedTabChangingEventArgs)
@@ -882,6 +945,7 @@ Namespace DevComponents.DotNetBar
         Public Property TabStyle As eSuperTabStyle
 
         Public Sub New()
+            _strip.Dock = DockStyle.Top
             _strip.Bind(Tabs)
             Controls.Add(_strip)
             AddHandler Tabs.Changed, AddressOf TabsChanged
@@ -947,7 +1011,10 @@ Namespace DevComponents.DotNetBar
                 Dim tab As SuperTabItem = TryCast(Tabs(i), SuperTabItem)
                 If tab Is Nothing Then Continue For
                 tab.Checked = (i = _selected)
-                tab.View.Font = If(If(i = _selected, _selectedTabFont, _tabFont), Font)
+                Dim tabFont As Font = _tabFont
+                If i = _selected Then tabFont = _selectedTabFont
+                If tabFont Is Nothing Then tabFont = Font
+                tab.View.Font = tabFont
                 If tab.AttachedControl IsNot Nothing Then tab.AttachedControl.Visible = (i = _selected)
             Next
         End Sub
@@ -1004,15 +1071,22 @@ Namespace DevComponents.DotNetBar
         Public Property TooltipDuration As Integer
 
         Public Sub SetSuperTooltip(target As Object, info As SuperTooltipInfo)
-            Dim control As Control = If(TypeOf target Is BaseItem, DirectCast(target, BaseItem).View, TryCast(target, Control))
+            Dim control As Control = TryCast(target, Control)
+            If TypeOf target Is BaseItem Then control = DirectCast(target, BaseItem).View
             If control Is Nothing Then Return
-            _tip.SetToolTip(control, If(info Is Nothing, Nothing, (info.HeaderText & vbCrLf & info.BodyText).Trim()))
+            If info Is Nothing Then
+                _tip.SetToolTip(control, Nothing)
+            Else
+                _tip.SetToolTip(control, (info.HeaderText & vbCrLf & info.BodyText).Trim())
+            End If
         End Sub
 
         Public Sub ShowTooltip(target As Object)
             Dim control As Control = TryCast(target, Control)
             If control Is Nothing Then Return
-            _tip.Show(_tip.GetToolTip(control), control, 0, control.Height, If(TooltipDuration > 0, TooltipDuration * 1000, 5000))
+            Dim duration As Integer = 5000
+            If TooltipDuration > 0 Then duration = TooltipDuration * 1000
+            _tip.Show(_tip.GetToolTip(control), control, 0, control.Height, duration)
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)

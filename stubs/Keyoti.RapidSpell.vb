@@ -101,7 +101,7 @@ Namespace Keyoti.RapidSpell
         ''' formatting in a rich text box.
         ''' </summary>
         Public Shared Sub ReplaceWord(ByVal box As TextBoxBase, ByVal index As Integer, ByVal oldWord As String, ByVal newWord As String)
-            box.Select(index, oldWord.Length)
+            box.[Select](index, oldWord.Length)
             box.SelectedText = MatchCase(oldWord, newWord)
         End Sub
     End Class

@@ -38,13 +38,20 @@ Namespace Keyoti.Thesaurus.Windows
 
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
-            Dim buttonReplace As New Button With {.Text = "&Replace", .DialogResult = DialogResult.OK}
-            Dim buttonCancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel}
-            Dim buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft, .AutoSize = True}
+            Dim buttonReplace As New Button
+            buttonReplace.Text = "&Replace"
+            buttonReplace.DialogResult = DialogResult.OK
+            Dim buttonCancel As New Button
+            buttonCancel.Text = "Cancel"
+            buttonCancel.DialogResult = DialogResult.Cancel
+            Dim buttons As New FlowLayoutPanel
+            buttons.Dock = DockStyle.Bottom
+            buttons.FlowDirection = FlowDirection.RightToLeft
+            buttons.AutoSize = True
             buttons.Controls.AddRange(New Control() {buttonCancel, buttonReplace})
             _labelWord.Dock = DockStyle.Top
             _listSynonyms.Dock = DockStyle.Fill
-            AddHandler _listSynonyms.DoubleClick, Sub() If _listSynonyms.SelectedItem IsNot Nothing Then _dialogForm.DialogResult = DialogResult.OK
+            AddHandler _listSynonyms.DoubleClick, AddressOf ListSynonyms_DoubleClick
             With _dialogForm
                 .Text = "Thesaurus"
                 .ClientSize = New Size(320, 300)
@@ -83,10 +90,20 @@ Namespace Keyoti.Thesaurus.Windows
             _listSynonyms.Items.Clear()
             _listSynonyms.Items.AddRange(Lookup(word).ToArray())
             If _listSynonyms.Items.Count > 0 Then _listSynonyms.SelectedIndex = 0
-            _labelWord.Text = If(word = String.Empty, "No word at the caret.", If(_listSynonyms.Items.Count = 0, "No synonyms for """ & word & """.", "Synonyms for """ & word & """:"))
+            If word = String.Empty Then
+                _labelWord.Text = "No word at the caret."
+            ElseIf _listSynonyms.Items.Count = 0 Then
+                _labelWord.Text = "No synonyms for """ & word & """."
+            Else
+                _labelWord.Text = "Synonyms for """ & word & """:"
+            End If
             If _dialogForm.ShowDialog(box.FindForm()) = DialogResult.OK AndAlso _listSynonyms.SelectedItem IsNot Nothing Then
                 SpellDictionary.ReplaceWord(box, CInt(found(1)), word, CStr(_listSynonyms.SelectedItem))
             End If
+        End Sub
+
+        Private Sub ListSynonyms_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+            If _listSynonyms.SelectedItem IsNot Nothing Then _dialogForm.DialogResult = DialogResult.OK
         End Sub
 
         ''' <summary>
@@ -97,8 +114,13 @@ Namespace Keyoti.Thesaurus.Windows
             Dim box As TextBoxBase = TextBoxBase
             Dim found As Object() = GetWord(box.SelectionStart, box.Text)
             Dim word As String = CStr(found(0))
-            Dim items As ToolStripItem() = Lookup(word).Take(15).Select(Function(s) CType(New ToolStripMenuItem(s, Nothing, Sub() SpellDictionary.ReplaceWord(box, CInt(found(1)), word, s)), ToolStripItem)).ToArray()
-            Return If(items.Length = 0, Nothing, items)
+            Dim items As New List(Of ToolStripItem)
+            For Each synonym As String In Lookup(word)
+                If items.Count = 15 Then Exit For
+                items.Add(New SuggestionItem(synonym, box, CInt(found(1)), word))
+            Next
+            If items.Count = 0 Then Return Nothing
+            Return items.ToArray()
         End Function
 
         ''' <summary>
@@ -114,7 +136,9 @@ Namespace Keyoti.Thesaurus.Windows
                 reader.BaseStream.Seek(offset, SeekOrigin.Begin)
                 Dim count As Integer = CInt(reader.ReadLine().Split("|"c)(1))
                 For i As Integer = 1 To count
-                    For Each synonym As String In reader.ReadLine().Split("|"c).Skip(1)
+                    Dim fields As String() = reader.ReadLine().Split("|"c)
+                    For f As Integer = 1 To fields.Length - 1
+                        Dim synonym As String = fields(f)
                         If synonym.Contains("(antonym)") Then Continue For
                         synonym = Regex.Replace(synonym, "\s*\([^)]*\)", String.Empty).Trim()
                         If synonym <> String.Empty AndAlso Not synonym.Equals(word, StringComparison.OrdinalIgnoreCase) AndAlso Not result.Contains(synonym) Then result.Add(synonym)
@@ -129,13 +153,23 @@ Namespace Keyoti.Thesaurus.Windows
         ''' spelling dictionary's language, or of any installed thesaurus; False when there is none.
         ''' </summary>
         Private Shared Function LoadIndex() As Boolean
-            Dim language As String = If(SpellDictionary.Current Is Nothing, "en_US", SpellDictionary.Current.Language)
+            Dim language As String = "en_US"
+            If SpellDictionary.Current IsNot Nothing Then language = SpellDictionary.Current.Language
             Dim indexFile As String = Path.Combine(ThesaurusFolder, "th_" & language & "_v2.idx")
-            If Not File.Exists(indexFile) Then indexFile = If(Directory.Exists(ThesaurusFolder), Directory.GetFiles(ThesaurusFolder, "th_*.idx").FirstOrDefault(), Nothing)
+            If Not File.Exists(indexFile) Then
+                indexFile = Nothing
+                If Directory.Exists(ThesaurusFolder) Then
+                    For Each found As String In Directory.GetFiles(ThesaurusFolder, "th_*.idx")
+                        If indexFile Is Nothing Then indexFile = found
+                    Next
+                End If
+            End If
             If indexFile Is Nothing Then Return False
             If indexFile <> _indexFile Then
                 Dim index As New Dictionary(Of String, Long)
-                For Each line As String In File.ReadLines(indexFile, Encoding.UTF8).Skip(2)
+                Dim lines As String() = File.ReadAllLines(indexFile, Encoding.UTF8)
+                For l As Integer = 2 To lines.Length - 1
+                    Dim line As String = lines(l)
                     Dim bar As Integer = line.LastIndexOf("|"c)
                     If bar > 0 Then index(line.Substring(0, bar)) = CLng(line.Substring(bar + 1))
                 Next

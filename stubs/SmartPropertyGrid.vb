@@ -42,12 +42,15 @@ Namespace VisualHint.SmartPropertyGrid
         Public Property ShowAdditionalIndentation As Boolean
 #End Region
 
-        Private ReadOnly _view As New System.Windows.Forms.PropertyGrid With {.Dock = DockStyle.Fill, .ToolbarVisible = False, .PropertySort = PropertySort.NoSort}
+        Private ReadOnly _view As New System.Windows.Forms.PropertyGrid
         Private ReadOnly _root As New [Property](0, "", "", Nothing, True)
         Private _dirty As Boolean
 
         Public Sub New()
             _root.Grid = Me
+            _view.Dock = DockStyle.Fill
+            _view.ToolbarVisible = False
+            _view.PropertySort = PropertySort.NoSort
             Controls.Add(_view)
             ForwardKeyUp(_view)
         End Sub
@@ -57,11 +60,19 @@ Namespace VisualHint.SmartPropertyGrid
         ''' close on Escape).
         ''' </summary>
         Private Sub ForwardKeyUp(ByVal control As Control)
-            AddHandler control.KeyUp, Sub(sender, e) OnKeyUp(e)
-            AddHandler control.ControlAdded, Sub(sender, e) ForwardKeyUp(e.Control)
+            AddHandler control.KeyUp, AddressOf Control_KeyUp
+            AddHandler control.ControlAdded, AddressOf Control_ControlAdded
             For Each child As Control In control.Controls
                 ForwardKeyUp(child)
             Next
+        End Sub
+
+        Private Sub Control_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+            OnKeyUp(e)
+        End Sub
+
+        Private Sub Control_ControlAdded(ByVal sender As Object, ByVal e As ControlEventArgs)
+            ForwardKeyUp(e.Control)
         End Sub
 
 #Region " Filling "
@@ -75,8 +86,15 @@ Namespace VisualHint.SmartPropertyGrid
 
         Public Function AppendProperty(ByVal parent As PropertyEnumerator, ByVal id As Integer, ByVal label As String, ByVal target As Object,
                                        ByVal memberName As String, ByVal comment As String, Optional ByVal attributes As Attribute() = Nothing) As PropertyEnumerator
-            Dim p As New [Property](id, memberName, label, target, False) With {.Comment = comment}
-            If attributes IsNot Nothing Then p.Hidden = attributes.OfType(Of PropertyHideAttribute).Select(Function(a) a.Name).ToArray()
+            Dim p As New [Property](id, memberName, label, target, False)
+            p.Comment = comment
+            If attributes IsNot Nothing Then
+                Dim hidden As New List(Of String)
+                For Each attribute As Attribute In attributes
+                    If TypeOf attribute Is PropertyHideAttribute Then hidden.Add(DirectCast(attribute, PropertyHideAttribute).Name)
+                Next
+                p.Hidden = hidden.ToArray()
+            End If
             Return Append(parent.Property, p)
         End Function
 
@@ -122,7 +140,8 @@ Namespace VisualHint.SmartPropertyGrid
         End Sub
 
         Private Sub ExpandAll(ByVal parent As [Property], ByVal expand As Boolean)
-            For Each p As [Property] In parent.Children.Where(Function(c) c.IsCategory)
+            For Each p As [Property] In parent.Children
+                If Not p.IsCategory Then Continue For
                 ExpandProperty(p.Enumerator, expand)
                 ExpandAll(p, expand)
             Next
@@ -133,7 +152,8 @@ Namespace VisualHint.SmartPropertyGrid
         ''' is not bound yet.
         ''' </summary>
         Friend Function ItemOf(ByVal p As [Property]) As GridItem
-            Dim item As GridItem = If(_dirty, Nothing, _view.SelectedGridItem)
+            If _dirty Then Return Nothing
+            Dim item As GridItem = _view.SelectedGridItem
             If item Is Nothing Then Return Nothing
             Do While item.Parent IsNot Nothing
                 item = item.Parent
@@ -144,7 +164,11 @@ Namespace VisualHint.SmartPropertyGrid
                 p = p.Parent
             Loop
             For Each node As [Property] In path
-                item = item.GridItems.Cast(Of GridItem)().FirstOrDefault(Function(g) g.Label = node.DisplayName)
+                Dim found As GridItem = Nothing
+                For Each child As GridItem In item.GridItems
+                    If found Is Nothing AndAlso child.Label = node.DisplayName Then found = child
+                Next
+                item = found
                 If item Is Nothing Then Return Nothing
             Next
             Return item
@@ -174,7 +198,8 @@ Namespace VisualHint.SmartPropertyGrid
         ''' Copies the rows' expansion into the tree (store) or from the tree onto the rows.
         ''' </summary>
         Private Sub SyncExpansion(ByVal parent As [Property], ByVal store As Boolean)
-            For Each p As [Property] In parent.Children.Where(Function(c) c.IsCategory)
+            For Each p As [Property] In parent.Children
+                If Not p.IsCategory Then Continue For
                 Dim item As GridItem = ItemOf(p)
                 If item IsNot Nothing AndAlso item.Expandable Then
                     If store Then p.ExpandedState = item.Expanded Else item.Expanded = p.ExpandedState
@@ -238,7 +263,12 @@ Namespace VisualHint.SmartPropertyGrid
             End Function
 
             Public Overrides Function GetProperties(ByVal attributes As Attribute()) As PropertyDescriptorCollection
-                Return New PropertyDescriptorCollection(_p.Children.Select(Function(c) New Row(c)).Where(Function(r) r.Bound).ToArray())
+                Dim rows As New List(Of PropertyDescriptor)
+                For Each child As [Property] In _p.Children
+                    Dim row As New Row(child)
+                    If row.Bound Then rows.Add(row)
+                Next
+                Return New PropertyDescriptorCollection(rows.ToArray())
             End Function
 
             Public Overrides Function GetPropertyOwner(ByVal pd As PropertyDescriptor) As Object
@@ -280,7 +310,8 @@ Namespace VisualHint.SmartPropertyGrid
 
             Public Overrides ReadOnly Property PropertyType As Type
                 Get
-                    Return If(_p.IsCategory, GetType(Node), _p.Descriptor.PropertyType)
+                    If _p.IsCategory Then Return GetType(Node)
+                    Return _p.Descriptor.PropertyType
                 End Get
             End Property
 
@@ -304,7 +335,8 @@ Namespace VisualHint.SmartPropertyGrid
 
             Public Overrides ReadOnly Property Converter As TypeConverter
                 Get
-                    If _converter Is Nothing Then _converter = If(_p.IsCategory, New ExpandableObjectConverter(), CType(New ValueConverter(_p), TypeConverter))
+                    If _converter Is Nothing AndAlso _p.IsCategory Then _converter = New ExpandableObjectConverter()
+                    If _converter Is Nothing Then _converter = New ValueConverter(_p)
                     Return _converter
                 End Get
             End Property
@@ -358,7 +390,7 @@ Namespace VisualHint.SmartPropertyGrid
                 _inner = p.Descriptor.Converter
                 _values = p.Choices()
                 _labels = p.Value.GetDisplayedValues()
-                If _values Is Nothing OrElse _labels.Distinct().Count() <> _values.Length Then _values = Nothing
+                If _values Is Nothing OrElse New HashSet(Of String)(_labels).Count <> _values.Length Then _values = Nothing
             End Sub
 
             Public Overrides Function GetStandardValuesSupported(ByVal context As ITypeDescriptorContext) As Boolean
@@ -370,7 +402,8 @@ Namespace VisualHint.SmartPropertyGrid
             End Function
 
             Public Overrides Function GetStandardValues(ByVal context As ITypeDescriptorContext) As StandardValuesCollection
-                Return If(_values IsNot Nothing, New StandardValuesCollection(_values), _inner.GetStandardValues(context))
+                If _values IsNot Nothing Then Return New StandardValuesCollection(_values)
+                Return _inner.GetStandardValues(context)
             End Function
 
             Public Overrides Function CanConvertFrom(ByVal context As ITypeDescriptorContext, ByVal sourceType As Type) As Boolean
@@ -402,7 +435,11 @@ Namespace VisualHint.SmartPropertyGrid
             Public Overrides Function GetProperties(ByVal context As ITypeDescriptorContext, ByVal value As Object, ByVal attributes As Attribute()) As PropertyDescriptorCollection
                 Dim all As PropertyDescriptorCollection = _inner.GetProperties(context, value, attributes)
                 If all Is Nothing Then Return Nothing
-                Return New PropertyDescriptorCollection(all.Cast(Of PropertyDescriptor)().Where(Function(d) Not _p.Hidden.Contains(d.Name)).ToArray())
+                Dim shown As New List(Of PropertyDescriptor)
+                For Each d As PropertyDescriptor In all
+                    If Array.IndexOf(_p.Hidden, d.Name) < 0 Then shown.Add(d)
+                Next
+                Return New PropertyDescriptorCollection(shown.ToArray())
             End Function
         End Class
 
@@ -419,7 +456,8 @@ Namespace VisualHint.SmartPropertyGrid
             End Sub
 
             Public Overrides Function GetEditStyle(ByVal context As ITypeDescriptorContext) As UITypeEditorEditStyle
-                Return If(_p.Feel = "editbutton", UITypeEditorEditStyle.Modal, UITypeEditorEditStyle.DropDown)
+                If _p.Feel = "editbutton" Then Return UITypeEditorEditStyle.Modal
+                Return UITypeEditorEditStyle.DropDown
             End Function
 
             Public Overrides Function EditValue(ByVal context As ITypeDescriptorContext, ByVal provider As IServiceProvider, ByVal value As Object) As Object
@@ -443,8 +481,13 @@ Namespace VisualHint.SmartPropertyGrid
                 _p = p
                 _service = service
                 Dim range As PropertyValidatorMinMax = p.Validator()
-                Minimum = If(range Is Nothing, Integer.MinValue, CDec(range.Min))
-                Maximum = If(range Is Nothing, Integer.MaxValue, CDec(range.Max))
+                If range Is Nothing Then
+                    Minimum = Integer.MinValue
+                    Maximum = Integer.MaxValue
+                Else
+                    Minimum = CDec(range.Min)
+                    Maximum = CDec(range.Max)
+                End If
                 Me.Value = Math.Min(Maximum, Math.Max(Minimum, CDec(value)))
             End Sub
 
@@ -506,8 +549,10 @@ Namespace VisualHint.SmartPropertyGrid
 
         Public ReadOnly Property Expanded As Boolean
             Get
-                Dim item As GridItem = If(Grid Is Nothing, Nothing, Grid.ItemOf(Me))
-                Return If(item IsNot Nothing AndAlso item.Expandable, item.Expanded, ExpandedState)
+                Dim item As GridItem = Nothing
+                If Grid IsNot Nothing Then item = Grid.ItemOf(Me)
+                If item IsNot Nothing AndAlso item.Expandable Then Return item.Expanded
+                Return ExpandedState
             End Get
         End Property
 
@@ -528,14 +573,21 @@ Namespace VisualHint.SmartPropertyGrid
         ''' The values a label list names: an enum's values in order, or False then True.
         ''' </summary>
         Friend Function Choices() As Object()
-            Dim type As Type = If(Descriptor Is Nothing, Nothing, Descriptor.PropertyType)
+            If Descriptor Is Nothing Then Return Nothing
+            Dim type As Type = Descriptor.PropertyType
             If type Is GetType(Boolean) Then Return New Object() {False, True}
-            If type IsNot Nothing AndAlso type.IsEnum Then Return [Enum].GetValues(type).Cast(Of Object)().ToArray()
+            If type IsNot Nothing AndAlso type.IsEnum Then
+                Dim values As Array = [Enum].GetValues(type)
+                Dim result(values.Length - 1) As Object
+                values.CopyTo(result, 0)
+                Return result
+            End If
             Return Nothing
         End Function
 
         Friend Function Validator() As PropertyValidatorMinMax
-            Dim a As PropertyValidatorAttribute = If(Descriptor Is Nothing, Nothing, CType(Descriptor.Attributes(GetType(PropertyValidatorAttribute)), PropertyValidatorAttribute))
+            If Descriptor Is Nothing Then Return Nothing
+            Dim a As PropertyValidatorAttribute = CType(Descriptor.Attributes(GetType(PropertyValidatorAttribute)), PropertyValidatorAttribute)
             If a Is Nothing Then Return Nothing
             Return TryCast(Activator.CreateInstance(a.ValidatorType, a.Arguments), PropertyValidatorMinMax)
         End Function
@@ -561,7 +613,8 @@ Namespace VisualHint.SmartPropertyGrid
 
         Public ReadOnly Property [Property] As [Property]
             Get
-                Return If(_index < _list.Count, _list(_index), Nothing)
+                If _index < _list.Count Then Return _list(_index)
+                Return Nothing
             End Get
         End Property
 
@@ -612,10 +665,17 @@ Namespace VisualHint.SmartPropertyGrid
         ''' </summary>
         Public Function GetDisplayedValues() As String()
             If _owner.Descriptor Is Nothing Then Return New String() {}
-            Dim shown As PropertyValueDisplayedAsAttribute = _owner.Descriptor.Attributes.OfType(Of PropertyValueDisplayedAsAttribute)().FirstOrDefault(Function(a) a.ChildName Is Nothing)
-            If shown IsNot Nothing Then Return shown.Labels
+            For Each attribute As Attribute In _owner.Descriptor.Attributes
+                Dim shown As PropertyValueDisplayedAsAttribute = TryCast(attribute, PropertyValueDisplayedAsAttribute)
+                If shown IsNot Nothing AndAlso shown.ChildName Is Nothing Then Return shown.Labels
+            Next
             Dim values As Object() = _owner.Choices()
-            Return If(values Is Nothing, New String() {}, values.Select(Function(v) v.ToString()).ToArray())
+            If values Is Nothing Then Return New String() {}
+            Dim labels(values.Length - 1) As String
+            For i As Integer = 0 To values.Length - 1
+                labels(i) = values(i).ToString()
+            Next
+            Return labels
         End Function
     End Class
 
