@@ -123,10 +123,7 @@ Public Class FormPrintDialog
 
     Private Sub NumericUpDown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles NumericUpDownFromPage.Leave, NumericUpDownToPage.Leave, NumericUpDownDocs.Leave, NumericUpDownKeys.Leave
-        ' Mono may pass over a number typed into a box: leaving the box takes the typed number.
-        Dim box As NumericUpDown = CType(sender, NumericUpDown)
-        Dim number As Decimal
-        If Decimal.TryParse(box.Text, number) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, number))
+        TakeTypedNumber(CType(sender, NumericUpDown))
     End Sub
 
 End Class

@@ -143,9 +143,7 @@ Public Class UItemLongAnswer
     End Sub
 
     Private Sub NumericUpDownExtraLines_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownExtraLines.Leave
-        ' Mono may pass over the first number typed into the box: leaving the box takes the typed number.
-        Dim lines As Decimal
-        If Decimal.TryParse(NumericUpDownExtraLines.Text, lines) Then NumericUpDownExtraLines.Value = Math.Max(NumericUpDownExtraLines.Minimum, Math.Min(NumericUpDownExtraLines.Maximum, lines))
+        TakeTypedNumber(NumericUpDownExtraLines)
     End Sub
 
     Private Sub QuestionPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPictureQuestion.Click, PictureBoxQuestion.DoubleClick

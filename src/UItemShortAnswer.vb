@@ -239,9 +239,7 @@ Public Class UItemShortAnswer
     End Sub
 
     Private Sub NumericUpDownExtraLines_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownExtraLines.Leave
-        ' Mono may pass over the first number typed into the box: leaving the box takes the typed number.
-        Dim lines As Decimal
-        If Decimal.TryParse(Me.NumericUpDownExtraLines.Text, lines) Then Me.NumericUpDownExtraLines.Value = Math.Max(Me.NumericUpDownExtraLines.Minimum, Math.Min(Me.NumericUpDownExtraLines.Maximum, lines))
+        TakeTypedNumber(Me.NumericUpDownExtraLines)
     End Sub
 
     Private Sub Panel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.Click

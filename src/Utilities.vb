@@ -483,6 +483,15 @@ Module Utilities
     End Function
 
     ''' <summary>
+    ''' Mono's number box takes a number typed into it only on Return or the arrows: this gives the
+    ''' box the typed number, held within its limits, as when it is left.
+    ''' </summary>
+    Public Sub TakeTypedNumber(ByVal box As NumericUpDown)
+        Dim number As Decimal
+        If Decimal.TryParse(box.Text, number) Then box.Value = Math.Max(box.Minimum, Math.Min(box.Maximum, number))
+    End Sub
+
+    ''' <summary>
     ''' Integer division rounded up for positive inputs: 10 and 3 give 4, 9 and 3 give 3. A zero
     ''' value or divisor returns 0 instead of dividing by zero.
     ''' </summary>

@@ -275,7 +275,7 @@ Namespace Keyoti.RapidSpell
             If word Is Nothing OrElse dictionary.Check(word.Value) Then Return Nothing
             Dim items As New List(Of ToolStripItem)
             For Each suggestion As String In dictionary.Suggest(word.Value)
-                items.Add(New SuggestionItem(suggestion, box, word))
+                items.Add(New SuggestionItem(suggestion, box, word.Index, word.Value))
             Next
             If items.Count = 0 Then Return Nothing
             Return items.ToArray()
@@ -291,10 +291,6 @@ Namespace Keyoti.RapidSpell
         Private ReadOnly _box As TextBoxBase
         Private ReadOnly _index As Integer
         Private ReadOnly _word As String
-
-        Public Sub New(ByVal text As String, ByVal box As TextBoxBase, ByVal word As Match)
-            Me.New(text, box, word.Index, word.Value)
-        End Sub
 
         Public Sub New(ByVal text As String, ByVal box As TextBoxBase, ByVal index As Integer, ByVal word As String)
             MyBase.New(text)

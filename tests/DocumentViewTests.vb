@@ -125,13 +125,16 @@ Namespace ZallaLor.ValraVo.Tests
         Function ExportPdf(ByVal view As UPageView) As Tuple(Of Integer, String)
             Dim file As String = Path.GetTempFileName()
             view.ExportPdf(file)
-            Dim pages As Integer = CInt(Poppler("pdfinfo", """" & file & """").Split(ControlChars.Lf).First(Function(l) l.StartsWith("Pages:")).Substring(6).Trim())
-            Dim text As String = Poppler("pdftotext", """" & file & """ -")
+            Dim pages As Integer = CInt(RunTool("pdfinfo", """" & file & """").Split(ControlChars.Lf).First(Function(l) l.StartsWith("Pages:")).Substring(6).Trim())
+            Dim text As String = RunTool("pdftotext", """" & file & """ -")
             IO.File.Delete(file)
             Return Tuple.Create(pages, text)
         End Function
 
-        Private Function Poppler(ByVal tool As String, ByVal arguments As String) As String
+        ''' <summary>
+        ''' Runs a tool and gives what it writes.
+        ''' </summary>
+        Function RunTool(ByVal tool As String, ByVal arguments As String) As String
             Dim info As New ProcessStartInfo(tool, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
             Using p As Process = Process.Start(info)
                 Dim output As String = p.StandardOutput.ReadToEnd()

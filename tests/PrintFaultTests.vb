@@ -182,20 +182,6 @@ Namespace ZallaLor.ValraVo.Tests
         End Sub
 
         ''' <summary>
-        ''' Runs a tool and gives what it writes.
-        ''' </summary>
-        Private Shared Function RunTool(ByVal tool As String, ByVal arguments As String) As String
-            Dim info As New ProcessStartInfo(tool, arguments)
-            info.UseShellExecute = False
-            info.RedirectStandardOutput = True
-            Using p As Process = Process.Start(info)
-                Dim output As String = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
-                Return output
-            End Using
-        End Function
-
-        ''' <summary>
         ''' Prints through the print dialog, which answer sets up, and gives the file that the
         ''' CUPS queue PDF writes into the PDF folder of the user's home (tests/run sets HOME to
         ''' another folder, so the home comes from the password file).
