@@ -406,8 +406,11 @@ Implements IDisposable
             Dim thisPaperSize As PaperSize
             For Each thisPaperSize In MyPrintDocument.PrinterSettings.PaperSizes
                 ' Papers are matched by their PaperKind name, which is the same text
-                ' PreparePageSettingsForSave stores.
-                If thisPaperSize.Kind.ToString = Properties.PageSettings.PaperName.Trim Then
+                ' PreparePageSettingsForSave stores. CUPS gives most papers the kind Custom: of
+                ' those, the stored paper is the one of its size, give or take a hundredth.
+                If thisPaperSize.Kind.ToString = Properties.PageSettings.PaperName.Trim _
+                AndAlso (thisPaperSize.Kind <> PaperKind.Custom OrElse Math.Abs(thisPaperSize.Width - Properties.PageSettings.PaperWidth) <= 1 _
+                AndAlso Math.Abs(thisPaperSize.Height - Properties.PageSettings.PaperHeight) <= 1) Then
                     defaultPaperSize = thisPaperSize
                     defaultPaperExists = True
                     If thisPaperSize.Width <> Properties.PageSettings.PaperWidth Or _
@@ -433,7 +436,8 @@ Implements IDisposable
             'Handle different size default paper existing on the system
             'This means photocopying etc will not work correctly
             'but the class is transparent
-            defaultPaperSize = New PaperSize(Properties.PageSettings.PaperName, Properties.PageSettings.PaperWidth, Properties.PageSettings.PaperHeight)
+            'It keeps the printer paper's name, by which Page Setup shows the paper
+            defaultPaperSize = New PaperSize(defaultPaperSize.PaperName, Properties.PageSettings.PaperWidth, Properties.PageSettings.PaperHeight)
         End If
         Return defaultPaperSize
     End Function
@@ -652,8 +656,10 @@ Implements IDisposable
     Private Sub MyPrintDocumentPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles MyPrintDocument.PrintPage
         ' Mono's print graphics starts at the paper's corner and places text in points but shapes
         ' in hundredths of an inch: drawn in points scaled to hundredths of an inch, both land
-        ' where the layout puts them.
+        ' where the layout puts them. It hands each page the graphics of the page before, transform
+        ' and all, so each page starts from none.
         e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.ResetTransform()
         e.Graphics.ScaleTransform(0.72F, 0.72F)
         Try
             Pages(m_printPageCount).Draw(e.Graphics, 1, m_printKey, 0, 0, True)

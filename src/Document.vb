@@ -494,8 +494,11 @@ Namespace ZallaLor.ValraVo
                 '//set the document properties from the settings stored in the xml file
                 For Each retPaperSize In MyPrintDocument.PrinterSettings.PaperSizes
                     ' Matches the stored name against PaperKind text. This is the same form
-                    ' PreparePageSettingsForSave writes.
-                    If retPaperSize.Kind.ToString = Properties.PageSettings.PaperName.Trim Then
+                    ' PreparePageSettingsForSave writes. CUPS gives most papers the kind Custom: of
+                    ' those, the stored paper is the one of its size, give or take a hundredth.
+                    If retPaperSize.Kind.ToString = Properties.PageSettings.PaperName.Trim _
+                    AndAlso (retPaperSize.Kind <> PaperKind.Custom OrElse Math.Abs(retPaperSize.Width - Properties.PageSettings.PaperWidth) <= 1 _
+                    AndAlso Math.Abs(retPaperSize.Height - Properties.PageSettings.PaperHeight) <= 1) Then
                         found = True
                         If retPaperSize.Width <> Properties.PageSettings.PaperWidth _
                         Or retPaperSize.Height <> Properties.PageSettings.PaperHeight Then
@@ -518,8 +521,9 @@ Namespace ZallaLor.ValraVo
             'if the paper size is different (for some reason) use the one from the properties file
             'Note: preferring the printer defined setting is good for printers
             'Note: preferring the properties file version is good for PDF output
+            'Note: it keeps the printer paper's name, by which Page Setup shows the paper
             If differenceByHeightWidth Then
-                retPaperSize = New PaperSize(Properties.PageSettings.PaperName, Properties.PageSettings.PaperWidth, Properties.PageSettings.PaperHeight)
+                retPaperSize = New PaperSize(retPaperSize.PaperName, Properties.PageSettings.PaperWidth, Properties.PageSettings.PaperHeight)
             End If
 
             Return retPaperSize
@@ -772,8 +776,10 @@ Namespace ZallaLor.ValraVo
         Private Sub MyPrintDocumentPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
             ' Mono's print graphics starts at the paper's corner and places text in points but
             ' shapes in hundredths of an inch: drawn in points scaled to hundredths of an inch,
-            ' both land where the layout puts them.
+            ' both land where the layout puts them. It hands each page the graphics of the page
+            ' before, transform and all, so each page starts from none.
             e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ResetTransform()
             e.Graphics.ScaleTransform(0.72F, 0.72F)
 
             Try

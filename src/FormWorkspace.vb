@@ -82,7 +82,8 @@ Public Class FormWorkspace
     ''' Every open test is asked to save; one Cancel keeps the program open.
     ''' </summary>
     Private Sub FormWorkspace_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        For Each test As UTestDoc In _testDocs
+        ' A second launch can open a test while a question is shown: the tests open now are asked.
+        For Each test As UTestDoc In New List(Of UTestDoc)(_testDocs)
             TabControlTests.SelectedTab = CType(test.Parent, TabPage)
             If test.IsOkToClose() = DialogResult.Cancel Then
                 e.Cancel = True
@@ -127,6 +128,9 @@ Public Class FormWorkspace
         Dim test As UTestDoc = AddTest("Test " & (_lastTestId + 1))
         test.MyDocumentView.Document.SetPrinterAndPageSettings()
         test.MyAnswerSheetView.AnswerSheet.SetPrinterAndPageSettings()
+        ' AddTest laid the views out before they had the printer's page: they are laid out again.
+        test.MyDesignView.DocumentMustRedraw = True
+        test.MyDesignView.AnswerSheetMustRedraw = True
     End Sub
 
     ''' <summary>
@@ -203,7 +207,9 @@ Public Class FormWorkspace
     End Sub
 
     Private Sub RecentDocument_Click(ByVal sender As Object, ByVal e As EventArgs)
-        OpenTest(CType(sender, ToolStripItem).Text)
+        ' Open Legacy Test puts its .sht files in the list too: they open as legacy tests.
+        Dim filePath As String = CType(sender, ToolStripItem).Text
+        OpenTest(filePath, String.Equals(Path.GetExtension(filePath), ".sht", StringComparison.OrdinalIgnoreCase))
     End Sub
 
     Private Sub TabControlTests_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControlTests.SelectedIndexChanged

@@ -272,14 +272,14 @@ Public Class ItemMatching
                 keptRows.Add(i)
                 tempLeftMatchItem = New LeftMatchItem
                 tempLeftMatchItem.TextString = CType(leftControlsArray(i), AYTRichTextBox).Text
-                tempLeftMatchItem.TextRtf = CType(leftControlsArray(i), RichTextBox).Rtf
+                tempLeftMatchItem.TextRtf = leftControlsArray(i).Rtf
                 tempLeftMatchItem.TextSpans = New RichTextSpanCollection(tempLeftMatchItem.TextRtf)
                 tempLeftMatchItem.TextCharacters = RichTextUtilities.RichTextSpansToCharacters(tempLeftMatchItem.TextSpans)
                 Me.LeftMatchItems.Add(tempLeftMatchItem)
 
                 tempRightMatchItem = New RightMatchItem
                 tempRightMatchItem.TextString = CType(rightControlsArray(i), AYTRichTextBox).Text
-                tempRightMatchItem.TextRtf = CType(rightControlsArray(i), RichTextBox).Rtf
+                tempRightMatchItem.TextRtf = rightControlsArray(i).Rtf
                 tempRightMatchItem.TextSpans = New RichTextSpanCollection(tempRightMatchItem.TextRtf)
                 tempRightMatchItem.TextCharacters = RichTextUtilities.RichTextSpansToCharacters(tempRightMatchItem.TextSpans)
                 If uItemMatching.ItemImages(i).Image IsNot Nothing Then

@@ -273,7 +273,7 @@ Namespace ZallaLor.ValraVo
             ShowMore = objUTestItem.ShowMore
 
             ' Question Rtf
-            TextRtf1 = CType(multipleChoice.TextQuestion, RichTextBox).Rtf
+            TextRtf1 = multipleChoice.TextQuestion.Rtf
 
             ' Question Text
             TextString1 = CType(multipleChoice.TextQuestion, AYTRichTextBox).Text.Trim
@@ -328,7 +328,7 @@ Namespace ZallaLor.ValraVo
                     newChoice.TextString = CType(choicesArray(i), AYTRichTextBox).Text
 
                     ' Choice Rtf
-                    newChoice.TextRtf = CType(choicesArray(i), RichTextBox).Rtf
+                    newChoice.TextRtf = choicesArray(i).Rtf
 
                     ' Choice TextSpans collection
                     newChoice.TextSpans = New RichTextSpanCollection(newChoice.TextRtf)

@@ -224,7 +224,7 @@ Namespace ZallaLor.ValraVo
             ShowMore = objUTestItem.ShowMore
 
             ' Question Rtf.
-            TextRtf1 = CType(updateOrder.TextQuestion, RichTextBox).Rtf
+            TextRtf1 = updateOrder.TextQuestion.Rtf
 
             ' Question Text
             TextString1 = CType(updateOrder.TextQuestion, AYTRichTextBox).Text
@@ -278,7 +278,7 @@ Namespace ZallaLor.ValraVo
                     newListItem.TextString = CType(listItemArray(i), AYTRichTextBox).Text
 
                     ' List item Rtf
-                    newListItem.TextRtf = CType(listItemArray(i), RichTextBox).Rtf
+                    newListItem.TextRtf = listItemArray(i).Rtf
 
                     ' List item TextSpans collection
                     newListItem.TextSpans = New RichTextSpanCollection(newListItem.TextRtf)

@@ -279,7 +279,7 @@ Namespace ZallaLor.ValraVo
 
 
         'the question
-        Me.TextRtf1 = CType(objUItemTrueFalse.TextQuestion, RichTextBox).Rtf
+        Me.TextRtf1 = objUItemTrueFalse.TextQuestion.Rtf
         Me.TextString1 = CType(objUItemTrueFalse.TextQuestion, AYTRichTextBox).Text.Trim
         Me.TextSpans1 = New RichTextSpanCollection(Me.TextRtf1)
         Me.TextCharacters1 = RichTextUtilities.RichTextSpansToCharacters(Me.TextSpans1)
@@ -311,7 +311,7 @@ Namespace ZallaLor.ValraVo
 
             ' Choice text is not trimmed, unlike the question text.
             aChoiceItemPrevious.TextString = CType(objTextChoices(i), AYTRichTextBox).Text
-            aChoiceItemPrevious.TextRtf = CType(objTextChoices(i), RichTextBox).Rtf
+            aChoiceItemPrevious.TextRtf = objTextChoices(i).Rtf
             aChoiceItemPrevious.TextSpans = New RichTextSpanCollection(aChoiceItemPrevious.TextRtf)
             aChoiceItemPrevious.TextCharacters = RichTextUtilities.RichTextSpansToCharacters(aChoiceItemPrevious.TextSpans)
             aChoiceItemPrevious.SelectedKey = objSelectOptions(i).Checked

@@ -160,7 +160,10 @@ Partial Public Class UDesignView
         Me.ResetQuestionNumbers()
         Me.SetTotalMarks()
         Me.ResetListNumbers()
+        ' The reloaded editor's marks leave the rows alone: Mono is still ticking one of them.
+        m_blockListViewItemCheck = True
         Me.ShowItem(False)
+        m_blockListViewItemCheck = False
         Me.ToggleRedrawSwitches()
 
 
@@ -690,7 +693,7 @@ Partial Public Class UDesignView
             Me.CurrentUTestItem.IsChanged = False
             Me.ResetQuestionNumbers()
             Me.SetTotalMarks()
-            Me.RefreshList()
+            If Not m_blockListViewItemCheck Then Me.RefreshList()
             ' The label takes the number just set by ResetQuestionNumbers, which may be "S" or
             ' "X".
             Me.ToolStripLabelNavigateQuestion.Text = "Number " & Me.TestItems(CurrentDataItemIndex).QuestionNumber

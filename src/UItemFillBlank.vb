@@ -162,7 +162,8 @@ Public Class UItemFillBlank
 
     ''' <summary>
     ''' Numbers the markers 1, 2, 3 in text order, the pairing of word and marker that
-    ''' ItemFillBlank relies on.
+    ''' ItemFillBlank relies on. A new marker takes the colour of the one it replaces: under Mono,
+    ''' a marker written in KeyColor gives the text after the last blank that colour too.
     ''' </summary>
     Private Sub RenumberBlanks()
         Dim blanks As List(Of Blank) = GetBlanks()
@@ -170,7 +171,6 @@ Public Class UItemFillBlank
             Dim marker As String = "[" & CStr(i + 1) & "]"
             TextAnswer.Select(blanks(i).MarkerStart, blanks(i).WordStart - blanks(i).MarkerStart)
             If TextAnswer.SelectedText <> marker Then
-                TextAnswer.SelectionColor = KeyColor
                 TextAnswer.SelectedText = marker
             End If
         Next
@@ -253,8 +253,8 @@ Public Class UItemFillBlank
         ' it: the text after the selection gets its own colour back.
         TextAnswer.Select(finish, 1)
         TextAnswer.SelectionColor = colorAfter
+        ' The marker, as RenumberBlanks writes it, keeps the colour of the text before it.
         TextAnswer.Select(start, 0)
-        TextAnswer.SelectionColor = KeyColor
         TextAnswer.SelectedText = "[#]"
         RenumberBlanks()
         ' Typing goes on after the new blank in the normal colour.

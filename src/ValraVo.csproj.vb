@@ -158,7 +158,8 @@ Public Module RichTextUtilities
 
 #Region "General Conversion"
     Public Function LegacyTextToRtf(ByVal text As String, ByVal textFont As Font, ByVal textColor As Color) As String
-        Using rtfConvert As New RichTextBox
+        ' The editors' box: its RTF names the colour of text in its ForeColor, as Mono's own leaves out.
+        Using rtfConvert As New AYTRichTextBoxPrintControl.RichTextBoxControl
             rtfConvert.Font = textFont
             rtfConvert.ForeColor = textColor
 

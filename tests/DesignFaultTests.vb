@@ -13,8 +13,11 @@ Namespace ZallaLor.ValraVo.Tests
                               Editing.AddItem(form, "True False")
                               Dim editor As UItemShortAnswer = CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer)
                               Editing.TypeText(editor.TextQuestion, "Capital of France?")
+                              ' Marks other than 1 reload into the editor's box, which updates the marks.
+                              editor.TextMarks.Text = "2"
                               view.ListViewDesignTestItems.Items(0).Checked = False
                               Assert.False(view.TestItems(0).IsActive)
+                              Assert.Equal("2", view.TotalMarks)
                               Assert.Equal("Capital of France?", view.TestItems(1).TextString1)
                               Assert.Equal("Capital of France?", CType(view.CurrentUTestItem, UItemShortAnswer).TextQuestion.Text)
                               Editing.TypeText(CType(view.CurrentUTestItem, UItemShortAnswer).TextAnswer, "Paris")
@@ -22,6 +25,7 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.False(view.TestItems(1).IsActive)
                               Assert.False(view.ListViewDesignTestItems.Items(1).Checked)
                               Assert.Equal("Paris", view.TestItems(1).TextString2)
+                              Assert.Equal("0", view.TotalMarks)
                           End Sub)
         End Sub
 

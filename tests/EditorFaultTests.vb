@@ -55,20 +55,44 @@ Namespace ZallaLor.ValraVo.Tests
                               Dim item As ItemFillBlank = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
                               Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
                               Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
+
+                              ' A blank before it renumbers its marker, and so does removing that blank.
+                              editor.TextAnswer.Select(editor.TextAnswer.Text.IndexOf("100"), 3)
+                              editor.ButtonMakeBlank.PerformClick()
+                              form.CurrentTest.MyDesignView.UpdateCurrentUTestItem()
+                              item = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
+                              Assert.Equal({"100", "degrees"}, {CType(item.Words(0), WordItem).WordText, CType(item.Words(1), WordItem).WordText})
+                              Assert.Equal("Water boils at [1]__________ [2]__________.", item.TextString1)
+                              editor.TextAnswer.Select(editor.TextAnswer.Text.IndexOf("100"), 0)
+                              editor.ButtonRemoveBlank.PerformClick()
+                              form.CurrentTest.MyDesignView.UpdateCurrentUTestItem()
+                              item = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
+                              Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
+                              Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
                           End Sub)
         End Sub
 
         <Fact>
-        Public Sub LegacyShortAnswerKeepsItsTextAnswerAndMarks()
+        Public Sub LegacyShortAnswerKeepsItsTextAnswerMarksAndColourAndOpensFromTheRecentList()
             Dim legacyFile As String = LegacyTest("t13b-short.sht",
-                "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" />",
-                "<Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />")
+                "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" /><Property name=""TextColor"" type=""System.Drawing.Color"" value=""Color [Green]"" />",
+                "<Item type=""True False"" Text=""Paris is in France."" /><Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />")
             Workspace.Run(Sub(form)
                               form.OpenTest(legacyFile, True)
-                              Dim item As ItemShortAnswer = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemShortAnswer)
-                              form.CloseTest()
+                              Dim item As ItemShortAnswer = CType(form.CurrentTest.MyDesignView.TestItems(1), ItemShortAnswer)
                               Assert.Equal({"Capital of France?", "Paris", "3"}, {item.TextString1, item.TextString2, item.MarksValue})
                               Assert.False(item.IsActive)
+                              ' The colour that Document View draws the questions in: the true/false one open in
+                              ' its editor, which Document View writes back, the other not yet shown.
+                              form.CurrentTest.TabControlViews.SelectedTabIndex = 1
+                              For Each question As TestItem In form.CurrentTest.MyDesignView.TestItems
+                                  Assert.Equal(Color.Green.ToArgb(), CType(question.TextCharacters1(0), RichTextCharacter).Color.ToArgb())
+                              Next
+                              form.CloseTest()
+
+                              form.MenuItemRecent.DropDownItems.Cast(Of ToolStripItem)().First(Function(recent) recent.Text = legacyFile).PerformClick()
+                              Assert.Equal("Capital of France?", form.CurrentTest.MyDesignView.TestItems(1).TextString1)
+                              form.CloseTest()
                           End Sub)
         End Sub
 
@@ -86,6 +110,36 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.False(form.ProgressBarDocument.Visible)
                               form.CloseTest()
                           End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub TestOpenedByASecondLaunchDuringTheExitQuestionGivesNoError()
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t19-second.tst")
+            IO.File.Copy(Workspace.StartFile, file, True)
+            ' What reaches the program's unexpected error box.
+            Dim errors As New List(Of Exception)
+            Dim noteError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+            Workspace.Run(Sub(form)
+                              AddHandler Application.ThreadException, noteError
+                              For i As Integer = 1 To 2
+                                  form.NewTest()
+                                  Helpers.AddItems(form.CurrentTest, "Divider")
+                              Next
+                          End Sub)
+            ' The program is started again with a file while the first question is shown, as
+            ' MyApplication_StartupNextInstance hands it on; the next question is answered Cancel.
+            Workspace.RunWithDialog(Sub(form) form.Close(),
+                                    Sub(question)
+                                        My.Forms.FormWorkspace.OpenTest(file)
+                                        Workspace.Click(question, "No")
+                                    End Sub,
+                                    Sub(question) Workspace.Click(question, "Cancel"))
+            Workspace.Run(Sub(form)
+                              RemoveHandler Application.ThreadException, noteError
+                              Assert.True(form.Visible)
+                              Assert.Contains("t19-second.tst", form.TabControlTests.TabPages.Cast(Of TabPage)().Select(Function(page) page.Text))
+                          End Sub)
+            Assert.Empty(errors)
         End Sub
 
         <Fact>

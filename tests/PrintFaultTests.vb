@@ -19,12 +19,19 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Click(dialog, "OK")
         End Sub
 
-        Private Shared Sub ChooseA5(ByVal dialog As Form)
-            For Each box As Control In Workspace.AllControls(dialog)
-                If box.Name = "combobox_size" Then CType(box, ComboBox).SelectedIndex = CType(box, ComboBox).FindStringExact("A5")
-            Next
-            Workspace.Click(dialog, "OK")
-        End Sub
+        ''' <summary>
+        ''' Answers Page Setup with A5, 15 mm margins and the portrait or landscape page.
+        ''' </summary>
+        Private Shared Function ChooseA5(ByVal landscape As Boolean) As Action(Of Form)
+            Return Sub(dialog)
+                       For Each box As Control In Workspace.AllControls(dialog)
+                           If box.Name = "combobox_size" Then CType(box, ComboBox).SelectedIndex = CType(box, ComboBox).FindStringExact("A5")
+                           If box.Name.StartsWith("textbox_") Then box.Text = "15"
+                           If box.Name = "radio_landscape" Then CType(box, RadioButton).Checked = landscape
+                       Next
+                       Workspace.Click(dialog, "OK")
+                   End Sub
+        End Function
 
         ''' <summary>
         ''' Saves the current test to a file and opens it again in a new tab.
@@ -62,23 +69,32 @@ Namespace ZallaLor.ValraVo.Tests
         End Sub
 
         <Fact>
-        Public Sub PaperChosenInPageSetupComesBackOnReopen()
+        Public Sub PaperChosenInPageSetupComesBackOnReopenAndStaysThroughPageSetup()
             Dim printer As PrinterSettings = Nothing
             Workspace.Run(Sub(form)
                               printer = form.CurrentPrinterSettings
                               form.NewTest()
                           End Sub)
-            Workspace.RunWithDialog(Sub(form) form.MenuItemDocumentPageSetup.PerformClick(), AddressOf ChooseA5)
-            Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetPageSetup.PerformClick(), AddressOf ChooseA5)
+            Workspace.RunWithDialog(Sub(form) form.MenuItemDocumentPageSetup.PerformClick(), ChooseA5(False))
+            Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetPageSetup.PerformClick(), ChooseA5(True))
             Dim test As UTestDoc = Nothing
-            Workspace.Run(Sub(form)
-                              form.CurrentPrinterSettings = printer
-                              test = SaveAndReopen(form)
-                          End Sub)
-            Assert.Equal(New Size(584, 826), New Size(test.MyDocumentView.Document.BoundsWidth, test.MyDocumentView.Document.BoundsHeight))
-            Assert.Equal(New Size(584, 826), New Size(test.MyAnswerSheetView.AnswerSheet.BoundsWidth, test.MyAnswerSheetView.AnswerSheet.BoundsHeight))
-            Assert.Equal(826, test.MyDocumentView.Document.MyPrintDocument.DefaultPageSettings.PaperSize.Height)
-            Assert.Equal(826, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument.DefaultPageSettings.PaperSize.Height)
+            For round As Integer = 0 To 2
+                ' The reopened test, then twice Page Setup answered OK as it opened, saved and reopened.
+                If round > 0 Then
+                    Workspace.RunWithDialog(Sub(form) form.MenuItemDocumentPageSetup.PerformClick(), AddressOf AcceptPageSetup)
+                    Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetPageSetup.PerformClick(), AddressOf AcceptPageSetup)
+                End If
+                Workspace.Run(Sub(form)
+                                  form.CurrentPrinterSettings = printer
+                                  test = SaveAndReopen(form)
+                              End Sub)
+                Assert.Equal(New Size(584, 826), New Size(test.MyDocumentView.Document.BoundsWidth, test.MyDocumentView.Document.BoundsHeight))
+                Assert.Equal(New Size(826, 584), New Size(test.MyAnswerSheetView.AnswerSheet.BoundsWidth, test.MyAnswerSheetView.AnswerSheet.BoundsHeight))
+                For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
+                    Assert.Equal(826, document.DefaultPageSettings.PaperSize.Height)
+                    Assert.Equal(New Margins(59, 59, 59, 59), document.DefaultPageSettings.Margins)
+                Next
+            Next
         End Sub
 
         <Fact>
@@ -86,6 +102,13 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Run(Sub(form)
                               Dim paper As PaperSize = form.CurrentPrinterSettings.DefaultPageSettings.PaperSize
                               form.NewTest()
+                              ' The empty test's pages as Document View and Answer Sheet View show them.
+                              form.CurrentTest.TabControlViews.SelectedTabIndex = 1
+                              form.CurrentTest.TabControlViews.SelectedTabIndex = 2
+                              For Each view As UPageView In {form.CurrentTest.MyDocumentView, form.CurrentTest.MyAnswerSheetView}
+                                  Assert.Equal(New Size(CInt(paper.Width * view.Zoom / 100), CInt(paper.Height * view.Zoom / 100)), view.PanelPage.Size)
+                              Next
+                              form.CurrentTest.TabControlViews.SelectedTabIndex = 0
                               For Each test As UTestDoc In {form.CurrentTest, SaveAndReopen(form)}
                                   Assert.Equal(New Size(paper.Width, paper.Height), New Size(test.MyDocumentView.Document.BoundsWidth, test.MyDocumentView.Document.BoundsHeight))
                                   Assert.Equal(New Size(paper.Width, paper.Height), New Size(test.MyAnswerSheetView.AnswerSheet.BoundsWidth, test.MyAnswerSheetView.AnswerSheet.BoundsHeight))
@@ -130,6 +153,34 @@ Namespace ZallaLor.ValraVo.Tests
                 Assert.Equal(New Margins(59, 59, 59, 59), document.DefaultPageSettings.Margins)
                 Assert.True(document.DefaultPageSettings.Landscape)
             Next
+        End Sub
+
+        <Fact>
+        Public Sub EveryPrintedPageStartsFromTheSameScale()
+            Dim test As UTestDoc = Nothing
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              test = form.CurrentTest
+                              For i As Integer = 1 To 40
+                                  TrueFalse(test, "Question " & i & "?")
+                              Next
+                              test.TabControlViews.SelectedTabIndex = 1
+                              test.TabControlViews.SelectedTabIndex = 2
+                          End Sub)
+            ' The scale of each page's drawing, noted once the program has drawn the page.
+            Dim scales As New List(Of Single)
+            Dim noteScale As PrintPageEventHandler = Sub(sender, e) scales.Add(e.Graphics.Transform.Elements(0))
+            Dim jobs As New List(Of Integer)
+            For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
+                AddHandler document.PrintPage, noteScale
+            Next
+            jobs.AddRange(Print(test.MyDocumentView.Document.MyPrintDocument, Function(form) form.MenuItemDocumentPrint, AddressOf AnswerNothing))
+            jobs.AddRange(Print(test.MyAnswerSheetView.AnswerSheet.MyPrintDocument, Function(form) form.MenuItemAnswerSheetPrint, AddressOf AnswerNothing))
+            For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
+                RemoveHandler document.PrintPage, noteScale
+            Next
+            Assert.All(jobs, Sub(pages) Assert.True(pages > 1))
+            Assert.All(scales, Sub(scale) Assert.Equal(0.72F, scale))
         End Sub
 
         Private Shared Sub AnswerNothing(ByVal dialog As FormPrintDialog)
