@@ -406,11 +406,8 @@ Implements IDisposable
             Dim thisPaperSize As PaperSize
             For Each thisPaperSize In MyPrintDocument.PrinterSettings.PaperSizes
                 ' Papers are matched by their PaperKind name, which is the same text
-                ' PreparePageSettingsForSave stores. CUPS gives most papers the kind Custom: of
-                ' those, the stored paper is the one of its size, give or take a hundredth.
-                If thisPaperSize.Kind.ToString = Properties.PageSettings.PaperName.Trim _
-                AndAlso (thisPaperSize.Kind <> PaperKind.Custom OrElse Math.Abs(thisPaperSize.Width - Properties.PageSettings.PaperWidth) <= 1 _
-                AndAlso Math.Abs(thisPaperSize.Height - Properties.PageSettings.PaperHeight) <= 1) Then
+                ' PreparePageSettingsForSave stores.
+                If IsStoredPaper(thisPaperSize, Properties.PageSettings) Then
                     defaultPaperSize = thisPaperSize
                     defaultPaperExists = True
                     If thisPaperSize.Width <> Properties.PageSettings.PaperWidth Or _

@@ -494,11 +494,8 @@ Namespace ZallaLor.ValraVo
                 '//set the document properties from the settings stored in the xml file
                 For Each retPaperSize In MyPrintDocument.PrinterSettings.PaperSizes
                     ' Matches the stored name against PaperKind text. This is the same form
-                    ' PreparePageSettingsForSave writes. CUPS gives most papers the kind Custom: of
-                    ' those, the stored paper is the one of its size, give or take a hundredth.
-                    If retPaperSize.Kind.ToString = Properties.PageSettings.PaperName.Trim _
-                    AndAlso (retPaperSize.Kind <> PaperKind.Custom OrElse Math.Abs(retPaperSize.Width - Properties.PageSettings.PaperWidth) <= 1 _
-                    AndAlso Math.Abs(retPaperSize.Height - Properties.PageSettings.PaperHeight) <= 1) Then
+                    ' PreparePageSettingsForSave writes.
+                    If PrintUtilities.IsStoredPaper(retPaperSize, Properties.PageSettings) Then
                         found = True
                         If retPaperSize.Width <> Properties.PageSettings.PaperWidth _
                         Or retPaperSize.Height <> Properties.PageSettings.PaperHeight Then

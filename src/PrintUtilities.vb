@@ -32,6 +32,16 @@ Namespace ZallaLor.ValraVo
                 End Try
             End Using
         End Function
+
+        ''' <summary>
+        ''' A printer paper is the stored one when its PaperKind text is the stored name, the form
+        ''' PreparePageSettingsForSave writes. CUPS gives most papers the kind Custom: of those, the
+        ''' stored paper is the one of its size, give or take a hundredth of an inch.
+        ''' </summary>
+        Public Function IsStoredPaper(ByVal paper As PaperSize, ByVal stored As MyPageSettings) As Boolean
+            If paper.Kind.ToString <> stored.PaperName.Trim Then Return False
+            Return paper.Kind <> PaperKind.Custom OrElse Math.Abs(paper.Width - stored.PaperWidth) <= 1 AndAlso Math.Abs(paper.Height - stored.PaperHeight) <= 1
+        End Function
     End Module
 
 End Namespace

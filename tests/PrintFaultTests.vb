@@ -170,13 +170,14 @@ Namespace ZallaLor.ValraVo.Tests
             ' The scale of each page's drawing, noted once the program has drawn the page.
             Dim scales As New List(Of Single)
             Dim noteScale As PrintPageEventHandler = Sub(sender, e) scales.Add(e.Graphics.Transform.Elements(0))
+            Dim documents As PrintDocument() = {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
             Dim jobs As New List(Of Integer)
-            For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
+            For Each document As PrintDocument In documents
                 AddHandler document.PrintPage, noteScale
             Next
-            jobs.AddRange(Print(test.MyDocumentView.Document.MyPrintDocument, Function(form) form.MenuItemDocumentPrint, AddressOf AnswerNothing))
-            jobs.AddRange(Print(test.MyAnswerSheetView.AnswerSheet.MyPrintDocument, Function(form) form.MenuItemAnswerSheetPrint, AddressOf AnswerNothing))
-            For Each document As PrintDocument In {test.MyDocumentView.Document.MyPrintDocument, test.MyAnswerSheetView.AnswerSheet.MyPrintDocument}
+            jobs.AddRange(Print(documents(0), Function(form) form.MenuItemDocumentPrint, AddressOf AnswerNothing))
+            jobs.AddRange(Print(documents(1), Function(form) form.MenuItemAnswerSheetPrint, AddressOf AnswerNothing))
+            For Each document As PrintDocument In documents
                 RemoveHandler document.PrintPage, noteScale
             Next
             Assert.All(jobs, Sub(pages) Assert.True(pages > 1))
