@@ -73,7 +73,7 @@ Public Class FormWorkspace
         UpdateRecentDocuments()
 
         If Not String.IsNullOrEmpty(MyGlobalVariables.OpenWithFilePath) AndAlso File.Exists(MyGlobalVariables.OpenWithFilePath) Then
-            OpenTest(MyGlobalVariables.OpenWithFilePath)
+            OpenTest(MyGlobalVariables.OpenWithFilePath, IsLegacyTest(MyGlobalVariables.OpenWithFilePath))
         End If
         If _testDocs.Count = 0 Then NewTest()
     End Sub
@@ -207,10 +207,22 @@ Public Class FormWorkspace
     End Sub
 
     Private Sub RecentDocument_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' Open Legacy Test puts its .sht files in the list too: they open as legacy tests.
+        ' Open Legacy Test puts its .sht files in the list too, and Save writes the new format over them.
         Dim filePath As String = CType(sender, ToolStripItem).Text
-        OpenTest(filePath, String.Equals(Path.GetExtension(filePath), ".sht", StringComparison.OrdinalIgnoreCase))
+        OpenTest(filePath, IsLegacyTest(filePath))
     End Sub
+
+    ''' <summary>
+    ''' The program writes ApplicationInfo first inside Test; a legacy test has none. A file that is
+    ''' not XML is left to the new format's reader, which reports it.
+    ''' </summary>
+    Public Shared Function IsLegacyTest(ByVal filePath As String) As Boolean
+        Try
+            Return New Xml.XPath.XPathDocument(filePath).CreateNavigator().SelectSingleNode("/*/*[1][local-name()='ApplicationInfo']") Is Nothing
+        Catch ex As Xml.XmlException
+            Return False
+        End Try
+    End Function
 
     Private Sub TabControlTests_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControlTests.SelectedIndexChanged
         CurrentTestChanged()

@@ -90,9 +90,14 @@ Namespace ZallaLor.ValraVo.Tests
                               Next
                               form.CloseTest()
 
-                              form.MenuItemRecent.DropDownItems.Cast(Of ToolStripItem)().First(Function(recent) recent.Text = legacyFile).PerformClick()
-                              Assert.Equal("Capital of France?", form.CurrentTest.MyDesignView.TestItems(1).TextString1)
-                              form.CloseTest()
+                              ' A genuine legacy .sht, then the same file once Save has written the new format over it.
+                              For Each saved As Boolean In {False, True}
+                                  form.MenuItemRecent.DropDownItems.Cast(Of ToolStripItem)().First(Function(recent) recent.Text = legacyFile).PerformClick()
+                                  Assert.Equal("Capital of France?", form.CurrentTest.MyDesignView.TestItems(1).TextString1)
+                                  Assert.Equal(saved, IO.File.ReadAllText(legacyFile).Contains("ApplicationInfo"))
+                                  form.SaveTest(False)
+                                  form.CloseTest()
+                              Next
                           End Sub)
         End Sub
 
