@@ -141,9 +141,10 @@ Friend Module StringUtilities
 		Dim hscStringFormat As System.Drawing.StringFormat = New System.Drawing.StringFormat()
 		hscStringFormat = System.Drawing.StringFormat.GenericTypographic
 
-		'Calculate the height of the text.
-		Dim MySizeF As SizeF = MyGraphics.MeasureString(strText, label.MyFont, sngWidth, hscStringFormat)
-		sngHeight = CInt(MySizeF.Height)
+		'Calculate the height of the text. The width and height are in the layout's hundredths of an
+		'inch; the shared Graphics measures in screen pixels.
+		Dim MySizeF As SizeF = MyGraphics.MeasureString(strText, label.MyFont, CInt(sngWidth * MyGraphics.DpiX / 100), hscStringFormat)
+		sngHeight = CInt(MySizeF.Height * 100 / MyGraphics.DpiY)
 		hscStringFormat.Dispose()
 
 		Return sngHeight

@@ -113,11 +113,14 @@ Namespace ZallaLor.ValraVo.Tests
         <Fact>
         Public Sub FooterAndTitleGroupDialogsReachTheSheet()
             Dim view As UAnswerSheetView = Nothing
+            Dim printer As Printing.PrinterSettings = Nothing
             Workspace.Run(Sub(form)
+                              printer = form.CurrentPrinterSettings
                               form.NewTest()
                               AddFourQuestions(form.CurrentTest)
                               view = form.CurrentTest.MyAnswerSheetView
                           End Sub)
+            Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetPageSetup.PerformClick(), PrintFaultTests.ChooseA5(False))
             Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetFooter.PerformClick(),
                                     Sub(dialog)
                                         CType(dialog, FormAnswerSheetHeaderFooter).TextBoxRight.Text = "Room Twelve"
@@ -126,12 +129,23 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.RunWithDialog(Sub(form) form.MenuItemAnswerSheetTitleGroup.PerformClick(),
                                     Sub(dialog)
                                         SetOption(GridOf(dialog), "Geography Quiz", "Title", "Text")
+                                        SetOption(GridOf(dialog), "Use a pen. Mark one box for each item and write a short answer on the line. Do not fold or tear this page. Put your pen down at the bell and then wait for me to come by.", "Instructions", "Text")
                                         Workspace.Click(dialog, "OK")
                                     End Sub)
             Workspace.Run(Sub(form)
+                              form.CurrentPrinterSettings = printer
                               Dim text As String = ExportPdf(view).Item2
                               Assert.Contains("Room Twelve", text)
                               Assert.Contains("Geography Quiz", text)
+                              ' On A5 every line of the date and of the instructions stays in its place: the
+                              ' year above the field row below it, the last word above item 1.
+                              Dim file As String = Path.GetTempFileName()
+                              view.ExportPdf(file)
+                              Dim words As System.Text.RegularExpressions.MatchCollection = System.Text.RegularExpressions.Regex.Matches(RunTool("pdftotext", "-bbox """ & file & """ -"), "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">([^<]+)<")
+                              IO.File.Delete(file)
+                              Dim box As Func(Of String, System.Text.RegularExpressions.Match) = Function(word) words.Cast(Of System.Text.RegularExpressions.Match)().First(Function(m) m.Groups(3).Value = word)
+                              Assert.InRange(Val(box("2026").Groups(2).Value), 0, Val(box("Total").Groups(1).Value))
+                              Assert.InRange(Val(box("by.").Groups(2).Value), 0, Val(box("1.").Groups(1).Value))
                           End Sub)
         End Sub
 

@@ -22,7 +22,7 @@ Namespace ZallaLor.ValraVo.Tests
         ''' <summary>
         ''' Answers Page Setup with A5, 15 mm margins and the portrait or landscape page.
         ''' </summary>
-        Private Shared Function ChooseA5(ByVal landscape As Boolean) As Action(Of Form)
+        Friend Shared Function ChooseA5(ByVal landscape As Boolean) As Action(Of Form)
             Return Sub(dialog)
                        For Each box As Control In Workspace.AllControls(dialog)
                            If box.Name = "combobox_size" Then CType(box, ComboBox).SelectedIndex = CType(box, ComboBox).FindStringExact("A5")
