@@ -126,7 +126,7 @@ Public Class DocumentFillBlank
     ''' </summary>
     Private Shared Function ChangeNumberingStyle(ByVal rtf As String, ByVal style As Enumerations.FillBlanksNumberingStyleEnumeration) As String
         Dim selectedText As String = String.Empty
-        Using rtfDocument As New System.Windows.Forms.RichTextBox
+        Using rtfDocument As New AYTRichTextBoxPrintControl.RichTextBoxControl
             rtfDocument.Rtf = rtf
             'Remove Hidden Text if None is selected for the numbering style.
             If style = Enumerations.FillBlanksNumberingStyleEnumeration.None Then

@@ -39,7 +39,7 @@ Namespace ZallaLor.ValraVo
 
             'this temp control is used to process the rich text
             'it is not displayed
-            Dim tempControl As New RichTextBox
+            Dim tempControl As New AYTRichTextBoxPrintControl.RichTextBoxControl
 
             ' The outer Try disposes the temporary control on every path, including the early Exit
             ' Sub.

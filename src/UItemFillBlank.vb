@@ -154,7 +154,7 @@ Public Class UItemFillBlank
     ''' The blanks of TextAnswer, found in a copy so that its selection is left alone.
     ''' </summary>
     Private Function GetBlanks() As List(Of Blank)
-        Using work As New RichTextBox
+        Using work As New RichTextBoxControl
             work.Rtf = TextAnswer.Rtf
             Return FindBlanks(work)
         End Using
@@ -185,7 +185,7 @@ Public Class UItemFillBlank
         If ComboBoxLineLength.Text = "Short" Then lineLength = 5
         If ComboBoxLineLength.Text = "Long" Then lineLength = 15
 
-        Using work As New RichTextBox
+        Using work As New RichTextBoxControl
             work.Rtf = TextAnswer.Rtf
             Dim blanks As List(Of Blank) = FindBlanks(work)
 
@@ -196,6 +196,8 @@ Public Class UItemFillBlank
                 Dim word As New WordItem
                 word.WordText = work.SelectedText
                 word.WordCharacters = RichTextUtilities.RichTextSpansToCharacters(New RichTextSpanCollection(work.SelectedRtf))
+                ' The spans are read with a final line break, which is no part of the word.
+                word.WordCharacters.RemoveAt(word.WordCharacters.Count - 1)
                 word.WordPosition = RichTextUtilities.GetWordPositionFromText(work.Text, found.MarkerStart)
                 WordItems.Add(word)
             Next

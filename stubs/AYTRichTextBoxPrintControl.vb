@@ -10,11 +10,16 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
     ''' the editors make. Mono reads the paragraph mark that ends an RTF as one more line break,
     ''' puts the line breaks of RTF set into a selection at the end of the text, gives RTF set at
     ''' the end of the text the format of the character before it, reads the format of a text's
-    ''' last character from the character before it unless a line break follows, and drops the
-    ''' formats when the box's window is made. So RTF given out always ends with a paragraph mark;
-    ''' RTF set or pasted into a selection, or set into a box on a form, is taken without its final
-    ''' marks; a box on no form, used to work through a copy of some text character by character,
-    ''' keeps one.
+    ''' last character from the character before it unless a line break follows, reads a run of one
+    ''' character that a control word ends without its format, gives text set over a selection the
+    ''' format of the character before the selection, and drops the formats when the box's window
+    ''' is made. So RTF given out always ends with a paragraph mark; RTF set or pasted into a
+    ''' selection, or set into a box on a form, is taken without its final marks; a box on no form,
+    ''' used to work through a copy of some text character by character, keeps one. RTF is read with
+    ''' a placeholder character after each such run of one character and with a final paragraph
+    ''' mark; then the placeholders go, and the line break of a mark the RTF did not have. Text set
+    ''' over a selection goes in after it, in the format of its last character, then the selection
+    ''' goes.
     ''' </summary>
     Public Class RichTextBoxControl
         Inherits Keyoti.RapidSpell.AYTRichTextBox
@@ -36,7 +41,30 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
             Set(value As String)
                 value = WithoutFinalParagraphs(value)
                 If Parent Is Nothing Then value = WithFinalParagraph(value)
-                MyBase.Rtf = value
+                ReadRtf(value)
+                OnTextChanged(EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Shadows Property SelectedText As String
+            Get
+                Return MyBase.SelectedText
+            End Get
+            Set(value As String)
+                ' Mono's SelectAll selects one character past the end of the text.
+                Dim start As Integer = SelectionStart
+                Dim length As Integer = Math.Min(SelectionLength, TextLength - start)
+                m_busy = True
+                Try
+                    MyBase.[Select](start + length, 0)
+                    MyBase.SelectedText = value
+                    MyBase.[Select](start, length)
+                    MyBase.SelectedText = String.Empty
+                    MyBase.[Select](start + value.Length, 0)
+                Finally
+                    m_busy = False
+                End Try
+                OnTextChanged(EventArgs.Empty)
             End Set
         End Property
 
@@ -79,12 +107,7 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
             If TextLength > 0 Then formatted = Rtf
             MyBase.CreateHandle()
             If formatted Is Nothing Then Return
-            m_busy = True
-            Try
-                MyBase.Rtf = WithoutFinalParagraphs(formatted)
-            Finally
-                m_busy = False
-            End Try
+            ReadRtf(WithoutFinalParagraphs(formatted))
         End Sub
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
@@ -93,6 +116,28 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
 
         Protected Overrides Sub OnSelectionChanged(e As EventArgs)
             If Not m_busy Then MyBase.OnSelectionChanged(e)
+        End Sub
+
+        Private Sub ReadRtf(value As String)
+            ' A placeholder goes after each run of one character that a control word ends.
+            Dim formatted As String = WithFinalParagraph(value)
+            m_busy = True
+            Try
+                MyBase.Rtf = Regex.Replace(formatted, "((?>\\[a-z]+-?\d*) ?(?:[^\\{};\s]|\\'[0-9a-f]{2}))(?=\\[a-z])", "$1\'01")
+                Dim read As String = Text
+                For i As Integer = read.Length - 1 To 0 Step -1
+                    If read(i) = ChrW(1) Then
+                        MyBase.[Select](i, 1)
+                        MyBase.SelectedText = String.Empty
+                    End If
+                Next
+                If formatted <> value Then
+                    MyBase.[Select](TextLength - 1, 1)
+                    MyBase.SelectedText = String.Empty
+                End If
+            Finally
+                m_busy = False
+            End Try
         End Sub
 
         Private Shared Function WithoutFinalParagraphs(rtf As String) As String

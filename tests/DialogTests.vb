@@ -178,9 +178,17 @@ Namespace ZallaLor.ValraVo.Tests
             Dim search As FormSearch = Nothing
             Workspace.Run(Sub(form)
                               form.NewTest()
-                              AddQuestion(form, "The cat sat.")
+                              ' The first "cat" is large after plain text; "A " is red and " and a " large.
+                              Dim editor As UItemShortAnswer = AddQuestion(form, "The cat sat.")
+                              editor.TextQuestion.Select(4, 3)
+                              editor.ChangeFontSize(20)
                               Editing.AddItem(form, "Divider")
-                              Editing.TypeText(AddQuestion(form, "A dog.").TextAnswer, "A cat and a Cat.")
+                              editor = AddQuestion(form, "A dog.")
+                              Editing.TypeText(editor.TextAnswer, "A cat and a Cat.")
+                              editor.TextAnswer.Select(0, 2)
+                              editor.TextAnswer.SelectionColor = Color.Red
+                              editor.TextAnswer.Select(5, 7)
+                              editor.ChangeFontSize(20)
                               form.ButtonItemFind.Command.Execute(form.ButtonItemFind)
                               search = Application.OpenForms.OfType(Of FormSearch)().Single()
                               search.TextBoxFind.Text = "cat"
@@ -191,6 +199,16 @@ Namespace ZallaLor.ValraVo.Tests
                               search.Close()
                               Dim items As TestItemCollection = form.CurrentTest.MyDesignView.TestItems
                               Assert.Equal({"The bird sat.", "A dog.", "A bird and a bird."}, {items(0).TextString1, items(2).TextString1, items(2).TextString2})
+                              ' Each "bird" has the format of the "cat" it replaced, not of the text before it.
+                              Dim answer As RichTextBox = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemShortAnswer).TextAnswer
+                              answer.Select(2, 4)
+                              Assert.Equal(answer.ForeColor.ToArgb(), answer.SelectionColor.ToArgb())
+                              answer.Select(13, 4)
+                              Assert.Equal(answer.Font.Size, answer.SelectionFont.Size)
+                              form.CurrentTest.MyDesignView.MoveTo(0)
+                              Dim question As RichTextBox = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemShortAnswer).TextQuestion
+                              question.Select(4, 4)
+                              Assert.Equal(20.0F, question.SelectionFont.Size)
                           End Sub)
         End Sub
 

@@ -56,6 +56,17 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
                               Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
 
+                              ' A one-letter blank keeps its colour through the editor's RTF copies; the first
+                              ' item, shown again, then gets a blank before its own.
+                              Dim letter As UItemFillBlank = CType(Editing.AddItem(form, "Fill-in-the-Blanks"), UItemFillBlank)
+                              Editing.TypeText(letter.TextAnswer, "Go to camp B.")
+                              letter.TextAnswer.Select(11, 1)
+                              letter.ButtonMakeBlank.PerformClick()
+                              form.CurrentTest.MyDesignView.MoveTo(0)
+                              Dim oneLetter As ItemFillBlank = CType(form.CurrentTest.MyDesignView.TestItems(1), ItemFillBlank)
+                              Assert.Equal({"B", "Go to camp [1]__________."}, {CType(oneLetter.Words(0), WordItem).WordText, oneLetter.TextString1})
+                              editor = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemFillBlank)
+
                               ' A blank before it renumbers its marker, and so does removing that blank.
                               editor.TextAnswer.Select(editor.TextAnswer.Text.IndexOf("100"), 3)
                               editor.ButtonMakeBlank.PerformClick()
@@ -69,6 +80,30 @@ Namespace ZallaLor.ValraVo.Tests
                               item = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
                               Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
                               Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
+
+                              ' Shown again, the one-letter blank is still in the key colour, in the editor
+                              ' and in Document View's key.
+                              form.CurrentTest.MyDesignView.MoveTo(1)
+                              letter = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemFillBlank)
+                              letter.TextAnswer.Select(letter.TextAnswer.Text.IndexOf("B"), 1)
+                              Assert.Equal(Color.Red.ToArgb(), letter.TextAnswer.SelectionColor.ToArgb())
+                              form.CurrentTest.TabControlViews.SelectedTabIndex = 1
+                              oneLetter = CType(form.CurrentTest.MyDesignView.TestItems(1), ItemFillBlank)
+                              Assert.Equal({"B", "Go to camp [1]__________."}, {CType(oneLetter.Words(0), WordItem).WordText, oneLetter.TextString1})
+                              Dim lines As RichTextLineCollection = form.CurrentTest.MyDocumentView.Document.Items(1).RichLabels("answer").RichTextLines
+                              Dim key As RichTextCharacter() = lines.Cast(Of RichTextLine)().SelectMany(Function(l) l.Words.Cast(Of RichTextWord)()).SelectMany(Function(w) w.Characters.Cast(Of RichTextCharacter)()).Where(Function(c) c.Text = "B" OrElse c.Text = ".").ToArray()
+                              Assert.Equal({form.CurrentTest.MyDocumentView.Document.Properties.DocumentLayout.KeyTextColor.ToArgb(), Color.Black.ToArgb()}, {key(0).Color.ToArgb(), key(1).Color.ToArgb()})
+                              form.CurrentTest.TabControlViews.SelectedTabIndex = 0
+
+                              ' Saved and opened again, the blanks are as they were.
+                              Dim file As String = Path.Combine(Path.GetTempPath(), "t23-blanks.tst")
+                              form.CurrentTest.TestFilePath = file
+                              form.MenuItemSave.PerformClick()
+                              form.CloseTest()
+                              form.OpenTest(file)
+                              oneLetter = CType(form.CurrentTest.MyDesignView.TestItems(1), ItemFillBlank)
+                              Assert.Equal({"B", "Go to camp [1]__________."}, {CType(oneLetter.Words(0), WordItem).WordText, oneLetter.TextString1})
+                              form.CloseTest()
                           End Sub)
         End Sub
 
