@@ -137,6 +137,7 @@ Public Class FormWorkspace
     ''' Opens a test file in a new tab; a file that is already open is only brought forward.
     ''' </summary>
     Public Sub OpenTest(ByVal filePath As String, Optional ByVal legacy As Boolean = False)
+        filePath = Path.GetFullPath(filePath)
         For Each test As UTestDoc In _testDocs
             If String.Equals(test.TestFilePath, filePath, StringComparison.OrdinalIgnoreCase) Then
                 TabControlTests.SelectedTab = CType(test.Parent, TabPage)
@@ -168,6 +169,8 @@ Public Class FormWorkspace
         _testDocs.Remove(test)
         ' Mono keeps the old index while the selected tab is removed, so a neighbour is selected first.
         If TabControlTests.SelectedTab Is test.Parent AndAlso TabControlTests.SelectedIndex > 0 Then TabControlTests.SelectedIndex -= 1
+        ' Mono moves the focus out of a removed page, and a tab strip that takes it then reads that page: it takes it first.
+        TabControlTests.Focus()
         TabControlTests.TabPages.Remove(CType(test.Parent, TabPage))
         test.Dispose()
         If _testDocs.Count = 0 Then NewTest()
@@ -193,7 +196,7 @@ Public Class FormWorkspace
         Using ofd As New OpenFileDialog
             ofd.InitialDirectory = FileUtilities.AcquireTestsFolder()
             If legacy Then ofd.Filter = "Legacy Test (*.sht)|*.sht|All Files (*.*)|*.*" Else ofd.Filter = "Test Document (*.tst)|*.tst"
-            If ofd.ShowDialog(Me) = DialogResult.OK Then OpenTest(ofd.FileName, legacy)
+            If ofd.ShowDialog(Me) = DialogResult.OK Then OpenTest(ofd.FileName, IsLegacyTest(ofd.FileName))
         End Using
     End Sub
 
@@ -214,12 +217,12 @@ Public Class FormWorkspace
 
     ''' <summary>
     ''' The program writes ApplicationInfo first inside Test; a legacy test has none. A file that is
-    ''' not XML is left to the new format's reader, which reports it.
+    ''' not XML, or that can't be read, is left to the new format's reader, which reports it.
     ''' </summary>
     Public Shared Function IsLegacyTest(ByVal filePath As String) As Boolean
         Try
             Return New Xml.XPath.XPathDocument(filePath).CreateNavigator().SelectSingleNode("/*/*[1][local-name()='ApplicationInfo']") Is Nothing
-        Catch ex As Xml.XmlException
+        Catch ex As Exception
             Return False
         End Try
     End Function

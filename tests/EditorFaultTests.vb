@@ -134,6 +134,20 @@ Namespace ZallaLor.ValraVo.Tests
                                   form.CloseTest()
                               Next
                           End Sub)
+            ' File > Open Legacy Test opens the saved file too; once the file is gone, its Recent
+            ' entry gives the open's warning.
+            Workspace.RunWithDialog(Sub(form) form.MenuItemOpenLegacy.PerformClick(), Sub(d) Helpers.ChooseFile(d, legacyFile))
+            Workspace.Run(Sub(form)
+                              Assert.Equal("Capital of France?", form.CurrentTest.MyDesignView.TestItems(1).TextString1)
+                              form.CloseTest()
+                          End Sub)
+            IO.File.Delete(legacyFile)
+            Dim tabs As Integer = 0
+            Workspace.RunWithDialog(Sub(form)
+                                        tabs = form.TabControlTests.TabCount
+                                        form.MenuItemRecent.DropDownItems.Cast(Of ToolStripItem)().First(Function(recent) recent.Text = legacyFile).PerformClick()
+                                    End Sub, Sub(box) Workspace.Click(box, "OK"))
+            Workspace.Run(Sub(form) Assert.Equal(tabs, form.TabControlTests.TabCount))
         End Sub
 
         <Fact>

@@ -75,11 +75,13 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub OpensALegacyTest()
-            Dim file As String = Path.Combine(Path.GetDirectoryName(Workspace.StartFile), "legacy.sht")
+            ' File > Open opens a legacy test by what it holds, whatever its name.
+            Dim file As String = Path.Combine(Path.GetTempPath(), "t27-legacy.tst")
+            IO.File.Copy(Path.Combine(Path.GetDirectoryName(Workspace.StartFile), "legacy.sht"), file, True)
+            Workspace.RunWithDialog(Sub(form) form.MenuItemOpen.PerformClick(), Sub(d) Helpers.ChooseFile(d, file))
             Workspace.Run(Sub(form)
-                              form.OpenTest(file, True)
                               Dim view As UDesignView = form.CurrentTest.MyDesignView
-                              Assert.Equal("legacy.sht", form.TabControlTests.SelectedTab.Text)
+                              Assert.Equal("t27-legacy.tst", form.TabControlTests.SelectedTab.Text)
                               Assert.False(form.CurrentTest.IsChanged)
                               Dim mc As ItemMultipleChoice = CType(view.TestItems(0), ItemMultipleChoice)
                               Assert.Equal("What is 2+2?", mc.TextString1)
@@ -129,6 +131,23 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.RunWithDialog(Sub(form) form.MenuItemClose.PerformClick(), Sub(box) Workspace.Click(box, "Yes"))
             Workspace.Run(Sub(form) Assert.False(isOpen(form, saved)))
             Assert.True(IO.File.Exists(file))
+
+            ' The last tab, closed while its editor has the focus, gives way to a new test; the
+            ' start file goes back in the first tab.
+            Workspace.Run(Sub(form)
+                              For Each page As TabPage In form.TabControlTests.TabPages.Cast(Of TabPage)().ToArray()
+                                  CType(page.Tag, UTestDoc).IsChanged = False
+                                  form.TabControlTests.SelectedTab = page
+                                  form.CloseTest()
+                              Next
+                              CType(Editing.AddItem(form, "Short Answer"), UItemShortAnswer).TextMarks.Focus()
+                              form.CurrentTest.IsChanged = False
+                              form.CloseTest()
+                              Assert.Equal(1, form.TabControlTests.TabCount)
+                              form.OpenTest(Workspace.StartFile)
+                              form.TabControlTests.SelectedIndex = 0
+                              form.CloseTest()
+                          End Sub)
         End Sub
 
         <Fact>
