@@ -659,9 +659,9 @@ Public Property PictureAlignment() As String
         text = System.Text.RegularExpressions.Regex.Replace(text, "<p>", ControlChars.CrLf + ControlChars.CrLf, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
 
-        ' The same plain string goes into both TextRtf1 and TextString1. Spans are then built from
-        ' it before the characters, which come from the spans.
-        Me.TextRtf1 = text
+        ' TextRtf1 is made from the plain string in the item's own font and color. Spans are then
+        ' built from it before the characters, which come from the spans.
+        Me.TextRtf1 = RichTextUtilities.LegacyTextToRtf(text, Me.TextFont, Me.TextColor)
         Me.TextString1 = text
         Me.TextSpans1 = New RichTextSpanCollection(Me.TextRtf1)
         Me.TextCharacters1 = RichTextUtilities.RichTextSpansToCharacters(Me.TextSpans1)

@@ -797,6 +797,8 @@ Partial Public Class UDesignView
     ''' </summary>
     Private Sub DesignEdit()
         Dim f As New FormTestDesign
+        ' Stop any unfinished editing
+        UpdateCurrentUTestItem()
 
         ' Load data
         f.OriginalTestItems = DirectCast(Me.TestItems.Clone, TestItemCollection)

@@ -380,10 +380,10 @@ Partial Public Class UDesignView
                     ' More than one choice can carry "@", and each is marked as a key. The text
                     ' after "@" is not trimmed again, so "@ 4" imports as " 4".
                     If lineParts(j).Trim.Substring(0, 1) = "@" Then
-                        answerChoiceText.ImportText(lineParts(j).Trim.Substring(1))
+                        answerChoiceText.ImportText(lineParts(j).Trim.Substring(1), mc.TextFont, mc.TextColor)
                         answerChoiceText.SelectedKey = True
                     Else
-                        answerChoiceText.ImportText(lineParts(j).Trim)
+                        answerChoiceText.ImportText(lineParts(j).Trim, mc.TextFont, mc.TextColor)
                     End If
                     mc.Choices.Add(answerChoiceText)
                 End If

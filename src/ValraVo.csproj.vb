@@ -1093,11 +1093,11 @@ Public Class ChoiceItem
 #Region "Methods"
 
     ''' <summary>
-    ''' The same text is stored as both the RTF and the legacy string. Spans are parsed from the RTF
+    ''' The RTF is made from the text in the font and color passed in. Spans are parsed from the RTF
     ''' before characters are built from the spans, so this order must stay.
     ''' </summary>
-    Public Sub ImportText(ByVal text As String)
-        TextRtf = text
+    Public Sub ImportText(ByVal text As String, ByVal textFont As Font, ByVal textColor As Color)
+        TextRtf = RichTextUtilities.LegacyTextToRtf(text, textFont, textColor)
         TextString = text
         TextSpans = New RichTextSpanCollection(TextRtf)
         TextCharacters = RichTextUtilities.RichTextSpansToCharacters(TextSpans)

@@ -71,6 +71,9 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal({"3", "4", "5"}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString))
                               Assert.Equal({False, True, False}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.SelectedKey))
                               Assert.True(items(1).Choices(0).SelectedKey)
+                              For Each c As RichTextCharacter In items(0).TextCharacters1.Concat(items(0).Choices(1).TextCharacters)
+                                  Assert.Equal({items(0).TextFont.Name, items(0).TextFont.Size.ToString(), items(0).TextColor.ToArgb()}, {c.Font.Name, c.Font.Size.ToString(), c.Color.ToArgb()})
+                              Next
                           End Sub)
         End Sub
 
@@ -79,6 +82,7 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Run(Sub(form)
                               form.NewTest()
                               Helpers.AddItems(form.CurrentTest, "True False", "True False", "Divider", "True False")
+                              Editing.TypeText(CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemTrueFalse).TextQuestion, "ADDED")
                           End Sub)
             Workspace.RunWithDialog(Sub(form) form.ButtonItemDesignEdit.Command.Execute(form.ButtonItemDesignEdit),
                                     Sub(d)
@@ -94,6 +98,7 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Run(Sub(form)
                               Assert.Equal({"3", "3", "", "3"}, form.CurrentTest.MyDesignView.TestItems.Cast(Of TestItem).Select(Function(i) i.MarksValue))
                               Assert.Equal("Total Marks: 9", form.LabelItemTotalMarks.Text)
+                              Assert.Equal("ADDED", form.CurrentTest.MyDesignView.TestItems(3).TextString1)
                           End Sub)
         End Sub
 
