@@ -56,7 +56,7 @@ Namespace ZallaLor.ValraVo.Tests
         <Fact>
         Public Sub ImportMultipleChoiceFromATextFile()
             Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import.txt")
-            IO.File.WriteAllText(file, "What is 2+2?|3|@4|5" & vbCrLf & vbCrLf & "Capital of France?|@Paris|Rome" & vbCrLf)
+            IO.File.WriteAllText(file, "What is 2+2?|3|@4|5" & vbCrLf & vbCrLf & "Capital of France?|@Paris|Rome" & vbCrLf & "Which is the empty set?|@{}|{0}|{1, 2}" & vbCrLf)
             Dim test As UTestDoc = Nothing
             Workspace.Run(Sub(form)
                               form.NewTest()
@@ -67,10 +67,14 @@ Namespace ZallaLor.ValraVo.Tests
                                     Sub(d) Helpers.ChooseFile(d, file))
             Workspace.Run(Sub(form)
                               Dim items As ItemMultipleChoice() = test.MyDesignView.TestItems.Cast(Of ItemMultipleChoice).ToArray()
-                              Assert.Equal({"What is 2+2?", "Capital of France?"}, items.Select(Function(i) i.TextString1))
+                              Assert.Equal({"What is 2+2?", "Capital of France?", "Which is the empty set?"}, items.Select(Function(i) i.TextString1))
                               Assert.Equal({"3", "4", "5"}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.TextString))
                               Assert.Equal({False, True, False}, items(0).Choices.Cast(Of ChoiceItem).Select(Function(c) c.SelectedKey))
                               Assert.True(items(1).Choices(0).SelectedKey)
+                              ' Shown in the editor, braces are text.
+                              test.MyDesignView.MoveTo(2)
+                              Dim editor As UItemMultipleChoice = CType(test.MyDesignView.CurrentUTestItem, UItemMultipleChoice)
+                              Assert.Equal({"{}", "{0}", "{1, 2}"}, editor.GetTextBoxChoicesArray().Take(3).Select(Function(b) b.Text))
                           End Sub)
         End Sub
 

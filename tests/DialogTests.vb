@@ -178,37 +178,42 @@ Namespace ZallaLor.ValraVo.Tests
             Dim search As FormSearch = Nothing
             Workspace.Run(Sub(form)
                               form.NewTest()
-                              ' The first "cat" is large after plain text; "A " is red and " and a " large.
-                              Dim editor As UItemShortAnswer = AddQuestion(form, "The cat sat.")
+                              ' The first "cat" is large after plain text; "A " is red and " and cats and a " large.
+                              Dim editor As UItemShortAnswer = AddQuestion(form, "The cat is")
                               editor.TextQuestion.Select(4, 3)
                               editor.ChangeFontSize(20)
                               Editing.AddItem(form, "Divider")
                               editor = AddQuestion(form, "A dog.")
-                              Editing.TypeText(editor.TextAnswer, "A cat and a Cat.")
+                              Editing.TypeText(editor.TextAnswer, "A cat and cats and a Cat")
                               editor.TextAnswer.Select(0, 2)
                               editor.TextAnswer.SelectionColor = Color.Red
-                              editor.TextAnswer.Select(5, 7)
+                              editor.TextAnswer.Select(5, 16)
                               editor.ChangeFontSize(20)
                               form.ButtonItemFind.Command.Execute(form.ButtonItemFind)
                               search = Application.OpenForms.OfType(Of FormSearch)().Single()
                               search.TextBoxFind.Text = "cat"
                               search.TextBoxReplace.Text = "bird"
+                              search.CheckBoxMatchWord.Checked = True
                           End Sub)
             Workspace.RunWithDialog(Sub(form) search.ButtonReplaceAll.PerformClick(), Sub(message) Workspace.Click(message, "OK"))
             Workspace.Run(Sub(form)
+                              search.CheckBoxMatchWord.Checked = False
                               search.Close()
                               Dim items As TestItemCollection = form.CurrentTest.MyDesignView.TestItems
-                              Assert.Equal({"The bird sat.", "A dog.", "A bird and a bird."}, {items(0).TextString1, items(2).TextString1, items(2).TextString2})
-                              ' Each "bird" has the format of the "cat" it replaced, not of the text before it.
+                              Assert.Equal({"The bird is", "A dog.", "A bird and cats and a bird"}, {items(0).TextString1, items(2).TextString1, items(2).TextString2})
+                              ' Each "bird" has the format of the "cat" it replaced, not of the text before it,
+                              ' and the text after it keeps its own.
                               Dim answer As RichTextBox = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemShortAnswer).TextAnswer
                               answer.Select(2, 4)
                               Assert.Equal(answer.ForeColor.ToArgb(), answer.SelectionColor.ToArgb())
-                              answer.Select(13, 4)
+                              answer.Select(22, 4)
                               Assert.Equal(answer.Font.Size, answer.SelectionFont.Size)
                               form.CurrentTest.MyDesignView.MoveTo(0)
                               Dim question As RichTextBox = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemShortAnswer).TextQuestion
                               question.Select(4, 4)
                               Assert.Equal(20.0F, question.SelectionFont.Size)
+                              question.Select(8, 3)
+                              Assert.Equal(question.Font.Size, question.SelectionFont.Size)
                           End Sub)
         End Sub
 

@@ -143,7 +143,7 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Run(Sub(form)
                               form.NewTest()
                               Dim view As UDesignView = form.CurrentTest.MyDesignView
-                              Editing.TypeText(CType(Editing.AddItem(form, "Section Title"), UItemSectionTitle).TextTitle, "Part B")
+                              Editing.TypeText(CType(Editing.AddItem(form, "Section Title"), UItemSectionTitle).TextTitle, "Sets {1, 2}")
                               Editing.TypeText(CType(Editing.AddItem(form, "Instructions"), UItemInstructions).TextInstructions, "Answer all.")
                               Dim block As UItemTextBlock = CType(Editing.AddItem(form, "Text Block"), UItemTextBlock)
                               Editing.TypeText(block.TextBlock, "Read this.")
@@ -154,10 +154,13 @@ Namespace ZallaLor.ValraVo.Tests
                               Editing.AddItem(form, "Short Answer")
                               view.UpdateCurrentUTestItem()
 
-                              Assert.Equal({"Part B", "Answer all.", "Read this."}, view.TestItems.Cast(Of TestItem)().Take(3).Select(Function(i) i.TextString1))
+                              Assert.Equal({"Sets {1, 2}", "Answer all.", "Read this."}, view.TestItems.Cast(Of TestItem)().Take(3).Select(Function(i) i.TextString1))
                               Assert.True(view.TestItems(2).KeepTogether)
                               Assert.Equal(7, view.TestItems(5).NumberingRestartNumber)
                               Assert.Equal("7", Row(view, 6)(2))
+                              ' Shown again, the title keeps its last brace.
+                              view.MoveTo(0)
+                              Assert.Equal("Sets {1, 2}", CType(view.CurrentUTestItem, UItemSectionTitle).TextTitle.Text)
                           End Sub)
         End Sub
 
