@@ -73,7 +73,7 @@ Public Class FormWorkspace
         UpdateRecentDocuments()
 
         If Not String.IsNullOrEmpty(MyGlobalVariables.OpenWithFilePath) AndAlso File.Exists(MyGlobalVariables.OpenWithFilePath) Then
-            OpenTest(MyGlobalVariables.OpenWithFilePath, IsLegacyTest(MyGlobalVariables.OpenWithFilePath))
+            OpenTest(MyGlobalVariables.OpenWithFilePath)
         End If
         If _testDocs.Count = 0 Then NewTest()
     End Sub
@@ -134,9 +134,10 @@ Public Class FormWorkspace
     End Sub
 
     ''' <summary>
-    ''' Opens a test file in a new tab; a file that is already open is only brought forward.
+    ''' Opens a test file, by what it holds as a test or a legacy test, in a new tab; a file that is
+    ''' already open is only brought forward.
     ''' </summary>
-    Public Sub OpenTest(ByVal filePath As String, Optional ByVal legacy As Boolean = False)
+    Public Sub OpenTest(ByVal filePath As String)
         filePath = Path.GetFullPath(filePath)
         For Each test As UTestDoc In _testDocs
             If String.Equals(test.TestFilePath, filePath, StringComparison.OrdinalIgnoreCase) Then
@@ -147,7 +148,7 @@ Public Class FormWorkspace
         Dim newTest As UTestDoc = AddTest(Path.GetFileName(filePath))
         Dim opened As Boolean
         Try
-            If legacy Then opened = newTest.OpenLegacy(filePath) Else opened = newTest.Open(filePath)
+            If IsLegacyTest(filePath) Then opened = newTest.OpenLegacy(filePath) Else opened = newTest.Open(filePath)
         Finally
             ' The open leaves the progress bar to its caller; a file that fails to open, even by an
             ' error, leaves no tab.
@@ -196,7 +197,7 @@ Public Class FormWorkspace
         Using ofd As New OpenFileDialog
             ofd.InitialDirectory = FileUtilities.AcquireTestsFolder()
             If legacy Then ofd.Filter = "Legacy Test (*.sht)|*.sht|All Files (*.*)|*.*" Else ofd.Filter = "Test Document (*.tst)|*.tst"
-            If ofd.ShowDialog(Me) = DialogResult.OK Then OpenTest(ofd.FileName, IsLegacyTest(ofd.FileName))
+            If ofd.ShowDialog(Me) = DialogResult.OK Then OpenTest(ofd.FileName)
         End Using
     End Sub
 
@@ -211,15 +212,14 @@ Public Class FormWorkspace
 
     Private Sub RecentDocument_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Open Legacy Test puts its .sht files in the list too, and Save writes the new format over them.
-        Dim filePath As String = CType(sender, ToolStripItem).Text
-        OpenTest(filePath, IsLegacyTest(filePath))
+        OpenTest(CType(sender, ToolStripItem).Text)
     End Sub
 
     ''' <summary>
     ''' The program writes ApplicationInfo first inside Test; a legacy test has none. A file that is
     ''' not XML, or that can't be read, is left to the new format's reader, which reports it.
     ''' </summary>
-    Public Shared Function IsLegacyTest(ByVal filePath As String) As Boolean
+    Private Shared Function IsLegacyTest(ByVal filePath As String) As Boolean
         Try
             Return New Xml.XPath.XPathDocument(filePath).CreateNavigator().SelectSingleNode("/*/*[1][local-name()='ApplicationInfo']") Is Nothing
         Catch ex As Exception

@@ -113,7 +113,7 @@ Namespace ZallaLor.ValraVo.Tests
                 "<Property name=""Font"" type=""System.Drawing.Font"" value=""[Font: Name=Arial, Size=12]"" /><Property name=""TextColor"" type=""System.Drawing.Color"" value=""Color [Green]"" />",
                 "<Item type=""True False"" Text=""Paris is in France."" /><Item type=""Short Answer"" Text=""Capital of France?"" Answer=""Paris"" Marks=""3"" IsActive=""False"" />")
             Workspace.Run(Sub(form)
-                              form.OpenTest(legacyFile, True)
+                              form.OpenTest(legacyFile)
                               Dim item As ItemShortAnswer = CType(form.CurrentTest.MyDesignView.TestItems(1), ItemShortAnswer)
                               Assert.Equal({"Capital of France?", "Paris", "3"}, {item.TextString1, item.TextString2, item.MarksValue})
                               Assert.False(item.IsActive)
@@ -157,7 +157,7 @@ Namespace ZallaLor.ValraVo.Tests
             IO.File.Copy(Workspace.StartFile, goodFile, True)
             Workspace.Run(Sub(form)
                               Dim tabs As Integer = form.TabControlTests.TabPages.Count
-                              Assert.Throws(Of InvalidCastException)(Sub() form.OpenTest(badFile, True))
+                              Assert.Throws(Of InvalidCastException)(Sub() form.OpenTest(badFile))
                               Assert.Equal(tabs, form.TabControlTests.TabPages.Count)
                               form.OpenTest(goodFile)
                               Assert.Equal("t13b-good.tst", form.TabControlTests.SelectedTab.Text)

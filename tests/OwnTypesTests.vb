@@ -58,7 +58,7 @@ Namespace ZallaLor.ValraVo.Tests
                 "<Property name=""ShowAnswerCircles"" type=""Boolean"" value=""No"" />" &
                 "</DocumentProperties></Test>")
             Workspace.Run(Sub(form)
-                              form.OpenTest(legacyFile, True)
+                              form.OpenTest(legacyFile)
                               Dim test As UTestDoc = form.CurrentTest
                               Try
                                   Dim legacy As LegacyDocumentProperties = test.MyDesignView.LegacyDocumentFontsAndColors

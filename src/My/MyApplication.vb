@@ -63,7 +63,7 @@ Namespace My
             If sAccumulatedCommandLineString.Trim() <> String.Empty AndAlso IO.File.Exists(sAccumulatedCommandLineString.Trim()) Then
                 ' There Is A Test Document To Be Opened . . .
                 ' Lets' Load It Into The Test Editor . . .
-                FormWorkspace.OpenTest(sAccumulatedCommandLineString.Trim(), FormWorkspace.IsLegacyTest(sAccumulatedCommandLineString.Trim()))
+                FormWorkspace.OpenTest(sAccumulatedCommandLineString.Trim())
             End If
 
         End Sub
