@@ -168,8 +168,8 @@ Public Class FormWorkspace
         test.Close()
         RemoveHandler test.ViewChanged, AddressOf TestViewChanged
         _testDocs.Remove(test)
-        ' Mono keeps the old index while the selected tab is removed, so a neighbour is selected first.
-        If TabControlTests.SelectedTab Is test.Parent AndAlso TabControlTests.SelectedIndex > 0 Then TabControlTests.SelectedIndex -= 1
+        ' Mono keeps the old index while the selected tab is removed, so a neighbour is selected first: the one on the left, or on the right of the first tab.
+        If TabControlTests.SelectedTab Is test.Parent AndAlso TabControlTests.TabCount > 1 Then TabControlTests.SelectedIndex = Math.Abs(TabControlTests.SelectedIndex - 1)
         ' Mono moves the focus out of a removed page, and a tab strip that takes it then reads that page: it takes it first.
         TabControlTests.Focus()
         TabControlTests.TabPages.Remove(CType(test.Parent, TabPage))

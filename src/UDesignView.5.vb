@@ -349,6 +349,7 @@ Partial Public Class UDesignView
 
     Private Sub CreateCutCommand()
         If ListViewDesignTestItems.SelectedItems.Count > 0 Then
+            UpdateCurrentUTestItem()
             Dim command As CutCommand = New CutCommand
             command.Name = "CutItem"
             command.Description = "Cut Item"
@@ -502,6 +503,8 @@ Partial Public Class UDesignView
             ' in the test.
             item = CType(insertCommand.Items(i).Clone(), TestItem)
             TestItems.Insert(currentIndex, item)
+            ' The open item moves down with the rows inserted above it.
+            If CurrentUTestItem IsNot Nothing AndAlso currentIndex <= CurrentDataItemIndex Then CurrentDataItemIndex += 1
         Next
 
         If CurrentDataItemIndex < 0 Then

@@ -358,6 +358,7 @@ Partial Public Class UDesignView
             delimiter = ControlChars.Tab
         End If
 
+        UpdateCurrentUTestItem()
         For i As Integer = 0 To choicesArray.Length - 1
             ' Each line is one question. Field 0 is the question text and the remaining fields are
             ' choices. For example, "What is 2+2?|3|@4|5" gives the question "What is 2+2?" and

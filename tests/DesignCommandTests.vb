@@ -79,6 +79,14 @@ Namespace ZallaLor.ValraVo.Tests
                               Dim editor As UItemMultipleChoice = CType(test.MyDesignView.CurrentUTestItem, UItemMultipleChoice)
                               Assert.Equal({"{}", "{0}", "{1, 2}"}, editor.GetTextBoxChoicesArray().Take(3).Select(Function(b) b.Text))
                           End Sub)
+            ' The open item keeps its typing through an import.
+            Workspace.RunWithDialog(Sub(form)
+                                        Editing.TypeText(CType(test.MyDesignView.CurrentUTestItem, UItemMultipleChoice).TextQuestion, " Typed")
+                                        Helpers.ClickItem(form.ButtonItemImport)
+                                    End Sub,
+                                    Sub(d) Workspace.Click(d, "Continue"),
+                                    Sub(d) Helpers.ChooseFile(d, file))
+            Workspace.Run(Sub(form) Assert.Equal("Which is the empty set? Typed", test.MyDesignView.TestItems(2).TextString1))
         End Sub
 
         <Fact>

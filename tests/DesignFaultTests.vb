@@ -55,6 +55,23 @@ Namespace ZallaLor.ValraVo.Tests
                               Helpers.SelectRows(test, 0)
                               form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
                               Assert.Equal({"Order", "Multiple Choice", "True False"}, Helpers.Types(test))
+
+                              ' The open item's typing goes with it when it is cut, and rows pasted above it
+                              ' move it down, so a click on another row writes its typing into it alone.
+                              Dim view As UDesignView = test.MyDesignView
+                              Helpers.SelectRows(test, 2)
+                              Editing.TypeText(CType(view.CurrentUTestItem, UItemTrueFalse).TextQuestion, "Typed")
+                              form.ButtonItemCutItem.Command.Execute(form.ButtonItemCutItem)
+                              Helpers.SelectRows(test, 1)
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Assert.Equal("Typed", view.TestItems(2).TextString1)
+                              Helpers.SelectRows(test, 2)
+                              Editing.TypeText(CType(view.CurrentUTestItem, UItemTrueFalse).TextQuestion, " Now")
+                              Helpers.SelectRows(test, 2, 0)
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Assert.Equal(3, view.CurrentDataItemIndex)
+                              Helpers.SelectRows(test, 0)
+                              Assert.Equal({"", "Typed", "", "Typed Now"}, {view.TestItems(0).TextString1, view.TestItems(1).TextString1, view.TestItems(2).TextString1, view.TestItems(3).TextString1})
                           End Sub)
         End Sub
 

@@ -133,7 +133,7 @@ Namespace ZallaLor.ValraVo.Tests
             Assert.True(IO.File.Exists(file))
 
             ' The last tab, closed while its editor has the focus, gives way to a new test; the
-            ' start file goes back in the first tab.
+            ' start file goes back in the first tab, and closing the tab left of it shows its page.
             Workspace.Run(Sub(form)
                               For Each page As TabPage In form.TabControlTests.TabPages.Cast(Of TabPage)().ToArray()
                                   CType(page.Tag, UTestDoc).IsChanged = False
@@ -147,6 +147,7 @@ Namespace ZallaLor.ValraVo.Tests
                               form.OpenTest(Workspace.StartFile)
                               form.TabControlTests.SelectedIndex = 0
                               form.CloseTest()
+                              Assert.True(form.TabControlTests.SelectedTab.Visible)
                           End Sub)
         End Sub
 
