@@ -247,17 +247,18 @@ Public Class UItemFillBlank
         End If
 
         m_updating = True
-        TextAnswer.Select(finish, 1)
+        ' The marker, as RenumberBlanks writes it, keeps the colour of the text before it, or of the
+        ' word when the blank starts the text.
+        TextAnswer.Select(start, 0)
+        TextAnswer.SelectedText = "[#]"
+        TextAnswer.Select(finish + 3, 1)
         Dim colorAfter As Color = TextAnswer.SelectionColor
-        TextAnswer.Select(start, finish - start)
+        TextAnswer.Select(start + 3, finish - start)
         TextAnswer.SelectionColor = KeyColor
         ' Mono colours through to the end of the text when the selection ends one character before
         ' it: the text after the selection gets its own colour back.
-        TextAnswer.Select(finish, 1)
+        TextAnswer.Select(finish + 3, 1)
         TextAnswer.SelectionColor = colorAfter
-        ' The marker, as RenumberBlanks writes it, keeps the colour of the text before it.
-        TextAnswer.Select(start, 0)
-        TextAnswer.SelectedText = "[#]"
         RenumberBlanks()
         ' Typing goes on after the new blank in the normal colour.
         TextAnswer.Select(GetBlanks()(blanksBefore).WordEnd, 0)

@@ -297,6 +297,8 @@ Public Class UTestDoc
             xmlDoc = New XmlDocument
             ' With no resolver, Load does not fetch external DTDs or entities named in the file.
             xmlDoc.XmlResolver = Nothing
+            ' A span of spaces alone keeps its text.
+            xmlDoc.PreserveWhitespace = True
             ' Only XmlException is reported to the user. Any other failure from Load propagates
             ' after Finally has run.
             Try

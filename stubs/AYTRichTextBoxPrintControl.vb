@@ -16,8 +16,9 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
     ''' selection the format of the character before the selection, gives a deletion's format to
     ''' the last run of its line when that run is no longer than the deletion, writes a brace near
     ''' the end of a run unescaped once earlier braces or backslashes of the run were escaped,
-    ''' finds no whole word at the end of a last line that a deletion left without a line break,
-    ''' draws an old selection over RTF being read, and drops the formats when the box's window is
+    ''' ends a whole word only at white space and parentheses, and at no line end of a last line
+    ''' that a deletion left without a line break, draws an old selection over RTF being read,
+    ''' and drops the formats when the box's window is
     ''' made. So a value that is not RTF is set as plain text; RTF given out always ends with a
     ''' paragraph mark and has its braces escaped; RTF set or pasted into a selection, or set into a
     ''' box on a form, is taken without its final marks; a box on no form, used to work through a
@@ -27,7 +28,7 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
     ''' RTF set over a selection goes in while the text, read again, has a line break after it:
     ''' text after the selection, in the format of its last character, RTF in its place once it has
     ''' gone. The selection goes while as many spaces end its line, then the spaces and the line
-    ''' break go. Find looks itself for a whole word that ends the text.
+    ''' break go. Find looks itself for a whole word.
     ''' </summary>
     Public Class RichTextBoxControl
         Inherits Keyoti.RapidSpell.AYTRichTextBox
@@ -77,14 +78,22 @@ Namespace ZallaLor.AYTRichTextBoxPrintControl
         End Property
 
         ''' <summary>
-        ''' Mono's whole-word search takes no line end for a word's end once a deletion has left the
-        ''' text's last line without a line break, so a word that ends the text is looked for here.
+        ''' Mono's whole-word search ends a word only at white space and parentheses, and takes no
+        ''' line end for a word's end once a deletion has left the text's last line without a line
+        ''' break, so a whole word is looked for here: a match with no letter or digit on either side.
         ''' </summary>
         Public Overloads Function Find(str As String, start As Integer, options As RichTextBoxFinds) As Integer
-            Dim found As Integer = MyBase.Find(str, start, options)
-            Dim last As Integer = TextLength - str.Length
-            If found >= 0 OrElse (options And RichTextBoxFinds.WholeWord) = 0 OrElse last < start OrElse (last > 0 AndAlso Not Regex.IsMatch(Text(last - 1), "[\s()]")) Then Return found
-            Return MyBase.Find(str, last, options Xor RichTextBoxFinds.WholeWord)
+            If (options And RichTextBoxFinds.WholeWord) = 0 Then Return MyBase.Find(str, start, options)
+            Dim padded As String = " " & Text & " "
+            Dim found As Integer = start - 1
+            Do
+                found = MyBase.Find(str, found + 1, options Xor RichTextBoxFinds.WholeWord)
+            Loop While found >= 0 AndAlso (Char.IsLetterOrDigit(padded(found)) OrElse Char.IsLetterOrDigit(padded(found + str.Length + 1)))
+            Return found
+        End Function
+
+        Public Overloads Function Find(str As String, options As RichTextBoxFinds) As Integer
+            Return Find(str, 0, options)
         End Function
 
         Public Shadows Sub Paste()

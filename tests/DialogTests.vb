@@ -179,11 +179,11 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Run(Sub(form)
                               form.NewTest()
                               ' The first "cat" is large after plain text; "A " is red and " and cats and a " large.
-                              Dim editor As UItemShortAnswer = AddQuestion(form, "The cat is")
+                              Dim editor As UItemShortAnswer = AddQuestion(form, "The cat, is")
                               editor.TextQuestion.Select(4, 3)
                               editor.ChangeFontSize(20)
                               Editing.AddItem(form, "Divider")
-                              editor = AddQuestion(form, "A dog.")
+                              editor = AddQuestion(form, "A cat.")
                               Editing.TypeText(editor.TextAnswer, "A cat and cats and a Cat")
                               editor.TextAnswer.Select(0, 2)
                               editor.TextAnswer.SelectionColor = Color.Red
@@ -200,7 +200,7 @@ Namespace ZallaLor.ValraVo.Tests
                               search.CheckBoxMatchWord.Checked = False
                               search.Close()
                               Dim items As TestItemCollection = form.CurrentTest.MyDesignView.TestItems
-                              Assert.Equal({"The bird is", "A dog.", "A bird and cats and a bird"}, {items(0).TextString1, items(2).TextString1, items(2).TextString2})
+                              Assert.Equal({"The bird, is", "A bird.", "A bird and cats and a bird"}, {items(0).TextString1, items(2).TextString1, items(2).TextString2})
                               ' Each "bird" has the format of the "cat" it replaced, not of the text before it,
                               ' and the text after it keeps its own.
                               Dim answer As RichTextBox = CType(form.CurrentTest.MyDesignView.CurrentUTestItem, UItemShortAnswer).TextAnswer

@@ -80,6 +80,9 @@ Namespace ZallaLor.ValraVo.Tests
                               item = CType(form.CurrentTest.MyDesignView.TestItems(0), ItemFillBlank)
                               Assert.Equal("degrees", CType(item.Words(0), WordItem).WordText)
                               Assert.Equal("Water boils at 100 [1]__________.", item.TextString1)
+                              ' A blank over the first word gets its marker in the text's colour.
+                              editor.TextAnswer.Select(0, 5)
+                              editor.ButtonMakeBlank.PerformClick()
 
                               ' Shown again, the one-letter blank is still in the key colour, in the editor
                               ' and in Document View's key.
@@ -103,6 +106,8 @@ Namespace ZallaLor.ValraVo.Tests
                               form.OpenTest(file)
                               oneLetter = CType(form.CurrentTest.MyDesignView.TestItems(1), ItemFillBlank)
                               Assert.Equal({"B", "Go to camp [1]__________."}, {CType(oneLetter.Words(0), WordItem).WordText, oneLetter.TextString1})
+                              Dim marker As RichTextCharacter = CType(form.CurrentTest.MyDesignView.TestItems(0).TextCharacters2(0), RichTextCharacter)
+                              Assert.Equal({"[", Color.Black.ToArgb()}, {marker.Text, marker.Color.ToArgb()})
                               form.CloseTest()
                           End Sub)
         End Sub

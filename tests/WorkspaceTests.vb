@@ -38,6 +38,13 @@ Namespace ZallaLor.ValraVo.Tests
                               form.NewTest()
                               Dim test As UTestDoc = form.CurrentTest
                               Helpers.AddItems(test, "Multiple Choice", "True False")
+                              ' A plain space between two formatted words, in an item not shown at the open.
+                              Dim question As RichTextBox = CType(test.MyDesignView.CurrentUTestItem, UItemTrueFalse).TextQuestion
+                              Editing.TypeText(question, "Read carefully before answering.")
+                              question.Select(5, 9)
+                              question.SelectionFont = New Font(question.Font, FontStyle.Bold)
+                              question.Select(15, 6)
+                              question.SelectionFont = New Font(question.Font, FontStyle.Italic)
                               test.TestFilePath = file
                               form.MenuItemSave.PerformClick()
                               Assert.False(test.IsChanged)
@@ -46,6 +53,11 @@ Namespace ZallaLor.ValraVo.Tests
                               form.OpenTest(file)
                               Dim opened As UTestDoc = form.CurrentTest
                               Assert.Equal({"Multiple Choice", "True False"}, Helpers.Types(opened))
+                              Dim shown As String = String.Empty
+                              For Each c As RichTextCharacter In opened.MyDesignView.TestItems(1).TextCharacters1
+                                  shown &= c.Text
+                              Next
+                              Assert.Contains("carefully before", shown)
                               Assert.Equal(file, form.AppSettings.RecentDocuments(0))
                               Helpers.SelectRows(opened, 0)
                               form.ButtonItemMoveDown.Command.Execute(form.ButtonItemMoveDown)
