@@ -331,15 +331,15 @@ Partial Public Class UDesignView
             'update listview item
             UpdateCurrentUTestItem()
 
-            ' Cleared first so a paste gets only this selection. The clones mean later edits to
-            ' the test do not alter the clipboard.
+            ' Cleared first so a paste gets only this selection. The deep copies mean later edits to
+            ' the test do not alter the clipboard, and closing the test disposes no font they hold.
             FormWorkspace.MyClipboardItems.Clear()
             For x = 0 To ListViewDesignTestItems.SelectedItems.Count - 1
                 longCurrentDataItemIndex = ListViewDesignTestItems.SelectedItems(x).Index
 
                 'copy item to MyClipboard
                 clipboardItem = New TestItem
-                clipboardItem = CType(TestItems(longCurrentDataItemIndex).Clone(), TestItem)
+                clipboardItem = CType(Utilities.DeepClone(TestItems(longCurrentDataItemIndex)), TestItem)
 
                 'add it to clipboard items list
                 FormWorkspace.MyClipboardItems.Add(clipboardItem)
@@ -457,11 +457,11 @@ Partial Public Class UDesignView
         Dim itemIndex As Int32
         Dim x As Int32
         Dim item As TestItem
-        ' The command holds clones of the clipboard items. Pasting the same clipboard twice gives
-        ' separate items, and later clipboard changes do not reach this command.
+        ' The command holds deep copies of the clipboard items: pasting twice gives separate items,
+        ' and they share no font with the clipboard, which closing this test would dispose.
         For Each clipboardItem As TestItem In FormWorkspace.MyClipboardItems
             item = New TestItem
-            item = CType(clipboardItem.Clone(), TestItem)
+            item = CType(Utilities.DeepClone(clipboardItem), TestItem)
             command.Items.Add(item)
         Next
 

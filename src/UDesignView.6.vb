@@ -204,6 +204,7 @@ Partial Public Class UDesignView
     End Sub
 
     Private Sub ProcessUndoCommand(ByVal command As MyCommand)
+        UpdateCurrentUTestItem()
         ' Unrecognised command names do nothing, but the undo buttons are still refreshed.
         Select Case command.Name
             Case "DeleteItem"
@@ -228,6 +229,7 @@ Partial Public Class UDesignView
     End Sub
 
     Private Sub ProcessRedoCommand(ByVal command As MyCommand)
+        UpdateCurrentUTestItem()
         Select Case command.Name
             Case "DeleteItem"
                 ' Redo replays the original action for the command.

@@ -25,6 +25,13 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.True(form.ButtonItemRedo.Enabled)
                               Helpers.ClickItem(form.ButtonItemRedo)
                               Assert.Equal({"True False"}, Helpers.Types(test))
+                              ' Undo and Redo keep what was typed into the open item.
+                              Editing.TypeText(CType(test.MyDesignView.CurrentUTestItem, UItemTrueFalse).TextQuestion, "U1")
+                              Helpers.ClickItem(form.ButtonItemUndo)
+                              Helpers.SelectRows(test, 1)
+                              Editing.TypeText(CType(test.MyDesignView.CurrentUTestItem, UItemTrueFalse).TextQuestion, " R1")
+                              Helpers.ClickItem(form.ButtonItemRedo)
+                              Assert.Equal("U1 R1", test.MyDesignView.TestItems(0).TextString1)
                           End Sub)
         End Sub
 

@@ -176,6 +176,24 @@ Namespace ZallaLor.ValraVo.Tests
                               form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
                               Assert.Equal({"Multiple Choice", "Order"}, Helpers.Types(form.CurrentTest))
                               Assert.Equal(2, source.MyDesignView.TestItems.Count)
+                              ' Closing either test leaves the fonts of the other and of the clipboard whole.
+                              Dim measure As Action(Of TestItem) = Sub(item)
+                                                                       Using g As Graphics = form.CreateGraphics()
+                                                                           g.MeasureString("1", item.MarksFont)
+                                                                           g.MeasureString("1", item.TextCharacters1(0).Font)
+                                                                       End Using
+                                                                   End Sub
+                              form.CurrentTest.IsChanged = False
+                              form.CloseTest()
+                              measure(source.MyDesignView.TestItems(1))
+                              form.NewTest()
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Dim target As UTestDoc = form.CurrentTest
+                              form.TabControlTests.SelectedTab = CType(source.Parent, TabPage)
+                              source.IsChanged = False
+                              form.CloseTest()
+                              measure(target.MyDesignView.TestItems(1))
+                              measure(form.MyClipboardItems(1))
                           End Sub)
         End Sub
 
