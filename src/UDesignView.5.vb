@@ -504,7 +504,7 @@ Partial Public Class UDesignView
             item = CType(insertCommand.Items(i).Clone(), TestItem)
             TestItems.Insert(currentIndex, item)
             ' The open item moves down with the rows inserted above it.
-            If CurrentUTestItem IsNot Nothing AndAlso currentIndex <= CurrentDataItemIndex Then CurrentDataItemIndex += 1
+            If CurrentUTestItem IsNot Nothing AndAlso CurrentUTestItem.Visible AndAlso currentIndex <= CurrentDataItemIndex Then CurrentDataItemIndex += 1
         Next
 
         If CurrentDataItemIndex < 0 Then
@@ -512,8 +512,8 @@ Partial Public Class UDesignView
         End If
 
         ' An item that is already shown stays shown. ShowItem runs only when the editor holds
-        ' none.
-        If CurrentUTestItem Is Nothing Then
+        ' none or is hidden, as in a test whose items were all removed.
+        If CurrentUTestItem Is Nothing OrElse Not CurrentUTestItem.Visible Then
             ShowItem(False)
         End If
         ResetQuestionNumbers()

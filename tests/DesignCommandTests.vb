@@ -57,6 +57,15 @@ Namespace ZallaLor.ValraVo.Tests
                               form.ButtonItemDeleteItem.Command.Execute(form.ButtonItemDeleteItem)
                               Assert.Equal({"Multiple Choice", "True False"}, Helpers.Types(test))
                               Assert.Equal(2, test.MyDesignView.ListViewDesignTestItems.Items.Count)
+                              ' A paste into the emptied test, and its Redo after an Undo, open the pasted item.
+                              Helpers.SelectRows(test, 0, 1)
+                              form.ButtonItemDeleteItem.Command.Execute(form.ButtonItemDeleteItem)
+                              form.ButtonItemPasteItem.Command.Execute(form.ButtonItemPasteItem)
+                              Helpers.ClickItem(form.ButtonItemUndo)
+                              Helpers.ClickItem(form.ButtonItemRedo)
+                              Assert.Equal({"True False"}, Helpers.Types(test))
+                              Assert.Equal("1 of 1", test.MyDesignView.ToolStripLabelNavigatePosition.Text)
+                              Assert.True(test.MyDesignView.CurrentUTestItem.Visible)
                           End Sub)
         End Sub
 
