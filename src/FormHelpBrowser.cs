@@ -40,10 +40,11 @@ namespace ZallaLor.ValraVo
 
 		private void FormHelpBrowser_FormClosing(object sender, System.Windows.Forms.FormClosingEventArgs e)
 		{
-			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Width = this.Width;
-			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Height = this.Height;
-			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Left = this.Left;
-			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Top = this.Top;
+			var bounds = this.WindowState == FormWindowState.Normal ? this.Bounds : this.RestoreBounds;
+			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Width = bounds.Width;
+			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Height = bounds.Height;
+			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Left = bounds.Left;
+			My.MyProject.Forms.FormWorkspace.AppSettings.HelpWindowLocationSize.Top = bounds.Top;
 		}
 
 		private void ToolStripButtonBack_Click(object sender, EventArgs e)
