@@ -2,7 +2,7 @@ Imports System.IO
 
 Namespace ZallaLor.ValraVo.Tests
     ''' <summary>
-    ''' Faults of the editors and the main window seen when their jobs were tried (issue 13).
+    ''' Faults of the editors and the main window seen when their jobs were tried.
     ''' </summary>
     <Collection("Workspace")>
     Public Class EditorFaultTests
