@@ -30,6 +30,7 @@ Public Class AnswerSheetDivider
         Line.Y2 = column.CurrentYPosition
 
         column.Particles.Add(Line)
+        column.CurrentYPosition += Line.Width
         column.CurrentYPosition += 2
 
         Return column
