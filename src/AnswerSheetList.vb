@@ -18,7 +18,7 @@ Public Class AnswerSheetList
         Dim numberingWidth As Integer
 
         If item.ListItems.Count > 0 Then
-            Dim numberingTemp As String = StringUtilities.GetElementNumberingFromNumber(13, properties.QuestionItems.Order.ElementNumberingStyle) & "."
+            Dim numberingTemp As String = StringUtilities.GetElementNumberingFromNumber(13, properties.QuestionItems.List.ElementNumberingStyle) & "."
             numberingWidth = StringUtilities.GetNonBufferedStringWidth(numberingTemp, item.NumberingFont)
         End If
 
