@@ -17,7 +17,7 @@ Public Class AnswerSheetListWithPrompts
         Dim numberingWidth As Integer
         'this calculates the largest number as it isntall one number wide...
         If item.ListItems.Count > 0 Then
-            Dim numberingTemp As String = StringUtilities.GetElementNumberingFromNumber(13, properties.QuestionItems.Order.ElementNumberingStyle) & "."
+            Dim numberingTemp As String = StringUtilities.GetElementNumberingFromNumber(13, properties.QuestionItems.ListPrompts.ElementNumberingStyle) & "."
             numberingWidth = StringUtilities.GetNonBufferedStringWidth(numberingTemp, item.NumberingFont)
         End If
 
