@@ -177,6 +177,28 @@ Public Class AnswerSheetLongAnswer
                 column.Particles.Add(m_answerPicture)
 
             End If
+        Else
+            ' A picture beside the text starts on the text's first row, and the text is laid out
+            ' in the width that remains beside it.
+            If Not Me.KeepTogether AndAlso m_answerPicture.Image.Height > column.SpaceRemaining Then
+                column = AnswerSheetItem.GetNewColumn(column, newColumnDelegate)
+            End If
+
+            Dim pictureColumn As PageColumn = column
+            Dim pictureBottom As Integer = CType(column.CurrentYPosition + m_answerPicture.Image.Height, Integer)
+            AlignPicture(column, m_answerPicture, Me.TextWidth)
+            m_answerPicture.Top = column.CurrentYPosition
+            column.Particles.Add(m_answerPicture)
+
+            Dim textOffset As Integer = 0
+            If m_answerPicture.Alignment = "Left of Text" Then textOffset = m_answerPicture.Image.Width + m_imagePadding
+            pictureColumn.CurrentXPosition += textOffset
+            column = RichAnswerLabel.SetLocation(column, newColumnDelegate, Me.KeepTogether, m_linesVisible)
+            pictureColumn.CurrentXPosition -= textOffset
+
+            If column Is pictureColumn AndAlso column.CurrentYPosition < pictureBottom Then
+                column.CurrentYPosition = pictureBottom
+            End If
         End If
 
         Return column
