@@ -19,7 +19,7 @@ Public Class AnswerSheetMatching
         If item.LeftMatchItems.Count > 0 Then
             ' The numbering width is measured once from a fixed sample number, so all elements
             ' line up. With no left items it stays 0.
-            Dim numberingTemp As String = StringUtilities.GetElementNumberingFromNumber(13, properties.QuestionItems.Order.ElementNumberingStyle) & "."
+            Dim numberingTemp As String = StringUtilities.GetElementNumberingFromNumber(13, properties.QuestionItems.Matching.ElementNumberingStyle) & "."
             numberingWidth = StringUtilities.GetNonBufferedStringWidth(numberingTemp, item.NumberingFont)
         End If
 
