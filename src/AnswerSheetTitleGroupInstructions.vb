@@ -174,9 +174,12 @@ Namespace ZallaLor.ValraVo
 #Region "Clone"
     Public Function Clone() As Object Implements System.ICloneable.Clone
         Dim copy As AnswerSheetTitleGroupInstructions
-        ' InstructionsFont is shared with the copy, so disposing one disposes the font the other
-        ' holds. Strings are immutable, so the shared text cannot change under either object.
+        ' The copy gets its own InstructionsFont, so disposing one leaves the other's font usable.
+        ' Strings are immutable, so the shared text cannot change under either object.
         copy = DirectCast(Me.MemberwiseClone(), AnswerSheetTitleGroupInstructions)
+        If (Not _instructionsFont Is Nothing) Then
+            copy.InstructionsFont = DirectCast(_instructionsFont.Clone(), Font)
+        End If
         Return copy
     End Function
 #End Region
