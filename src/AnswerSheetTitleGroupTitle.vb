@@ -131,9 +131,12 @@ Namespace ZallaLor.ValraVo
 #Region "Clone"
     Public Function Clone() As Object Implements System.ICloneable.Clone
         Dim copy As AnswerSheetTitleGroupTitle
-        ' TitleFont is shared with the copy, so disposing either object disposes the font for
-        ' both.
+        ' The copy gets its own TitleFont, so disposing either object leaves the other's font
+        ' usable.
         copy = DirectCast(Me.MemberwiseClone(), AnswerSheetTitleGroupTitle)
+        If (Not Me.TitleFont Is Nothing) Then
+            copy.TitleFont = DirectCast(Me.TitleFont.Clone(), Font)
+        End If
         Return copy
     End Function
 #End Region
