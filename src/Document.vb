@@ -443,7 +443,7 @@ Namespace ZallaLor.ValraVo
             ' Otherwise the printer defaults remain.
             If Properties.PageSettings.PaperName.Trim <> String.Empty Then
                 '//set the document properties from the settings stored in the xml file
-                MyPrintDocument.PrinterSettings.DefaultPageSettings.PaperSize = GetPaperSize()
+                MyPrintDocument.DefaultPageSettings.PaperSize = GetPaperSize()
                 MyPrintDocument.DefaultPageSettings.Landscape = Properties.PageSettings.Landscape
                 MyPrintDocument.DefaultPageSettings.Margins.Left = Properties.PageSettings.MarginLeft
                 MyPrintDocument.DefaultPageSettings.Margins.Top = Properties.PageSettings.MarginTop
@@ -685,7 +685,12 @@ Namespace ZallaLor.ValraVo
             AddHandler formPrintDialog.OnPrinterChanged, AddressOf OnPrinterChanged
 
             '//ask for print settings
-            If formPrintDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Dim printDialogResult As Windows.Forms.DialogResult = formPrintDialog.ShowDialog()
+            RemoveHandler formPrintDialog.OnPrinterChanged, AddressOf OnPrinterChanged
+            If printDialogResult <> Windows.Forms.DialogResult.OK Then
+                formPrintDialog.Dispose()
+                Exit Sub
+            End If
 
             '//update printer on form
             formPrintDialog.Refresh()
@@ -701,6 +706,7 @@ Namespace ZallaLor.ValraVo
             End If
 
             PrintDocument(formPrintDialog.WorksheetCopies, formPrintDialog.AnswerKeyCopies)
+            formPrintDialog.Dispose()
         End Sub
 
         Public Sub PrintDocument(ByVal worksheets As Short, ByVal answerKeys As Short)
