@@ -10,6 +10,7 @@ Public Class DocumentDiagram
     Private Diagram As New Picture
     Private DiagramKey As New Picture
     Private m_LineSpacing As Integer
+    Private m_HasPicture As Boolean
     ''' <summary>
     ''' Extra pixels reserved next to the marks spacing whenever marks are visible.
     ''' </summary>
@@ -50,6 +51,7 @@ Public Class DocumentDiagram
 
         'Add image to document if one is selected and is not hidden during the review
         If AddPicture(objItem.ModifiedImageDiagram, objItem.PictureAlignment) > 0 Then
+            m_HasPicture = True
             DiagramKey.Image = objItem.ModifiedImageDiagramKey
             LayoutWithPicture(objItem)
         Else
@@ -122,7 +124,7 @@ Public Class DocumentDiagram
     Public Overrides Function SetLocation(ByVal column As PageColumn, ByVal newColumnDelegate As DelegateNewDocumentColumn, ByVal previousColumnDelegate As DelegatePreviousDocumentColumn) As PageColumn
 
         Dim Layout As String = "No"
-        If Not Diagram.Image Is Nothing Then Layout = "Yes"
+        If m_HasPicture Then Layout = "Yes"
 
         ' Only the text is checked here, and it is checked before marks and numbering so they land
         ' in the same column as the text.
