@@ -143,6 +143,7 @@ Public Class DocumentMultipleChoice
                         'Load column 1
                         Dim y As Integer = column.CurrentYPosition
                         col1(i).SetLocation(column)
+                        Dim y1 As Integer = column.CurrentYPosition
 
                         'Load column 2
                         Dim x As Integer = column.CurrentXPosition
@@ -154,6 +155,7 @@ Public Class DocumentMultipleChoice
                         column.CurrentYPosition = y
 
                         col2(i).SetLocation(column)
+                        If y1 > column.CurrentYPosition Then column.CurrentYPosition = y1
                         column.CurrentXPosition = x
                     Else
                         If col1(i).Height > column.SpaceRemaining Then column = GetNewColumn(column, newColumnDelegate, False)
