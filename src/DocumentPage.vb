@@ -218,7 +218,7 @@ Namespace ZallaLor.ValraVo
         ''' unchanged to every part.
         ''' </summary>
         Public Sub Draw(objGraphics As Graphics, zoom As Single, drawKey As Boolean, leftOffset As Integer, topOffset As Integer, drawToPrinter As Boolean)
-            Dim myStringFormat As New StringFormat
+            Dim myStringFormat As StringFormat
 
             ' Erase the old screen.
             objGraphics.Clear(Color.White)
@@ -265,6 +265,8 @@ Namespace ZallaLor.ValraVo
                 Me.Footer.Draw(objGraphics, zoom, leftOffset, topOffset, myStringFormat)
             End If
 
+            myStringFormat.Dispose()
+
         End Sub
 
         ''' <summary>
@@ -282,6 +284,7 @@ Namespace ZallaLor.ValraVo
             ' The glyph is drawn in white at the page origin before any other content, so it does
             ' not show on a white page.
             pdf.DrawString("Ω", fontWhite, brushWhite, pointWhite)
+            brushWhite.Dispose()
 
             If Me.Header IsNot Nothing Then
                 Me.Header.DrawPdf(pdf, drawKey, myStringFormat)
