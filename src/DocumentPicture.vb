@@ -90,9 +90,13 @@ Public Class DocumentPicture
             AnswerPictureHeight = Picture.Image.Height
         End If
 
-        ' Only the taller of the text and the picture is tested against the remaining space, not
-        ' their stacked sum.
-        If RichLabels("text1").Height > AnswerPictureHeight Then
+        ' A picture above or below the text is tested with their stacked sum; otherwise only the
+        ' taller of the text and the picture is tested against the remaining space.
+        If answerPictureSetting = "Yes" AndAlso Not IsPictureTextAligned Then
+            If RichLabels("text1").Height + AnswerPictureHeight + ImagePadding > column.SpaceRemaining Then
+                column = GetNewColumn(column, newColumnDelegate, False)
+            End If
+        ElseIf RichLabels("text1").Height > AnswerPictureHeight Then
             If RichLabels("text1").Height > column.SpaceRemaining Then
                 column = GetNewColumn(column, newColumnDelegate, False)
             End If
