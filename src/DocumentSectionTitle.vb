@@ -57,9 +57,9 @@ Public Class DocumentSectionTitle
 #Region "Methods"
     Public Overrides Function SetLocation(ByVal column As PageColumn, ByVal newColumnDelegate As DelegateNewDocumentColumn, ByVal previousColumnDelegate As DelegatePreviousDocumentColumn) As PageColumn
 
-        ' Only the text height is tested here, so the borders are not counted when deciding to
+        ' The full height, borders and gaps included, is tested when deciding to
         ' move to a new column.
-        If RichLabels("text1").Height > column.SpaceRemaining Then
+        If Height > column.SpaceRemaining Then
             column = GetNewColumn(column, newColumnDelegate, False)
         End If
 
