@@ -89,7 +89,7 @@ Namespace ZallaLor.ValraVo
             column = MyBase.SetLocation(column, newColumnDelegate, previousColumnDelegate)
 
             ' Layout 0 is one column. Any other value takes the two-column path, which reads
-            ' Elements(0) and Elements(1) and so needs at least two choices.
+            ' Elements(0) and, when there is a second choice, Elements(1).
             If Me.Layout = 0 Then
 
                 For i As Integer = 0 To Me.Elements.Count - 1
@@ -106,11 +106,12 @@ Namespace ZallaLor.ValraVo
                 ' Two columns
                 If KeepTogether = False AndAlso _
                    (Me.Elements(0).Height > column.SpaceRemaining Or _
-                    Me.Elements(1).Height > column.SpaceRemaining) Then
+                    (Me.Elements.Count > 1 AndAlso Me.Elements(1).Height > column.SpaceRemaining)) Then
                     column = GetNewColumn(column, newColumnDelegate, False)
                 End If
 
                 Dim leftYPosition As Integer
+                Dim leftBottom As Integer
 
                 For i As Integer = 0 To Me.Elements.Count - 1
 
@@ -121,11 +122,13 @@ Namespace ZallaLor.ValraVo
                             ' return to it.
                             leftYPosition = column.CurrentYPosition
                             Me.Elements.Item(i).SetLocation(column)
+                            leftBottom = column.CurrentYPosition
 
                         Case 2 ' Right column
                             column.CurrentXPosition += InnerColumnWidth \ 2
                             column.CurrentYPosition = leftYPosition
                             Me.Elements.Item(i).SetLocation(column)
+                            If leftBottom > column.CurrentYPosition Then column.CurrentYPosition = leftBottom
 
                     End Select
 
