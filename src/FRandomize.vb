@@ -22,6 +22,7 @@ Public Class FRandomize
     End Sub
 
     Private Sub FRandomize_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.HelpButtonClicked
+        e.Cancel = True
         ShowHelp()
     End Sub
 
