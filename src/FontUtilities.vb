@@ -286,6 +286,7 @@ Module FontUtilities
         If myFontFamily.IsStyleAvailable(FontStyle.Bold) Then hasBold = True
         If myFontFamily.IsStyleAvailable(FontStyle.Italic) Then hasItalic = True
         If myFontFamily.IsStyleAvailable(FontStyle.Bold Or FontStyle.Italic) Then hasBothItalicAndBold = True
+        myFontFamily.Dispose()
 
         If myReturn = True And hasBold = True And hasItalic = True And hasBothItalicAndBold = True Then
             Return True
@@ -330,6 +331,7 @@ Module FontUtilities
 
         'set class level formats (wouldn't close all files with all formats when Microsoft Sans Serif 8pt default with special formats such as Bold)
 
+        myFontFamily.Dispose()
         myFont = New Font(fontName, size, myStyle)
 
         Return myFont
