@@ -242,6 +242,7 @@ Public Class FormAnswerSheetHeaderFooter
             ' finds this item and GetFontStyleFromString maps it back.
             ComboBoxExStyles.Items.Add(FontStyle.Bold.ToString() & ", " & FontStyle.Italic.ToString())
         End If
+        fntTemp.Dispose()
 
         For intCtr = 0 To ComboBoxExStyles.Items.Count - 1
             If ComboBoxExStyles.Items(intCtr).ToString() = strExistingStyle Then
