@@ -95,6 +95,7 @@ Public Class FormAnswerSheetTitleGroupDialog
                     'Else don't change anything
                 End If
         End Select
+        fd.Dispose()
         ' The preview is rebuilt whether the font dialog was accepted or cancelled.
         Me.Focus()
         Build()
@@ -111,7 +112,11 @@ Public Class FormAnswerSheetTitleGroupDialog
     Private Sub DrawTitleSection()
         Dim sf As New StringFormat
         ' A fresh bitmap sized to the preview box is made on every build.
+        Dim oldImage As Image = PictureBox.Image
         PictureBox.Image = New Bitmap(PictureBox.Width, PictureBox.Height, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+        If Not oldImage Is Nothing Then
+            oldImage.Dispose()
+        End If
         Dim g As Graphics = Graphics.FromImage(PictureBox.Image)
         g.Clear(Color.White)
 
