@@ -267,6 +267,7 @@ Public Class FormDocumentHeaderFooter
         ' case in GetFontStyleFromString.
         If f.IsStyleAvailable(FontStyle.Italic) And f.IsStyleAvailable(FontStyle.Bold) = True Then _
             ComboBoxExStyles.Items.Add(FontStyle.Bold.ToString & ", " & FontStyle.Italic.ToString)
+        f.Dispose()
         For i = 0 To ComboBoxExStyles.Items.Count - 1
             If ComboBoxExStyles.Items(i).ToString = strStyleSelect Then
                 ComboBoxExStyles.Text = strStyleSelect
