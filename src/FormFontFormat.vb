@@ -92,10 +92,13 @@ Public Class FormFontFormat
         '-------------------------------------------------------------------------------------
 
         Dim family As FontFamily
-        Dim iFonts As New System.Drawing.Text.InstalledFontCollection()
-        For Each family In iFonts.Families
-            Me.ComboBoxExFont.Items.Add(family.Name)
-        Next
+        Using iFonts As New System.Drawing.Text.InstalledFontCollection()
+            If Me.ComboBoxExFont.Items.Count = 0 Then
+                For Each family In iFonts.Families
+                    Me.ComboBoxExFont.Items.Add(family.Name)
+                Next
+            End If
+        End Using
 
 #End Region
 
@@ -209,6 +212,7 @@ Public Class FormFontFormat
             ' ToString form used on load.
             Me.ComboBoxExStyles.Items.Add(FontStyle.Bold.ToString & ", " & FontStyle.Italic.ToString)
         End If
+        family.Dispose()
 
         ' If requested style is available, then set combobox to that value
         Dim isSet As Boolean = False
