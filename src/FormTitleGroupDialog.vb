@@ -76,6 +76,7 @@ Public Class FormTitleGroupDialog
                     MyTitleGroupProperties.Instructions.InstructionsFont = myFontDialog.MyFont
                 End If
         End Select
+        myFontDialog.Dispose()
         ' This runs even when the font dialog is cancelled or the name matches no case, so the
         ' preview is always redrawn.
         Me.Focus()
@@ -95,7 +96,9 @@ Public Class FormTitleGroupDialog
         Dim myStringFormat As New StringFormat
         ' A new bitmap the size of the preview is made on each build. The 24-bit format has no
         ' alpha, so Clear gives a solid white back.
+        Dim oldImage As Image = PictureBox.Image
         PictureBox.Image = New Bitmap(PictureBox.Width, PictureBox.Height, Imaging.PixelFormat.Format24bppRgb)
+        If Not oldImage Is Nothing Then oldImage.Dispose()
         Dim g As Graphics = Graphics.FromImage(PictureBox.Image)
         g.Clear(Color.White)
         myStringFormat = StringFormat.GenericDefault
