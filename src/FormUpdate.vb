@@ -22,13 +22,15 @@ Public Class FormUpdate
 
         Try
             ' access the internet and get the version information
-            Dim objWebClient As New Net.WebClient()
-            Dim strUrl As New Uri("http://www.vendor.example/common/versions/schoolhousetest.txt")
-            Dim objStream As New StreamReader(objWebClient.OpenRead(strUrl))
-            ' The file must read "major.minor.build.revision.date"; element 4 becomes the release
-            ' date.
-            LatestVersionAvailable = objStream.ReadToEnd()
-            objStream.Close()
+            Using objWebClient As New Net.WebClient()
+                Dim strUrl As New Uri("http://www.vendor.example/common/versions/schoolhousetest.txt")
+                Using objStream As New StreamReader(objWebClient.OpenRead(strUrl))
+                    ' The file must read "major.minor.build.revision.date"; element 4 becomes the release
+                    ' date.
+                    LatestVersionAvailable = objStream.ReadToEnd()
+                    objStream.Close()
+                End Using
+            End Using
 
             If LatestVersionAvailable <> "" Then
 
