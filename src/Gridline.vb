@@ -82,9 +82,10 @@ Public Class Gridline
     ''' Always draws a 1 pixel dark gray line.
     ''' </summary>
     Public Sub Draw(ByVal objGraphics As Graphics)
-        Dim objPen As New Pen(Color.DarkGray, 1)
+        Using objPen As New Pen(Color.DarkGray, 1)
 
-        objGraphics.DrawLine(objPen, Me.X1, Me.Y1, Me.X2, Me.Y2)
+            objGraphics.DrawLine(objPen, Me.X1, Me.Y1, Me.X2, Me.Y2)
+        End Using
     End Sub
 End Class
 End Namespace
