@@ -330,6 +330,10 @@ Public Class ItemListWithPrompts
         If Not Me.disposedValue Then
             If disposing Then
 
+                If Not Me._promptItems Is Nothing Then
+                    Me._promptItems.Dispose()
+                End If
+
                 If Not Me._listItems Is Nothing Then
                     Me._listItems.Dispose()
                 End If
