@@ -70,7 +70,7 @@ Namespace ZallaLor.ValraVo
                                            0)
 
             Me.RichLabels.Add(lblRichFirst, "leftcolumn")
-            rightLocation = rightColumnWidth
+            rightLocation = rightColumnWidth - m_indent
             Dim lblRichSecond = New MyRichLabel(textCharactersSecond, _
                                                 rightLocation, _
                                                 secondIsAnswer, _
