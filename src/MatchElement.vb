@@ -44,7 +44,7 @@ Namespace ZallaLor.ValraVo
             ' - 20 - 6 - 20 - 6 = 148.
             m_leftColumnWidth = CInt(elementWidth * (properties.QuestionItems.Matching.ColumnWidth / 100))
 
-            Dim rightColumnWidth As Integer = elementWidth - m_leftColumnWidth
+            Dim rightColumnWidth As Integer = elementWidth - m_leftColumnWidth - m_indent
             Dim leftColumnWidth As Integer = m_leftColumnWidth - m_numberWidth - m_indent - m_matchWidth - m_indent
             Dim rightLocation As Integer
             Dim pictureHeight As Integer
