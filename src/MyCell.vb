@@ -188,10 +188,14 @@ Public Class MyCell
 
         Dim objBrush As New SolidBrush(Me.Background)
         objGraphics.FillRectangle(objBrush, objRectangleF)
+        objBrush.Dispose()
 
         objBrush = New SolidBrush(Color.Black)
         ' An empty Text draws nothing, leaving only the background and the borders.
         objGraphics.DrawString(Me.Text, objFont, objBrush, objRectangleF, objFormat)
+        objBrush.Dispose()
+        objFormat.Dispose()
+        objFont.Dispose()
 
         Me.LeftLine.Draw(objGraphics)
         Me.RightLine.Draw(objGraphics)
