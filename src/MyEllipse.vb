@@ -139,6 +139,9 @@ Public Class MyEllipse
             myGraphics.DrawEllipse(ellipsePen, drawArea)
         End If
 
+        ellipseBrush.Dispose()
+        ellipsePen.Dispose()
+
     End Sub
 
     Public Overrides Sub DrawPdf(ByVal pdf As C1.C1Pdf.C1PdfDocument, ByVal key As Boolean, ByVal objStringFormat As StringFormat)
@@ -166,6 +169,9 @@ Public Class MyEllipse
         If Me.Visible Then
             pdf.DrawEllipse(ellipsePen, drawArea)
         End If
+
+        ellipseBrush.Dispose()
+        ellipsePen.Dispose()
 
     End Sub
 
