@@ -252,6 +252,7 @@ Public Class MyLabel
         Else
             myGraphics.DrawString(Me.Text, drawFont, drawBrush, drawLeft, drawTop, drawStringFormat)
         End If
+        drawStringFormat.Dispose()
 
         If drawBrush IsNot Nothing Then
             drawBrush.Dispose()
@@ -301,6 +302,7 @@ Public Class MyLabel
         Else
             myGraphics.DrawString(Me.Text, drawFont, drawBrush, drawLeft, drawTop, drawStringFormat)
         End If
+        drawStringFormat.Dispose()
 
         If drawBrush IsNot Nothing Then
             drawBrush.Dispose()
@@ -360,6 +362,7 @@ Public Class MyLabel
         Catch ex As System.IndexOutOfRangeException
         Catch ex2 As NotSupportedException
         End Try
+        drawStringFormat.Dispose()
 
         If drawBrush IsNot Nothing Then
             drawBrush.Dispose()
