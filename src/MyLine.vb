@@ -177,9 +177,10 @@ Public Class MyLine
         Dim drawY1 As Single = ((Me.Y1 * zoom) - topOffset)
         Dim drawY2 As Single = ((Me.Y2 * zoom) - topOffset)
 
-        Dim drawPen As New Pen(Me.Color, drawWidth)
+        Using drawPen As New Pen(Me.Color, drawWidth)
 
-        myGraphics.DrawLine(drawPen, drawX1, drawY1, drawX2, drawY2)
+            myGraphics.DrawLine(drawPen, drawX1, drawY1, drawX2, drawY2)
+        End Using
 
     End Sub
 
@@ -195,9 +196,10 @@ Public Class MyLine
         Dim drawY1 As Single = ((Me.Y1 * zoom) - topOffset)
         Dim drawY2 As Single = ((Me.Y2 * zoom) - topOffset)
 
-        Dim drawPen As New Pen(Me.Color, drawWidth)
+        Using drawPen As New Pen(Me.Color, drawWidth)
 
-        myGraphics.DrawLine(drawPen, drawX1, drawY1, drawX2, drawY2)
+            myGraphics.DrawLine(drawPen, drawX1, drawY1, drawX2, drawY2)
+        End Using
 
     End Sub
 
@@ -217,9 +219,10 @@ Public Class MyLine
         Dim drawY1 As Single = Utilities.ToPoints(Me.Y1 + 1)
         Dim drawY2 As Single = Utilities.ToPoints(Me.Y2 + 1)
 
-        Dim drawPen As New Pen(Me.Color, drawWidth)
+        Using drawPen As New Pen(Me.Color, drawWidth)
 
-        pdf.DrawLine(drawPen, drawX1, drawY1, drawX2, drawY2)
+            pdf.DrawLine(drawPen, drawX1, drawY1, drawX2, drawY2)
+        End Using
 
     End Sub
 
