@@ -53,9 +53,9 @@ Namespace ZallaLor.ValraVo
          Me.Left = left
          Me.PaddedLeft = left + leftPadding
          Me.PaddedRight = left + width - rightPadding
-         ' Top and InnerHeight must be assigned before CurrentYPosition, because its setter
+         ' PaddedTop and InnerHeight must be assigned before CurrentYPosition, because its setter
          ' computes SpaceRemaining from them. Example: top 50, height 700, top padding 30, bottom
-         ' padding 20 gives InnerHeight 650, Y 80 and SpaceRemaining 620.
+         ' padding 20 gives InnerHeight 650, Y 80 and SpaceRemaining 650.
          Me.Top = top
          Me.PaddedTop = top + topPadding
          Me.Width = width
@@ -311,7 +311,7 @@ Namespace ZallaLor.ValraVo
             _currentYPosition = Value
             ' SpaceRemaining is rewritten on every Y change. A value set directly through
             ' SpaceRemaining lasts only until the next Y change.
-            _spaceRemaining = _innerHeight - (_currentYPosition - _top)
+            _spaceRemaining = _innerHeight - (_currentYPosition - _paddedTop)
          End Set
       End Property
 
