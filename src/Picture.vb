@@ -175,6 +175,8 @@ Namespace ZallaLor.ValraVo
             pdf.DrawImage(objImage, strDestinationRect)
          Catch ex As ArgumentNullException
          Catch ex As System.Runtime.InteropServices.ExternalException
+         Finally
+            objImage.Dispose()
          End Try
       End Sub
 
