@@ -146,14 +146,15 @@ Namespace ZallaLor.ValraVo.PropertyEditors
 
             edSvc = CType(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
 
-            Dim editor As New FormInstructionsTextEditor()
-            ' Convert.ToString turns a Nothing value into an empty string.
-            editor.Instructions = Convert.ToString(value, Globalization.CultureInfo.CurrentCulture)
+            Using editor As New FormInstructionsTextEditor()
+                ' Convert.ToString turns a Nothing value into an empty string.
+                editor.Instructions = Convert.ToString(value, Globalization.CultureInfo.CurrentCulture)
 
-            edSvc.ShowDialog(editor)
+                edSvc.ShowDialog(editor)
 
-            'value now contains all the text
-            value = editor.Instructions
+                'value now contains all the text
+                value = editor.Instructions
+            End Using
 
             Return value
         End Function
