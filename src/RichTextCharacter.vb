@@ -240,11 +240,11 @@ Namespace ZallaLor.ValraVo
             End If
         End Sub
         ''' <summary>
-        ''' This is a shallow copy. The clone holds the same Font object as the original, not a copy
-        ''' of it.
+        ''' This is a shallow copy, except that the clone holds its own copy of the Font object.
         ''' </summary>
         Public Function Clone() As Object Implements ICloneable.Clone
             Dim c As RichTextCharacter = DirectCast(MemberwiseClone(), RichTextCharacter)
+            If _font IsNot Nothing Then c._font = DirectCast(_font.Clone(), Font)
             Return c
         End Function
 #End Region
