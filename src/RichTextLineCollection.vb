@@ -68,7 +68,7 @@ Namespace ZallaLor.ValraVo
                         ' line's height.
                         If paddedHeight = 0 Then
                             line.Height = prevHeight
-                            paddedHeight = prevHeight + lineSpacing
+                            paddedHeight = prevHeight
                         Else
                             line.Height = paddedHeight
                             prevHeight = paddedHeight
@@ -91,7 +91,7 @@ Namespace ZallaLor.ValraVo
 
                     ' The word that caused the break goes on the new line. Example: word height 20
                     ' and lineSpacing 4 give a padded height of 24.
-                    If w.Height > paddedHeight Then paddedHeight = w.Height + lineSpacing
+                    If w.Height > 0 AndAlso w.Height + lineSpacing > paddedHeight Then paddedHeight = w.Height + lineSpacing
                     'position the current word
                     w.PositionX(x)
 
