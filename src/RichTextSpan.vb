@@ -161,7 +161,9 @@ Namespace ZallaLor.ValraVo
 
                 ' The span receives a clone, and the temporary font is released in Finally, so the
                 ' span never holds the disposed object.
+                Dim oldFont As Font = Me.Font
                 Me.Font = DirectCast(clonedFont.Clone(), Font)
+                If oldFont IsNot Nothing Then oldFont.Dispose()
                 'only change the color if we are supposed to
                 If applyChangeTo.ApplyColor Then Me.Color = newColor
             Finally
@@ -193,8 +195,9 @@ Namespace ZallaLor.ValraVo
         End Sub
 
         Public Function Clone() As Object Implements ICloneable.Clone
-            ' This is a shallow copy. The clone holds the same Font object as the original.
+            ' This is a shallow copy, except that the clone holds its own copy of the Font object.
             Dim h As RichTextSpan = DirectCast(MemberwiseClone(), RichTextSpan)
+            If _font IsNot Nothing Then h._font = DirectCast(_font.Clone(), Font)
             Return h
         End Function
 
