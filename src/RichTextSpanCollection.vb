@@ -178,7 +178,9 @@ Namespace ZallaLor.ValraVo
 
             ' Each span gets its own clone of newFont, so no two spans share that font object.
             For Each s As RichTextSpan In Me
-                s.ApplyFontChange(applyChangeTo, DirectCast(newFont.Clone, Font), newColor)
+                Using spanFont As Font = DirectCast(newFont.Clone, Font)
+                    s.ApplyFontChange(applyChangeTo, spanFont, newColor)
+                End Using
             Next
 
         End Sub
