@@ -46,6 +46,7 @@ Friend Module StringUtilities
 			rtb.Rtf = rtf
 		Catch ex As ArgumentException
 			replaceInfo.RtfString = rtf
+			rtb.Dispose()
 			Return replaceInfo
 		End Try
 
@@ -75,7 +76,7 @@ Friend Module StringUtilities
 		Dim pointF As PointF = New PointF(0, 0)
 
 		'NOTE: Removed 'Using hscStringFormat' from next 4 lines because it was producing a hanging indent.
-		Dim hscStringFormat As System.Drawing.StringFormat = New System.Drawing.StringFormat()
+		Dim hscStringFormat As System.Drawing.StringFormat = Nothing
 		' GenericTypographic measures without the default padding, so results are tighter than
 		' with a plain StringFormat.
 		hscStringFormat = System.Drawing.StringFormat.GenericTypographic
@@ -104,7 +105,7 @@ Friend Module StringUtilities
 		Dim iHeight As Integer = CInt(sngWidth)
 
 		'NOTE: Removed 'Using hscStringFormat' from next 3 lines because it was producing a hanging indent.
-		Dim hscStringFormat As System.Drawing.StringFormat = New System.Drawing.StringFormat()
+		Dim hscStringFormat As System.Drawing.StringFormat = Nothing
 		hscStringFormat = System.Drawing.StringFormat.GenericTypographic
 
 		Dim mySizeF As SizeF = MyGraphics.MeasureString(strText, objFont, iHeight, hscStringFormat)
@@ -138,7 +139,7 @@ Friend Module StringUtilities
 		MyGraphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
 
 		'NOTE: Removed 'Using hscStringFormat' from next 3 lines because it was producing a hanging indent.
-		Dim hscStringFormat As System.Drawing.StringFormat = New System.Drawing.StringFormat()
+		Dim hscStringFormat As System.Drawing.StringFormat = Nothing
 		hscStringFormat = System.Drawing.StringFormat.GenericTypographic
 
 		'Calculate the height of the text. The width and height are in the layout's hundredths of an
@@ -155,7 +156,7 @@ Friend Module StringUtilities
 
 		Dim sngWidth As Single
 
-		Dim hscStringFormat As System.Drawing.StringFormat = New System.Drawing.StringFormat()
+		Dim hscStringFormat As System.Drawing.StringFormat = Nothing
 		hscStringFormat = StringFormat.GenericTypographic
 		hscStringFormat.FormatFlags = StringFormatFlags.NoClip
 		hscStringFormat.Alignment = StringAlignment.Near
@@ -191,7 +192,7 @@ Friend Module StringUtilities
 
 		Dim sngWidth As Single
 
-		Dim hscStringFormat As System.Drawing.StringFormat = New System.Drawing.StringFormat()
+		Dim hscStringFormat As System.Drawing.StringFormat = Nothing
 
 		hscStringFormat = StringFormat.GenericTypographic
 		hscStringFormat.FormatFlags = StringFormatFlags.NoClip
