@@ -339,9 +339,8 @@ Namespace ZallaLor.ValraVo
 #Region "ICloneable implementation"
 
         ''' <summary>
-        ''' Memberwise copy. Strings and Color are copied by value, but the copy shares the same
-        ''' Font instance as the original. Assign a new font through FieldsFont to make the copy's
-        ''' font separate.
+        ''' Memberwise copy. Strings and Color are copied by value, and the copy receives its own
+        ''' clone of the original's Font instance, so each object can dispose its font separately.
         ''' </summary>
         Public Function Clone() As Object Implements ICloneable.Clone
             '******************************************************************
@@ -356,6 +355,7 @@ Namespace ZallaLor.ValraVo
             '1/10/06    		Initial code
             '******************************************************************
             Dim newFields As TitleGroupFields = DirectCast(Me.MemberwiseClone(), TitleGroupFields)
+            If _fieldsFont IsNot Nothing Then newFields.FieldsFont = DirectCast(_fieldsFont.Clone(), Font)
             Return newFields
         End Function
 
