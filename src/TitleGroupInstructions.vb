@@ -304,8 +304,8 @@ Namespace ZallaLor.ValraVo
 #Region "ICloneable implementation"
 
         ''' <summary>
-        ''' Memberwise copy. The text, flag and color are independent, but the Font instance is the
-        ''' same object in both copies.
+        ''' Memberwise copy. The text, flag and color are independent, and the Font is copied so
+        ''' each copy owns its own Font instance.
         ''' </summary>
         Public Function Clone() As Object Implements ICloneable.Clone
             '******************************************************************
@@ -320,6 +320,9 @@ Namespace ZallaLor.ValraVo
             '1/10/06    		Initial code
             '******************************************************************
             Dim newInstructions As TitleGroupInstructions = DirectCast(Me.MemberwiseClone(), TitleGroupInstructions)
+            If _instructionsFont IsNot Nothing Then
+                newInstructions._instructionsFont = DirectCast(_instructionsFont.Clone(), Font)
+            End If
             Return newInstructions
         End Function
 
