@@ -256,8 +256,8 @@ Namespace ZallaLor.ValraVo
 #Region "ICloneable implementation"
 
         ''' <summary>
-        ''' Memberwise copy. The Font instance is shared with the original, while the text and color
-        ''' are independent.
+        ''' Memberwise copy. The Font is copied too, so the clone owns its own Font instance; the text
+        ''' and color are independent.
         ''' </summary>
         Public Function Clone() As Object Implements ICloneable.Clone
             '******************************************************************
@@ -272,6 +272,9 @@ Namespace ZallaLor.ValraVo
             '1/10/06    		Initial code
             '******************************************************************
             Dim newTitle As TitleGroupTitle = DirectCast(Me.MemberwiseClone(), TitleGroupTitle)
+            If _titleFont IsNot Nothing Then
+                newTitle.TitleFont = DirectCast(_titleFont.Clone(), Font)
+            End If
             Return newTitle
         End Function
 
