@@ -796,7 +796,7 @@ Partial Public Class UDesignView
     ''' share objects with the dialog.
     ''' </summary>
     Private Sub DesignEdit()
-        Dim f As New FormTestDesign
+        Using f As New FormTestDesign
         ' Stop any unfinished editing
         UpdateCurrentUTestItem()
 
@@ -824,6 +824,7 @@ Partial Public Class UDesignView
             ResetActiveForeColor()
             ToggleRedrawSwitches()
         End If
+        End Using
     End Sub
 
     ''' <summary>
