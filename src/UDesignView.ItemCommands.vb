@@ -17,7 +17,7 @@ Partial Public Class UDesignView
         If ListViewDesignTestItems.SelectedItems.Count > 0 Then
             'update listview item
             UpdateCurrentUTestItem()
-            Dim dialog As FRandomize = New FRandomize
+            Using dialog As FRandomize = New FRandomize
             Dim longCurrentDataItemIndex As Int32
             Dim i, x As Int32
             Dim item As TestItem
@@ -114,6 +114,7 @@ Partial Public Class UDesignView
             ' element order.
             ShowItem(False)
             ToggleRedrawSwitches()
+            End Using
         End If
     End Sub
 
@@ -772,7 +773,7 @@ Partial Public Class UDesignView
     End Sub
 
     Private Sub ChangeFont()
-        Dim formDialog As FormFontFormat = New FormFontFormat
+        Using formDialog As FormFontFormat = New FormFontFormat
         Dim result As DialogResult = formDialog.ShowDialog
         If result = Windows.Forms.DialogResult.OK Then
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -795,6 +796,7 @@ Partial Public Class UDesignView
 
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End If
+        End Using
 
     End Sub
 
