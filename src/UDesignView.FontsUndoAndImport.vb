@@ -263,10 +263,11 @@ Partial Public Class UDesignView
 
         Dim fi As New FormImport
         Dim result As DialogResult = fi.ShowDialog
+        ' Index 0 selects "|" as the delimiter; any other index selects a tab.
+        Dim delimiterIndex As Integer = fi.ComboBoxEx1.SelectedIndex
+        fi.Dispose()
 
         If result = Windows.Forms.DialogResult.OK Then
-            ' Index 0 selects "|" as the delimiter; any other index selects a tab.
-            Dim delimiterIndex As Integer = fi.ComboBoxEx1.SelectedIndex
             Dim file As String = String.Empty
 
             Dim dlg As New OpenFileDialog
@@ -280,6 +281,7 @@ Partial Public Class UDesignView
                 file = dlg.FileName
                 If file Is Nothing Then Exit Sub
             Else
+                dlg.Dispose()
                 Exit Sub
             End If
             dlg.Dispose()
@@ -311,6 +313,9 @@ Partial Public Class UDesignView
         Catch ex As System.IO.FileNotFoundException
             ShowWarningMessage(My.Resources.MessageFileCannotBeAccessed + ex.Message)
             Exit Sub
+        Catch ex As System.UnauthorizedAccessException
+            ShowWarningMessage(My.Resources.MessageFileCannotBeAccessed + ex.Message)
+            Exit Sub
         Catch ex As System.IO.IOException                       ' File is in use, or other IO error.
             ShowWarningMessage(My.Resources.MessageFileCannotBeAccessed + ex.Message)
             Exit Sub
@@ -333,7 +338,8 @@ Partial Public Class UDesignView
                     lineCount += 1
                 End If
             Catch ex As System.IO.IOException
-                ' Skip bad lines altogether.
+                ' An IO error ends the read; lines already stored are kept.
+                textLine = Nothing
             Catch ex As System.OutOfMemoryException
                 ' Skip bad lines altogether.
             End Try
