@@ -82,6 +82,7 @@ Public Class UItemTextBlock
     Public Overrides Sub SetFocus()
 
         ' reset the selection before setting focus
+        Me.TextBlock.SelectionStart = 0
         Me.TextBlock.SelectionLength = 0
 
         ' Set focus to the original textbox
