@@ -159,6 +159,7 @@ Public Class UTestDoc
             filePath = sfd.FileName
             If filePath Is Nothing Then Return (False)
         Else
+            sfd.Dispose()
             Return (False)
         End If
         filePath = sfd.FileName
@@ -1036,11 +1037,11 @@ Public Class UTestDoc
         Next
         Select Case pagination
             Case "Field1"
-                MyAnswerSheetView.AnswerSheet.Properties.FooterProperties.Fields.Field1 = "<p>"
+                MyAnswerSheetView.AnswerSheet.Properties.HeaderProperties.Fields.Field1 = "<p>"
             Case "Field2"
-                MyAnswerSheetView.AnswerSheet.Properties.FooterProperties.Fields.Field2 = "<p>"
+                MyAnswerSheetView.AnswerSheet.Properties.HeaderProperties.Fields.Field2 = "<p>"
             Case "Field3"
-                MyAnswerSheetView.AnswerSheet.Properties.FooterProperties.Fields.Field3 = "<p>"
+                MyAnswerSheetView.AnswerSheet.Properties.HeaderProperties.Fields.Field3 = "<p>"
         End Select
         pagination = String.Empty
 
