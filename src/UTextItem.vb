@@ -182,7 +182,7 @@ Namespace ZallaLor.ValraVo
             ' The per-character Select calls run on a detached copy of the selected RTF. The
             ' visible box's selection stays put, and its SelectionChanged handler, which leads
             ' back here, is not raised for each character.
-            Dim thisRichTextBox = New RichTextBoxControl()
+            Using thisRichTextBox = New RichTextBoxControl()
             If _currentRichTextBox.SelectionLength = 0 Then
                 Return _currentRichTextBox.SelectionFont.Size
             Else
@@ -198,6 +198,7 @@ Namespace ZallaLor.ValraVo
                     End If
                 Next
             End If
+            End Using
             Return GetSelectionFontSize
         End Function
 
@@ -244,6 +245,7 @@ Namespace ZallaLor.ValraVo
 
         Private Sub CommandFontClear_Executed(ByVal sender As Object, ByVal e As EventArgs) Handles CommandFontClear.Executed
             ClearFormatting(CurrentRichTextBox)
+            CommandExecuted()
         End Sub
 
         Private Sub CommandFontColor_Executed(ByVal sender As Object, ByVal e As EventArgs) Handles CommandFontColor.Executed
@@ -549,7 +551,7 @@ Namespace ZallaLor.ValraVo
 
         Private Sub InsertSymbol()
             If CurrentRichTextBox.Focused Then
-                Dim formSymbols As FSymbols = New FSymbols()
+                Using formSymbols As FSymbols = New FSymbols()
                 Dim dialogResult As DialogResult = formSymbols.ShowDialog(Me)
                 If dialogResult = System.Windows.Forms.DialogResult.OK Then
                     If Not (formSymbols.Symbols.Trim() = String.Empty) Then
@@ -560,6 +562,7 @@ Namespace ZallaLor.ValraVo
                         CurrentRichTextBox.Paste()
                     End If
                 End If
+                End Using
             End If
         End Sub
 
@@ -576,7 +579,7 @@ Namespace ZallaLor.ValraVo
         End Sub
 
         Private Sub ShowFontDialog()
-            Dim frm = New FormFontDialog()
+            Using frm = New FormFontDialog()
             ' The dialog gets a copy of the selection font. When the selection mixes fonts,
             ' SelectionFont is Nothing and the dialog is given Nothing.
             If Not CurrentRichTextBox.SelectionFont Is Nothing Then
@@ -588,9 +591,43 @@ Namespace ZallaLor.ValraVo
             If frm.ShowDialog() = DialogResult.OK Then
                 ChangeFont(frm.MyFont.Name())
                 ChangeFontSize(frm.MyFont.Size)
-                ChangeFontStyle(frm.MyFont.Style)
+                ApplyFontStyle(frm.MyFont.Style)
                 CurrentRichTextBox.SelectionColor = frm.MyColor
             End If
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' Gives every selected character exactly the given style; each keeps its own font name
+        ''' and size.
+        ''' </summary>
+        Private Sub ApplyFontStyle(ByVal style As FontStyle)
+            Dim oldFont As System.Drawing.Font
+            If CurrentRichTextBox Is Nothing Then
+                Return
+            End If
+            If CurrentRichTextBox.SelectionLength = 0 Then
+                oldFont = CurrentRichTextBox.SelectionFont
+                CurrentRichTextBox.SelectionFont = FontUtilities.GetFontWithSafeStyle(oldFont.Name, oldFont.Size, style)
+                Return
+            End If
+            Dim selectionStart As Integer = CurrentRichTextBox.SelectionStart
+            Dim selectionLength As Integer = CurrentRichTextBox.SelectionLength
+            Using theForm = New RichTextBoxControl()
+                theForm.Rtf = CurrentRichTextBox.SelectedRtf
+                For index As Integer = 0 To theForm.Text.Length - 1
+                    theForm.Select(index, 1)
+                    oldFont = theForm.SelectionFont
+                    If oldFont IsNot Nothing Then
+                        theForm.SelectionFont = FontUtilities.GetFontWithSafeStyle(oldFont.Name, oldFont.Size, style)
+                    End If
+                Next
+                theForm.SelectionStart = 0
+                theForm.SelectionLength = theForm.Text.Length
+                CurrentRichTextBox.SelectedRtf = theForm.SelectedRtf
+                CurrentRichTextBox.SelectionStart = selectionStart
+                CurrentRichTextBox.SelectionLength = selectionLength
+            End Using
         End Sub
 
 #End Region
@@ -715,6 +752,7 @@ Namespace ZallaLor.ValraVo
                 Catch ex As NullReferenceException
 
                 End Try
+                theForm.Dispose()
 
             End If
         End Sub
@@ -744,6 +782,7 @@ Namespace ZallaLor.ValraVo
                     hasNegative = True
                 End If
             Next
+            testForm.Dispose()
             If hasZero And hasPositive Then
                 hasFoundMatch = True
             End If
@@ -950,6 +989,7 @@ Namespace ZallaLor.ValraVo
                 Catch ex As OverflowException
 
                 End Try
+                theForm.Dispose()
             End If
         End Sub
 
@@ -1005,6 +1045,7 @@ Namespace ZallaLor.ValraVo
                 Catch ex As OverflowException
 
                 End Try
+                theForm.Dispose()
             End If
         End Sub
 
@@ -1087,10 +1128,12 @@ Namespace ZallaLor.ValraVo
                     ' instead of flipping each one separately. This also drops any other style
                     ' those characters had.
                     If checkStyle = True Then
-                        testForm.SelectionStart = 0
-                        testForm.SelectionLength = testForm.TextLength
-                        newFont = FontUtilities.GetFontWithSafeStyle(oldFont.Name, oldFont.Size, FontStyle.Regular)
-                        testForm.SelectionFont = newFont
+                        For index As Integer = 0 To testForm.Text.Length - 1
+                            testForm.Select(index, 1)
+                            oldFont = testForm.SelectionFont
+                            newFont = FontUtilities.GetFontWithSafeStyle(oldFont.Name, oldFont.Size, FontStyle.Regular)
+                            testForm.SelectionFont = newFont
+                        Next
                     End If
 
                     For index As Integer = 0 To testForm.Text.Length - 1
@@ -1129,6 +1172,7 @@ Namespace ZallaLor.ValraVo
                 Catch ex As OverflowException
 
                 End Try
+                testForm.Dispose()
             End If
         End Sub
 
