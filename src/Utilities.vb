@@ -122,26 +122,27 @@ Module Utilities
     ''' </summary>
     ''' <param name="interval">The length of the pause in milliseconds. Must be of Integer type.</param>
     Friend Sub PauseForEvents(ByVal interval As Integer)
-        ' The timer and the flag are module fields shared by every call.
-        m_objTimer = New System.Timers.Timer
+        ' Each call uses its own timer, so nested pauses do not disturb one another.
+        Dim objTimer As New System.Timers.Timer
         ' AutoReset False makes Elapsed fire only once, which is all the wait loop needs.
-        m_objTimer.AutoReset = False
-        AddHandler m_objTimer.Elapsed, AddressOf OnTimedEvent
-        m_objTimer.Interval = interval
-        m_objTimer.Enabled = True
+        objTimer.AutoReset = False
+        AddHandler objTimer.Elapsed, AddressOf OnTimedEvent
+        objTimer.Interval = interval
+        objTimer.Enabled = True
         m_TimeElapsed = False
-        ' Elapsed is raised on a thread-pool thread. Until it sets the flag this loop keeps
+        ' Elapsed is raised on a thread-pool thread. Until it disables the timer this loop keeps
         ' pumping window messages, so other UI handlers can run during the pause.
-        While Not m_TimeElapsed
+        While objTimer.Enabled
             Application.DoEvents()
         End While
-        m_objTimer.Enabled = False
-        RemoveHandler m_objTimer.Elapsed, AddressOf OnTimedEvent
-        m_objTimer.Close()
-        m_objTimer.Dispose()
+        objTimer.Enabled = False
+        RemoveHandler objTimer.Elapsed, AddressOf OnTimedEvent
+        objTimer.Close()
+        objTimer.Dispose()
     End Sub
 
     Private Sub OnTimedEvent(ByVal source As Object, ByVal e As System.Timers.ElapsedEventArgs)
+        DirectCast(source, System.Timers.Timer).Enabled = False
         m_TimeElapsed = True
     End Sub
 
