@@ -23,7 +23,7 @@ Public Module RichTextUtilities
         Dim currentSpan As RichTextSpan
         Dim characterFont As Font
         Dim characterAlignment As Integer
-        Dim myStringFormat As New StringFormat
+        Dim myStringFormat As StringFormat = Nothing
         myStringFormat = StringFormat.GenericTypographic
         myStringFormat.FormatFlags = StringFormatFlags.NoClip
         myStringFormat.Alignment = StringAlignment.Near
@@ -129,7 +129,7 @@ Public Module RichTextUtilities
     Public Function TextToCharacters(ByVal text As String, ByVal font As Font) As RichTextCharacterCollection
         ' Font must be the clipboard font indicated by startchar and endchar of the text selection
 
-        Dim myStringFormat As New StringFormat
+        Dim myStringFormat As StringFormat = Nothing
         myStringFormat = StringFormat.GenericTypographic
         myStringFormat.FormatFlags = StringFormatFlags.NoClip
 
@@ -530,6 +530,7 @@ Public Class RichTextWord
             End If
             myRectangle = New RectangleF(myLocation.X, myLocation.Y, myWidth, myHeight)
             myGraphics.DrawString(character.Text, myFont, myForeBrush, myRectangle, myStringFormat)
+            myFont.Dispose()
 
         Next character
 
@@ -1130,12 +1131,15 @@ Public Class ChoiceItem
 
 
     Public Function Clone() As Object Implements ICloneable.Clone
-        ' The copy gets its own character and span collections, but it refers to the same Image
-        ' object as the original.
+        ' The copy gets its own character and span collections, and its own copy of the Image
+        ' object.
         Dim copy As ChoiceItem = CType(Me.MemberwiseClone, ChoiceItem)
 
         copy.TextCharacters = CType(Me.TextCharacters.Clone, RichTextCharacterCollection)
         copy.TextSpans = CType(Me.TextSpans.Clone, RichTextSpanCollection)
+        If _image IsNot Nothing Then
+            copy.Image = CType(_image.Clone, Image)
+        End If
 
         Return copy
     End Function
