@@ -976,6 +976,7 @@ Public Property DefaultSectionTitlesColor() As Color
         ' caller.
         doc.Load(stream)
       Catch ex As XmlException
+        stream.Close()
         Exit Sub
       End Try
 
