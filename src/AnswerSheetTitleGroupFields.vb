@@ -185,9 +185,11 @@ Namespace ZallaLor.ValraVo
 #Region "Clone"
     Public Function Clone() As Object Implements System.ICloneable.Clone
         Dim copy As AnswerSheetTitleGroupFields
-        ' The copy shares the same Font object as the original. Disposing either one disposes the
-        ' font that the other still holds.
+        ' The copy gets its own FieldsFont, so disposing either one leaves the other's font usable.
         copy = DirectCast(Me.MemberwiseClone(), AnswerSheetTitleGroupFields)
+        If (Not _fieldsFont Is Nothing) Then
+            copy.FieldsFont = DirectCast(_fieldsFont.Clone(), Font)
+        End If
         Return copy
     End Function
 #End Region
