@@ -155,6 +155,7 @@ Namespace ZallaLor.ValraVo
                 column.Draw(objGraphics, zoom, leftOffset, topOffset, myStringFormat, drawKey, drawToPrinter)
             Next
             If _footer IsNot Nothing Then _footer.Draw(objGraphics, zoom, leftOffset, topOffset, myStringFormat)
+            myStringFormat.Dispose()
         End Sub
 
         ''' <summary>
@@ -167,7 +168,9 @@ Namespace ZallaLor.ValraVo
 
             ' The glyph is drawn in white at the page origin before any other content, as on the
             ' document pages, so it does not show on a white page.
-            pdf.DrawString("Ω", FontUtilities.GetFullStyleSansSerifFont(3), New SolidBrush(Color.White), New Point(0, 0))
+            Dim brushWhite As New SolidBrush(Color.White)
+            pdf.DrawString("Ω", FontUtilities.GetFullStyleSansSerifFont(3), brushWhite, New Point(0, 0))
+            brushWhite.Dispose()
 
             If _header IsNot Nothing Then _header.DrawPdf(pdf, drawKey, myStringFormat)
             If _titleGroup IsNot Nothing Then _titleGroup.DrawPdf(pdf, drawKey, myStringFormat)
