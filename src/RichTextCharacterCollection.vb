@@ -155,8 +155,8 @@ Namespace ZallaLor.ValraVo
         ''' </summary>
         ''' <returns>a clone object</returns>
         Public Overloads Function Clone() As Object Implements ICloneable.Clone
-            ' The list is new, but each character is a shallow clone that shares its Font with the
-            ' original.
+            ' The list is new, and each character is a shallow clone with its own copy of the
+            ' original's Font.
             Dim c As New RichTextCharacterCollection()
             For Each i As RichTextCharacter In Me.Items
                 c.Items.Add(DirectCast(i.Clone(), RichTextCharacter))
