@@ -445,5 +445,50 @@ Namespace ZallaLor.ValraVo.Tests
                               form.CurrentPrinterSettings.DefaultPageSettings.Landscape = False
                           End Sub)
         End Sub
+
+        <Fact>
+        Public Sub AnswersBesideTheirPicturesReachTheDocumentAndTheSheet()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Dim shortAnswer As ItemShortAnswer = AddQuestion(test, New ItemShortAnswer, "Capital of France?")
+                              shortAnswer.TextRtf2 = ToRtf("Paris")
+                              shortAnswer.TextCharacters2 = Characters(shortAnswer.TextRtf2)
+                              shortAnswer.AnswerPictureImage = New Bitmap(60, 40)
+                              shortAnswer.AnswerPictureAlignment = "Right of Text"
+                              Dim longAnswer As ItemLongAnswer = AddQuestion(test, New ItemLongAnswer, "How do plants make food?")
+                              longAnswer.TextRtf2 = ToRtf("Photosynthesis")
+                              longAnswer.TextCharacters2 = Characters(longAnswer.TextRtf2)
+                              longAnswer.AnswerPictureImage = New Bitmap(60, 40)
+                              longAnswer.AnswerPictureAlignment = "Left of Text"
+                              test.TabControlViews.SelectedTabIndex = 1
+                              Dim particles As Particle() = test.MyDocumentView.Document.Pages(0).Columns.Cast(Of PageColumn)().SelectMany(Function(c) c.Particles.Cast(Of Particle)()).ToArray()
+                              Dim text As String = ColumnText(test.MyDocumentView.Document.Pages(0).Columns)
+                              Assert.Contains("Paris", text)
+                              Assert.Contains("Photosynthesis", text)
+                              Dim pictures As Picture() = particles.OfType(Of Picture)().Where(Function(p) p.Image.Width = 60).ToArray()
+                              Assert.Equal(2, pictures.Length)
+                              ' The answer beside a picture on its left starts after the picture.
+                              Dim answerLine As RichTextLine = particles.OfType(Of RichTextLine)().First(Function(l) l.Words.Cast(Of RichTextWord)().Any(Function(w) w.Text.StartsWith("Photosynthesis")))
+                              Assert.True(answerLine.Left >= pictures(1).Left + 60)
+
+                              test.TabControlViews.SelectedTabIndex = 2
+                              Assert.Contains("Photosynthesis", ColumnText(test.MyAnswerSheetView.AnswerSheet.Pages(0).Columns))
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub TrueFalseWithOneChoiceIsLaidOutInTwoColumns()
+            Workspace.Run(Sub(form)
+                              form.NewTest()
+                              Dim test As UTestDoc = form.CurrentTest
+                              Dim item As ItemTrueFalse = AddQuestion(test, New ItemTrueFalse, "Paris is in France.")
+                              item.Choices.Add(Choice("True", True))
+                              item.KeepTogether = False
+                              test.TabControlViews.SelectedTabIndex = 1
+                              SetOption(test.MyDocumentView.PropertyGridOptions, DocumentColumnEnumeration.TwoColumns, "Question Items", "True False", "Columns")
+                              Assert.Contains("True", ColumnText(test.MyDocumentView.Document.Pages(0).Columns))
+                          End Sub)
+        End Sub
     End Class
 End Namespace

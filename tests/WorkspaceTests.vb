@@ -109,6 +109,10 @@ Namespace ZallaLor.ValraVo.Tests
                               Assert.Equal(12, CInt(view.LegacyDocumentFontsAndColors.QuestionFont.Size))
                               Assert.Equal(Enumerations.NumberingStyleEnumeration.Numeric, form.CurrentTest.MyDocumentView.Document.Properties.QuestionItems.MultipleChoice.AnswerNumberingStyle)
                               Assert.Equal("Total Marks: 2", form.LabelItemTotalMarks.Text)
+                              ' The answer sheet header's page number goes to the header.
+                              Dim sheet As AnswerSheetProperties = form.CurrentTest.MyAnswerSheetView.AnswerSheet.Properties
+                              Assert.Equal("<p>", sheet.HeaderProperties.Fields.Field3)
+                              Assert.NotEqual("<p>", sheet.FooterProperties.Fields.Field3)
                           End Sub)
         End Sub
 
