@@ -71,7 +71,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub ImportMultipleChoiceFromATextFile()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import.txt")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-import.txt")
             IO.File.WriteAllText(file, "What is 2+2?|3|@4|5" & vbCrLf & vbCrLf & "Capital of France?|@Paris|Rome" & vbCrLf & "Which is the empty set?|@{}|{0}|{1, 2}" & vbCrLf)
             Dim test As UTestDoc = Nothing
             Workspace.Run(Sub(form)
@@ -174,7 +174,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub ImportRulesTabDelimiterKeysAndBlankFields()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import-tab.txt")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-import-tab.txt")
             IO.File.WriteAllText(file, "Pick primes" & vbTab & "@2" & vbTab & vbTab & "4" & vbTab & "@ 3" & vbTab & "6|7" & vbLf & "No choices")
             Workspace.Run(Sub(form)
                               form.NewTest()
@@ -189,7 +189,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub ImportKeepsFourChoicesInTheLimitedEdition()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-import-limited.txt")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-import-limited.txt")
             IO.File.WriteAllText(file, "Count|1||2|3|@4|5|6")
             Workspace.Run(Sub(form)
                               form.NewTest()

@@ -99,7 +99,7 @@ Namespace ZallaLor.ValraVo.Tests
                               form.CurrentTest.TabControlViews.SelectedTabIndex = 0
 
                               ' Saved and opened again, the blanks are as they were.
-                              Dim file As String = Path.Combine(Path.GetTempPath(), "t23-blanks.tst")
+                              Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-blanks.tst")
                               form.CurrentTest.TestFilePath = file
                               form.MenuItemSave.PerformClick()
                               form.CloseTest()
@@ -173,7 +173,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub TestOpenedByASecondLaunchDuringTheExitQuestionGivesNoError()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t19-second.tst")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-second.tst")
             IO.File.Copy(Workspace.StartFile, file, True)
             ' What reaches the program's unexpected error box.
             Dim errors As New List(Of Exception)
@@ -196,7 +196,7 @@ Namespace ZallaLor.ValraVo.Tests
             Workspace.Run(Sub(form)
                               RemoveHandler Application.ThreadException, noteError
                               Assert.True(form.Visible)
-                              Assert.Contains("t19-second.tst", form.TabControlTests.TabPages.Cast(Of TabPage)().Select(Function(page) page.Text))
+                              Assert.Contains("valravo-second.tst", form.TabControlTests.TabPages.Cast(Of TabPage)().Select(Function(page) page.Text))
                           End Sub)
             Assert.Empty(errors)
         End Sub

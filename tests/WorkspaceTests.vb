@@ -33,7 +33,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub SavedTestOpensAgainWithItsItems()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-save.tst")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-save.tst")
             Workspace.Run(Sub(form)
                               form.NewTest()
                               Dim test As UTestDoc = form.CurrentTest
@@ -67,7 +67,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub SaveAsAddsTheTestToTheRecentDocumentsMenu()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-saveas.tst")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-saveas.tst")
             IO.File.Delete(file)
             Workspace.Run(Sub(form)
                               form.NewTest()
@@ -75,7 +75,7 @@ Namespace ZallaLor.ValraVo.Tests
                           End Sub)
             Workspace.RunWithDialog(Sub(form) form.MenuItemSaveAs.PerformClick(), Sub(d) Helpers.ChooseFile(d, file))
             Workspace.Run(Sub(form)
-                              Assert.Equal("t3-saveas.tst", form.TabControlTests.SelectedTab.Text)
+                              Assert.Equal("valravo-saveas.tst", form.TabControlTests.SelectedTab.Text)
                               form.MenuItemClose.PerformClick()
                               Dim recent As ToolStripItem = form.MenuItemRecent.DropDownItems(0)
                               Assert.Equal(file, recent.Text)
@@ -88,12 +88,12 @@ Namespace ZallaLor.ValraVo.Tests
         <Fact>
         Public Sub OpensALegacyTest()
             ' File > Open opens a legacy test by what it holds, whatever its name.
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t27-legacy.tst")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-legacy.tst")
             IO.File.Copy(Path.Combine(Path.GetDirectoryName(Workspace.StartFile), "legacy.sht"), file, True)
             Workspace.RunWithDialog(Sub(form) form.MenuItemOpen.PerformClick(), Sub(d) Helpers.ChooseFile(d, file))
             Workspace.Run(Sub(form)
                               Dim view As UDesignView = form.CurrentTest.MyDesignView
-                              Assert.Equal("t27-legacy.tst", form.TabControlTests.SelectedTab.Text)
+                              Assert.Equal("valravo-legacy.tst", form.TabControlTests.SelectedTab.Text)
                               Assert.False(form.CurrentTest.IsChanged)
                               Dim mc As ItemMultipleChoice = CType(view.TestItems(0), ItemMultipleChoice)
                               Assert.Equal("What is 2+2?", mc.TextString1)
@@ -118,7 +118,7 @@ Namespace ZallaLor.ValraVo.Tests
 
         <Fact>
         Public Sub CloseAndQuitAskToSaveAChangedTest()
-            Dim file As String = Path.Combine(Path.GetTempPath(), "t3-close.tst")
+            Dim file As String = Path.Combine(Path.GetTempPath(), "valravo-close.tst")
             IO.File.Delete(file)
             Dim saved As UTestDoc = Nothing
             Dim test As UTestDoc = Nothing
