@@ -645,6 +645,32 @@ Public MustInherit Class DocumentItem
 
 		Return column
 	End Function
+	''' <summary>
+	''' Places an answer picture beside the answer label, both from the same row. The label starts
+	''' after a picture on its left, and in the picture's column Y ends below the taller of the two.
+	''' </summary>
+	Protected Function SetLocationBesideAnswerPicture(ByVal column As PageColumn, ByVal newColumnDelegate As DelegateNewDocumentColumn, ByVal answerPicture As Picture, ByVal showLines As Boolean, ByVal waterMark As Boolean) As PageColumn
+		If Not KeepTogether AndAlso answerPicture.Image.Height > column.SpaceRemaining Then
+			column = GetNewColumn(column, newColumnDelegate, False)
+		End If
+
+		AlignPicture(column, answerPicture, InnerColumnWidth)
+		answerPicture.Top = column.CurrentYPosition
+		column.Particles.Add(answerPicture)
+
+		Dim pictureColumn As PageColumn = column
+		Dim pictureBottom As Integer = column.CurrentYPosition + answerPicture.Image.Height
+		Dim textOffset As Integer = 0
+		If answerPicture.Alignment = "Left of Text" Then textOffset = answerPicture.Image.Width + ImagePadding
+		pictureColumn.CurrentXPosition += textOffset
+		column = RichLabels("answer").SetLocation(column, newColumnDelegate, KeepTogether, showLines, waterMark)
+		pictureColumn.CurrentXPosition -= textOffset
+
+		If column Is pictureColumn AndAlso column.CurrentYPosition < pictureBottom Then
+			column.CurrentYPosition = pictureBottom
+		End If
+		Return column
+	End Function
 #Region "IDisposable Support"
   Private disposedValue As Boolean ' To detect redundant calls
 

@@ -196,28 +196,7 @@ Public Class DocumentLongAnswer
             End If
 
         Else
-
-            ' Text aligned: the picture and the answer label share the same vertical space.
-            If Not KeepTogether AndAlso m_answerPicture.Image.Height > column.SpaceRemaining Then
-                column = GetNewColumn(column, newColumnDelegate, False)
-            End If
-
-            AlignPicture(column, m_answerPicture, Me.InnerColumnWidth)
-            m_answerPicture.Top = column.CurrentYPosition
-            column.Particles.Add(m_answerPicture)
-
-            Dim pictureColumn As PageColumn = column
-            Dim pictureBottom As Integer = column.CurrentYPosition + m_answerPicture.Image.Height
-            Dim textOffset As Integer = 0
-            If m_answerPicture.Alignment = "Left of Text" Then textOffset = m_answerPicture.Image.Width + ImagePadding
-            pictureColumn.CurrentXPosition += textOffset
-            column = RichLabels("answer").SetLocation(column, newColumnDelegate, KeepTogether, m_linesVisible, True)
-            pictureColumn.CurrentXPosition -= textOffset
-
-            If column Is pictureColumn AndAlso column.CurrentYPosition < pictureBottom Then
-                column.CurrentYPosition = pictureBottom
-            End If
-
+            column = SetLocationBesideAnswerPicture(column, newColumnDelegate, m_answerPicture, m_linesVisible, True)
         End If
 
         Return column
