@@ -103,7 +103,7 @@ Namespace ZallaLor.ValraVo
       Dim hasText As Boolean
 
       'Apply the start page
-      Me.StartPage = 1
+      Me.StartPage = myProperties.StartPage
 
       ' The fields are copied before the visibility check, so they stay readable even when the
       ' footer is hidden.

@@ -93,7 +93,7 @@ Namespace ZallaLor.ValraVo
       Dim hasText As Boolean
 
       'Set teh start page
-      Me.StartPage = 2
+      Me.StartPage = myProperties.StartPage
 
       ' The fields are copied before the visibility check, so they stay readable while the header
       ' is hidden.

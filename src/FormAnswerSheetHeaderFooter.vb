@@ -393,11 +393,13 @@ Public Class FormAnswerSheetHeaderFooter
     Private Sub ButtonMakeDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMakeDefault.Click
 
         If Text = "Header" Then
-            ' Copies HeaderProperties as it stands; edits in the controls reach it only through
-            ' UpdateHeaderProperties when OK is clicked.
+            ' The controls are written to HeaderProperties first, so the default is what the
+            ' dialog shows.
+            UpdateHeaderProperties()
             FormWorkspace.AppSettings.DefaultAnswerSheetHeaderProperties = CType(Utilities.DeepClone(HeaderProperties), AnswerSheetHeaderProperties)
 
         ElseIf Text = "Footer" Then
+            UpdateFooterProperties()
             FormWorkspace.AppSettings.DefaultAnswerSheetFooterProperties = CType(Utilities.DeepClone(FooterProperties), AnswerSheetFooterProperties)
 
         End If

@@ -414,14 +414,16 @@ Public Class FormDocumentHeaderFooter
     End Sub
 
     ''' <summary>
-    ''' This saves the properties as last written by OK, not unsaved edits in the controls. The deep
-    ''' copy keeps later edits from changing the defaults.
+    ''' This saves the properties as the controls show them. The deep copy keeps later edits from
+    ''' changing the defaults.
     ''' </summary>
     Private Sub ButtonMakeDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMakeDefault.Click
         If Me.Text = "Header" Then
+            UpdateHeaderProperties()
             ' Create a deep copy.
             FormWorkspace.AppSettings.DefaultDocumentHeaderProperties = CType(DeepClone(HeaderProperties), DocumentHeaderProperties)
         ElseIf Me.Text = "Footer" Then
+            UpdateFooterProperties()
             ' Create a deep copy.
             FormWorkspace.AppSettings.DefaultDocumentFooterProperties = CType(DeepClone(FooterProperties), DocumentFooterProperties)
         End If

@@ -63,7 +63,8 @@ Namespace ZallaLor.ValraVo
                     If w.IsNewLine _
                     Or (maxWidth < w.Width And maxWidth < width) Then
                         'end of the line so write it out!
-                        If w.Height > paddedHeight Then paddedHeight = w.Height + lineSpacing
+                        ' A word that wraps goes on the next line, so it leaves this line's height alone.
+                        If w.IsNewLine AndAlso w.Height > paddedHeight Then paddedHeight = w.Height + lineSpacing
                         ' When the words have no measured height, the line takes the previous
                         ' line's height.
                         If paddedHeight = 0 Then

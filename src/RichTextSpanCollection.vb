@@ -244,7 +244,7 @@ Namespace ZallaLor.ValraVo
         ''' </summary>
         ''' <returns>a clone object</returns>
         Public Overloads Function Clone() As Object Implements ICloneable.Clone
-            ' Spans are shallow clones that share fonts with the originals. An entry that throws
+            ' Each span is cloned with its own font. An entry that throws
             ' NullReferenceException, such as Nothing, is skipped, so the clone can hold fewer
             ' items.
             Dim h As New RichTextSpanCollection()

@@ -304,7 +304,7 @@ Public Module RichTextUtilities
 #Region "Sub Super Script Filtering"
     Function RemoveSubscriptSuperscript(ByVal rtf As String) As String
 
-        Dim SubSuperScriptRegex As String = "\super|\sub"
+        Dim SubSuperScriptRegex As String = "\\super|\\sub"
 
         ' We need to track the number of curly braces that we count.
         ' We start with 1 below because we expect that we will have to

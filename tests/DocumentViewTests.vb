@@ -423,6 +423,26 @@ Namespace ZallaLor.ValraVo.Tests
                                     End Sub)
             Workspace.Run(Sub(form) form.AppSettings.DefaultDocumentHeaderProperties = saved)
             Assert.Equal("Unit One", document.Properties.HeaderProperties.Fields.Field1)
+
+            ' Make Default keeps what the footer dialogs show, before OK.
+            Dim footers As Object() = Nothing
+            Workspace.Run(Sub(form) footers = {form.AppSettings.DefaultDocumentFooterProperties, form.AppSettings.DefaultAnswerSheetFooterProperties})
+            For Each menu As Func(Of FormWorkspace, ToolStripMenuItem) In {Function(form As FormWorkspace) form.MenuItemDocumentFooter, Function(form As FormWorkspace) form.MenuItemAnswerSheetFooter}
+                For Each button As String In {"Make Default", "Load Default"}
+                    Workspace.RunWithDialog(Sub(form) menu(form).PerformClick(),
+                                            Sub(dialog)
+                                                If button = "Make Default" Then Workspace.AllControls(dialog).First(Function(c) c.Name = "TextBoxLeft").Text = "Room Nine"
+                                                Workspace.Click(dialog, button)
+                                                Workspace.Click(dialog, "OK")
+                                            End Sub)
+                Next
+            Next
+            Workspace.Run(Sub(form)
+                              form.AppSettings.DefaultDocumentFooterProperties = CType(footers(0), DocumentFooterProperties)
+                              form.AppSettings.DefaultAnswerSheetFooterProperties = CType(footers(1), AnswerSheetFooterProperties)
+                              Assert.Equal("Room Nine", document.Properties.FooterProperties.Fields.Field1)
+                              Assert.Equal("Room Nine", form.CurrentTest.MyAnswerSheetView.AnswerSheet.Properties.FooterProperties.Fields.Field1)
+                          End Sub)
         End Sub
 
         <Fact>
@@ -488,6 +508,27 @@ Namespace ZallaLor.ValraVo.Tests
                               test.TabControlViews.SelectedTabIndex = 1
                               SetOption(test.MyDocumentView.PropertyGridOptions, DocumentColumnEnumeration.TwoColumns, "Question Items", "True False", "Columns")
                               Assert.Contains("True", ColumnText(test.MyDocumentView.Document.Pages(0).Columns))
+                          End Sub)
+        End Sub
+
+        <Fact>
+        Public Sub RichTextKeepsEachLinesHeightAndTakesSubscriptsOut()
+            Workspace.Run(Sub(form)
+                              ' A taller word that wraps leaves the line above it at its own words' height.
+                              Dim rtf As String
+                              Using box As New RichTextBox
+                                  box.Text = "ab CD"
+                                  box.Select(3, 2)
+                                  box.SelectionFont = New Font(box.Font.FontFamily, 28)
+                                  rtf = box.Rtf
+                              End Using
+                              Dim text As RichTextCharacterCollection = Characters(rtf)
+                              Dim lines As New RichTextLineCollection
+                              lines.CreateRichTextLines(text, text(0).Width + text(1).Width + text(2).Width + 1, False, False, 0, 0)
+                              Assert.InRange(lines(0).Height, 1, lines(1).Height - 1)
+                              Dim filtered As String = RichTextUtilities.RemoveSubscriptSuperscript("{\rtf1 Water{\sub 2}O is ubiquitous.}")
+                              Assert.DoesNotContain("\sub", filtered)
+                              Assert.Contains("O is ubiquitous.", filtered)
                           End Sub)
         End Sub
     End Class
